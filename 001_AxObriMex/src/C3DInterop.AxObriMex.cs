@@ -262,7 +262,7 @@ namespace AxObriMex {
             this.ocx.SetEnabled(enabled);
         }
         
-        public virtual void SetIGACtrl(ObriMex.ValteVel iGAClass) {
+        public virtual void SetIGACtrl(ObriMex.EcIGA iGAClass) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetIGACtrl", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
@@ -692,7 +692,7 @@ namespace AxObriMex {
             this.ocx.SetEnabled(enabled);
         }
         
-        public virtual void SetIGACtrl(ObriMex.ValteVel iGAClass) {
+        public virtual void SetIGACtrl(ObriMex.EcIGA iGAClass) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetIGACtrl", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }

@@ -114,3 +114,57 @@ Public Class LunghezzaStriscie
     Public Property FlagAggiornato As Boolean
     Public Property FlagRimuovi As Boolean
 End Class
+
+<Table("DatiTermostrisce")>
+Public Class DatiTermostrisce
+    Public Sub New()
+    End Sub
+    <Key, Column("IDCalc")>
+    Public Property ID As Integer
+    <Column("IDZona")>
+    Public Property IdZona As Integer
+    Public Property ParentZona As DatiZone
+    Public Property IDDatiArch As Integer
+    Public Property GruppoDatiTecnici As Integer
+    Public Property Modello As String
+    Public Property Orientamento As Integer
+    Public Property TipoDiCalcolo As Integer
+    Public Property TipoAndataRitorno As Integer
+    Public Property NLinee As Integer
+    Public Property LunghezzaLinee As Integer
+    Public Property ResaTot As Double
+    Public Property ResaLin As Double
+    Public Property ResaColl As Double
+    Public Property DpLinea As Double
+    Public Property DpLineaAlM As Double
+    Public Property ValoreY As Double
+    Public Property PortataTot As Double
+    Public Property PortataLin As Double
+    Public Property ContH2O As Double
+    Public Property ContH2OAlM As Double
+    Public Property ContH2OColl As Double
+    Public Property Altezza As Double
+    Public Property InterasseLinee As Double
+End Class
+
+<Table("DatiEdifici")>
+Public Class DatiEdifici
+    Public Sub New()
+    End Sub
+    <Key>
+    Public Property ID As Integer
+End Class
+
+<Table("Nodi")>
+Public Class DatiNodi
+    Public Sub New()
+    End Sub
+    <Key, Column("IDNodo")>
+    Public Property ID As Integer
+    Public Property DBCID As String
+    Public Property Piano As Integer
+    Public Property NumNodo As Integer
+    Public Property TipoNodo As Integer
+    Public Property IDTerminale As Integer
+    Public Property TipoRete As Integer
+End Class

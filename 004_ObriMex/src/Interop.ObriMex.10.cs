@@ -16,6 +16,20 @@ namespace ObriMex
     [Guid("7FE0FF23-2A62-4834-8DCF-9135B8F61911"), TypeLibType((short) 0x1010), ComImport, InterfaceType((short) 2)]
     public interface _DEcIGA
     {
+        [DispId(1)]
+        string IGAAppINIFilePath { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(2)]
+        string IGAUnitsFormat { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(3)]
+        string IGAUnitsValue { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(4)]
+        string IGAParentAppName { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(5)]
+        string IGAAppObjsDBName { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(6)]
+        enumIGAWorkType IGAWorkType { get; set; }
+        [DispId(7)]
+        int IGABkColorBlack { get; set; }
         /// <summary>
         /// All members are InternalCall with PreserveSig, so no HRESULT is turned into an exception
         /// by this declaration; failures come back through the declared return value, and callers

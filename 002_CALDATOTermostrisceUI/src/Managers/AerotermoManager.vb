@@ -49,7 +49,7 @@ Namespace Managers
         Public Function Update(ByRef databaseProvider As Services.SqlDatabaseProvider, ByRef obj As Object) As Boolean
             Dim result As Boolean = False
             If obj.GetType Is GetType(AerotermiManager) Then
-                result = MyBase.InsertRow(mAerotermo.IDAero, mAerotermo.GetData, databaseProvider)
+                result = MyBase.UpdateRow(mAerotermo.IDAero, mAerotermo.GetData, databaseProvider)
             Else
                 Console.WriteLine("ERROR- AerotermoManager.update: Non e' possibile aggiornare in db un singolo aerotermo al di fuori del AllAerotermiManager" & ControlChars.CrLf & ControlChars.CrLf)
             End If

@@ -100,10 +100,10 @@ Namespace Managers
                                     ' on the same connection.
                                     If FindIDLinkAccProd(databaseProvider, cnn, where) <= 0 Then
                                         REM non trovato riga
-                                        where = "WHERE id=" & accessoryKey
+                                        where = "id=" & accessoryKey
                                         If archAcc.FindIDAccessorio(databaseProvider, cnn, where) > 0 Then
                                             REM trovato accessorio
-                                            where = "WHERE id=" & itemKey
+                                            where = "id=" & itemKey
                                             If archPrd.FindIDProdotto(databaseProvider, cnn, where) > 0 Then
                                                 REM trovato prodotto
                                                 transaction = InsertNewLinkAccProd(databaseProvider, cnn, DBAccColumns, CsvColumns, linkAccProd(i))

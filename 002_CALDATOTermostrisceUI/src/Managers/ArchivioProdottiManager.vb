@@ -366,7 +366,7 @@ Public Class ArchivioProdottiManager
         Try
             Dim queryText As String = ""
             If (DatiTecniciAero.IDDatiArch > 0) Then
-                queryText = "SELECT * FROM DatiTecniciAero WHERE ID = " & DatiTecniciAero.IDDatiArch.ToString()
+                queryText = "SELECT * FROM DatiTecniciAero WHERE IDDatiArch = " & DatiTecniciAero.IDDatiArch.ToString()
 
             ElseIf (DatiTecniciAero.GruppoDatiTecnici > 0) AndAlso (DatiTecniciAero.TipoBatteria > 0) _
                 AndAlso (DatiTecniciAero.NumeroPoli > 0) Then

@@ -27,7 +27,7 @@ Namespace Managers
             strQuery = "UPDATE Tratti SET Passato = 0 WHERE (TipoRete = " & DirectCast(TipoRete, Integer).ToString & ")"
             Try
                 ' Reset dello stato delle tratte
-                databaseProvider.ExecuteNonQuery(strQuery, Nothing)
+                databaseProvider.ExecuteNonQuery(strQuery)
                 returnValue = True
             Catch ex As Exception
                 LogProvider.LogException($"{Me.GetType.Name}.{System.Reflection.MethodBase.GetCurrentMethod()}", ex)

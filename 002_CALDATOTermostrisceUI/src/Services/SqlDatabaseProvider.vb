@@ -253,9 +253,7 @@ Public Class SqlDatabaseProvider
         sqlText = "UPDATE " & tableName & " SET " & setCondition & " WHERE " & whereCondition
 
         Try
-            If ExecuteNonQuery(sqlText, cnn) > 0 Then
-                ret = True
-            End If
+            ret = ExecuteNonQuery(sqlText, cnn) > 0
         Catch ex As Exception
             LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
             ret = False
@@ -302,9 +300,7 @@ Public Class SqlDatabaseProvider
 
         If ret AndAlso sqlText.Length > 0 Then
             Try
-                If ExecuteNonQuery(sqlText, cnn) > 0 Then
-                    ret = True
-                End If
+                ret = ExecuteNonQuery(sqlText, cnn) > 0
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
                 LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
@@ -327,6 +323,7 @@ Public Class SqlDatabaseProvider
         Try
             Dim rowsUpdated As Integer
             rowsUpdated = ExecuteNonQuery(sqlText, cnn)
+            ret = rowsUpdated >= 0
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)

@@ -49,6 +49,22 @@ Public Module SbConstants
         eBLatiOpposti = 2
         eBAbbinati = 3
         eBSerire = 4
+        ' The plain B layout under the name the strip calculation uses.
+        eBStessoLato = eBLatiOpposti
+    End Enum
+    ''' <summary>
+    ''' Kind of a drawing element in the result grids (zones are 3, pipe sections 6 to 9).
+    ''' </summary>
+    Public Enum eNttType
+        NTTDS_LINEA = 4
+        USP = 5
+    End Enum
+    ''' <summary>
+    ''' Network of a drawing element in the result grids; pipe sections give their eTipoRete.
+    ''' </summary>
+    Public Enum eNttRete
+        NTT_RETE_UNDEFINED = 0
+        NTTR_DS = 1
     End Enum
     Public Enum eSubTipoDSerie
         eUnknown = 0
@@ -209,4 +225,13 @@ Public Module SbConstants
     Public Const ACC_CATEGORY_INSULATION_40 As Integer = 9
     Public Const ACC_CATEGORY_INSULATION_DEFAULT As Integer = 32
 End Module
+
+''' <summary>
+''' Kinds of the elements of the drawing that are not pipe sections, as the result grids select them.
+''' </summary>
+Public Class NoTrattoTermico
+    Public Enum eNoTrattoTermico
+        USP = SbConstants.eNttType.USP
+    End Enum
+End Class
 End Namespace

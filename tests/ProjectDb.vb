@@ -1,22 +1,26 @@
 Imports System.Data.SQLite
 
-''' <summary>A project database made from the shipped SQL text, in a folder of its own.</summary>
+''' <summary>A database made from one of the shipped SQL texts (the project database unless named), in a folder of its own.</summary>
 Public Class ProjectDb
     Implements IDisposable
 
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "termo_test_" & Guid.NewGuid().ToString("N"))
     Public ReadOnly File As String
 
-    Public Sub New()
+    Public Sub New(Optional name As String = "DbSbTermostrisce")
         Directory.CreateDirectory(Folder)
-        File = Path.Combine(Folder, "DbSbTermostrisce.sqlite")
-        Execute(IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "DbSbTermostrisce.sql")))
+        File = Path.Combine(Folder, name & ".sqlite")
+        Execute(IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", name & ".sql")))
     End Sub
 
-    Public Sub Execute(sql As String)
+    ''' <summary>Runs the SQL with its values bound to @p0, @p1, ...</summary>
+    Public Sub Execute(sql As String, ParamArray values() As Object)
         Using cnn As New SQLiteConnection("Data Source=" & File & ";Version=3")
             cnn.Open()
             Using cmd As New SQLiteCommand(sql, cnn)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, values(i))
+                Next
                 cmd.ExecuteNonQuery()
             End Using
         End Using

@@ -26,16 +26,16 @@ Partial Class frmDatiImpianto
         Me.pnlCommands = New EcRibbonStyle.RibbonPanel()
         Me.btnAnnulla = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.txtPotTotale = New Edilclima.uecText()
+        Me.txtPotTotale = New Valvano.uecText()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.txtPortTotale = New Edilclima.uecText()
+        Me.txtPortTotale = New Valvano.uecText()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.txtContH2OTotale = New Edilclima.uecText()
+        Me.txtContH2OTotale = New Valvano.uecText()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.txtPrevTotale = New Edilclima.uecText()
+        Me.txtPrevTotale = New Valvano.uecText()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.pnlCommands.SuspendLayout()
         Me.SuspendLayout()
@@ -75,8 +75,8 @@ Partial Class frmDatiImpianto
         Me.txtPotTotale.BackColor = System.Drawing.SystemColors.Window
         Me.txtPotTotale.BorderColor = System.Drawing.Color.Black
         Me.txtPotTotale.ComboSql = Nothing
-        Me.txtPotTotale.CommandType = Edilclima.uecText.eCmdType.Txt
-        Me.txtPotTotale.ControlType = Edilclima.uecText.eTxtType.uecNum
+        Me.txtPotTotale.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtPotTotale.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtPotTotale.CustomComboCtrl = Nothing
         Me.txtPotTotale.DisplayValue = Nothing
         Me.txtPotTotale.DroppedDown = False
@@ -94,7 +94,7 @@ Partial Class frmDatiImpianto
         Me.txtPotTotale.SelectedIndex = -1
         Me.txtPotTotale.SelectedValue = Nothing
         Me.txtPotTotale.SelectionStart = 0
-        Me.txtPotTotale.SubstCR = Edilclima.uecText.eSubstCR.None
+        Me.txtPotTotale.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtPotTotale.TabStop = False
         Me.txtPotTotale.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtPotTotale.TextD = 0R
@@ -119,8 +119,8 @@ Partial Class frmDatiImpianto
         Me.txtPortTotale.BackColor = System.Drawing.SystemColors.Window
         Me.txtPortTotale.BorderColor = System.Drawing.Color.Black
         Me.txtPortTotale.ComboSql = Nothing
-        Me.txtPortTotale.CommandType = Edilclima.uecText.eCmdType.Txt
-        Me.txtPortTotale.ControlType = Edilclima.uecText.eTxtType.uecNum
+        Me.txtPortTotale.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtPortTotale.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtPortTotale.CustomComboCtrl = Nothing
         Me.txtPortTotale.DisplayValue = Nothing
         Me.txtPortTotale.DroppedDown = False
@@ -138,7 +138,7 @@ Partial Class frmDatiImpianto
         Me.txtPortTotale.SelectedIndex = -1
         Me.txtPortTotale.SelectedValue = Nothing
         Me.txtPortTotale.SelectionStart = 0
-        Me.txtPortTotale.SubstCR = Edilclima.uecText.eSubstCR.None
+        Me.txtPortTotale.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtPortTotale.TabStop = False
         Me.txtPortTotale.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtPortTotale.TextD = 0R
@@ -163,8 +163,8 @@ Partial Class frmDatiImpianto
         Me.txtContH2OTotale.BackColor = System.Drawing.SystemColors.Window
         Me.txtContH2OTotale.BorderColor = System.Drawing.Color.Black
         Me.txtContH2OTotale.ComboSql = Nothing
-        Me.txtContH2OTotale.CommandType = Edilclima.uecText.eCmdType.Txt
-        Me.txtContH2OTotale.ControlType = Edilclima.uecText.eTxtType.uecNum
+        Me.txtContH2OTotale.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtContH2OTotale.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtContH2OTotale.CustomComboCtrl = Nothing
         Me.txtContH2OTotale.DisplayValue = Nothing
         Me.txtContH2OTotale.DroppedDown = False
@@ -182,7 +182,7 @@ Partial Class frmDatiImpianto
         Me.txtContH2OTotale.SelectedIndex = -1
         Me.txtContH2OTotale.SelectedValue = Nothing
         Me.txtContH2OTotale.SelectionStart = 0
-        Me.txtContH2OTotale.SubstCR = Edilclima.uecText.eSubstCR.None
+        Me.txtContH2OTotale.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtContH2OTotale.TabStop = False
         Me.txtContH2OTotale.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtContH2OTotale.TextD = 0R
@@ -207,8 +207,8 @@ Partial Class frmDatiImpianto
         Me.txtPrevTotale.BackColor = System.Drawing.SystemColors.Window
         Me.txtPrevTotale.BorderColor = System.Drawing.Color.Black
         Me.txtPrevTotale.ComboSql = Nothing
-        Me.txtPrevTotale.CommandType = Edilclima.uecText.eCmdType.Txt
-        Me.txtPrevTotale.ControlType = Edilclima.uecText.eTxtType.uecNum
+        Me.txtPrevTotale.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtPrevTotale.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtPrevTotale.CustomComboCtrl = Nothing
         Me.txtPrevTotale.DisplayValue = Nothing
         Me.txtPrevTotale.DroppedDown = False
@@ -226,7 +226,7 @@ Partial Class frmDatiImpianto
         Me.txtPrevTotale.SelectedIndex = -1
         Me.txtPrevTotale.SelectedValue = Nothing
         Me.txtPrevTotale.SelectionStart = 0
-        Me.txtPrevTotale.SubstCR = Edilclima.uecText.eSubstCR.None
+        Me.txtPrevTotale.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtPrevTotale.TabStop = False
         Me.txtPrevTotale.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtPrevTotale.TextD = 0R
@@ -268,15 +268,15 @@ Partial Class frmDatiImpianto
     Friend WithEvents pnlCommands As EcRibbonStyle.RibbonPanel
     Friend WithEvents btnAnnulla As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtPotTotale As Edilclima.uecText
+    Friend WithEvents txtPotTotale As Valvano.uecText
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtPortTotale As Edilclima.uecText
+    Friend WithEvents txtPortTotale As Valvano.uecText
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents txtContH2OTotale As Edilclima.uecText
+    Friend WithEvents txtContH2OTotale As Valvano.uecText
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents txtPrevTotale As Edilclima.uecText
+    Friend WithEvents txtPrevTotale As Valvano.uecText
     Friend WithEvents Label8 As System.Windows.Forms.Label
 End Class

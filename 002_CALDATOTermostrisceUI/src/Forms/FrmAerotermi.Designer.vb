@@ -29,7 +29,7 @@ Partial Class FrmAerotermi
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnPrec = New System.Windows.Forms.Button()
         Me.btnAnnulla = New System.Windows.Forms.Button()
-        Me.grdAerot = New Edilclima.ECGrid.UecDataGridView()
+        Me.grdAerot = New Valvano.ECGrid.UecDataGridView()
         Me.gbMaterialeTubi = New System.Windows.Forms.GroupBox()
         Me.rbRame = New System.Windows.Forms.RadioButton()
         Me.rbAcciaio = New System.Windows.Forms.RadioButton()
@@ -249,7 +249,7 @@ Partial Class FrmAerotermi
     Friend WithEvents btnAnnulla As System.Windows.Forms.Button
     Friend WithEvents btnSuc As System.Windows.Forms.Button
     Friend WithEvents btnPrec As System.Windows.Forms.Button
-    Friend WithEvents grdAerot As Edilclima.ECGrid.UecDataGridView
+    Friend WithEvents grdAerot As Valvano.ECGrid.UecDataGridView
     Friend WithEvents gbMaterialeTubi As System.Windows.Forms.GroupBox
     Friend WithEvents rbRame As System.Windows.Forms.RadioButton
     Friend WithEvents rbAcciaio As System.Windows.Forms.RadioButton

@@ -25,9 +25,9 @@ Partial Class FrmCalcoloFabbisognoZona
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmCalcoloFabbisognoZona))
         Me.lblVolPercUM = New System.Windows.Forms.Label()
-        Me.txtVolPerc = New Edilclima.uecText()
+        Me.txtVolPerc = New Valvano.uecText()
         Me.Label24 = New System.Windows.Forms.Label()
-        Me.txtFabTot = New Edilclima.uecText()
+        Me.txtFabTot = New Valvano.uecText()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.rbInsertPerc = New System.Windows.Forms.RadioButton()
         Me.rbInsertVol = New System.Windows.Forms.RadioButton()
@@ -56,8 +56,8 @@ Partial Class FrmCalcoloFabbisognoZona
         Me.txtVolPerc.BackColor = System.Drawing.SystemColors.Window
         Me.txtVolPerc.BorderColor = System.Drawing.Color.Black
         Me.txtVolPerc.ComboSql = Nothing
-        Me.txtVolPerc.CommandType = Edilclima.uecText.eCmdType.cmdText
-        Me.txtVolPerc.ControlType = Edilclima.uecText.eTxtType.eDouble
+        Me.txtVolPerc.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtVolPerc.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtVolPerc.CustomComboCtrl = Nothing
         Me.txtVolPerc.DisplayValue = Nothing
         Me.txtVolPerc.DroppedDown = False
@@ -75,7 +75,7 @@ Partial Class FrmCalcoloFabbisognoZona
         Me.txtVolPerc.SelectedIndex = -1
         Me.txtVolPerc.SelectedValue = Nothing
         Me.txtVolPerc.SelectionStart = 0
-        Me.txtVolPerc.SubstCR = Edilclima.uecText.eSubstCR.eSpace
+        Me.txtVolPerc.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtVolPerc.TabStop = False
         Me.txtVolPerc.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtVolPerc.TextD = 0R
@@ -95,8 +95,8 @@ Partial Class FrmCalcoloFabbisognoZona
         Me.txtFabTot.BackColor = System.Drawing.SystemColors.Window
         Me.txtFabTot.BorderColor = System.Drawing.Color.Black
         Me.txtFabTot.ComboSql = Nothing
-        Me.txtFabTot.CommandType = Edilclima.uecText.eCmdType.cmdText
-        Me.txtFabTot.ControlType = Edilclima.uecText.eTxtType.eDouble
+        Me.txtFabTot.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtFabTot.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtFabTot.CustomComboCtrl = Nothing
         Me.txtFabTot.DisplayValue = Nothing
         Me.txtFabTot.DroppedDown = False
@@ -114,7 +114,7 @@ Partial Class FrmCalcoloFabbisognoZona
         Me.txtFabTot.SelectedIndex = -1
         Me.txtFabTot.SelectedValue = Nothing
         Me.txtFabTot.SelectionStart = 0
-        Me.txtFabTot.SubstCR = Edilclima.uecText.eSubstCR.eSpace
+        Me.txtFabTot.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtFabTot.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtFabTot.TextD = 0R
         Me.txtFabTot.TextFormat = "0"
@@ -221,9 +221,9 @@ Partial Class FrmCalcoloFabbisognoZona
 
     End Sub
     Friend WithEvents lblVolPercUM As System.Windows.Forms.Label
-    Friend WithEvents txtVolPerc As Edilclima.uecText
+    Friend WithEvents txtVolPerc As Valvano.uecText
     Friend WithEvents Label24 As System.Windows.Forms.Label
-    Friend WithEvents txtFabTot As Edilclima.uecText
+    Friend WithEvents txtFabTot As Valvano.uecText
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents rbInsertPerc As System.Windows.Forms.RadioButton
     Friend WithEvents rbInsertVol As System.Windows.Forms.RadioButton

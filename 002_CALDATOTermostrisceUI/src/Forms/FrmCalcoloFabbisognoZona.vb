@@ -1,5 +1,5 @@
 Imports CALDATO.Termostrisce.UI.Modules.SbConstants
-Imports Edilclima.EcBase
+Imports Valvano.EcBase
 
 Namespace Forms
 Partial Public Class FrmCalcoloFabbisognoZona

@@ -88,7 +88,7 @@ Partial Class frmDatiGenerali
         Me.UecText1.BackColor = System.Drawing.SystemColors.Window
         Me.UecText1.BorderColor = System.Drawing.Color.Black
         Me.UecText1.ComboSql = Nothing
-        Me.UecText1.CommandType = Valvano.uecText.eCmdType.SimpleText
+        Me.UecText1.CommandType = Valvano.uecText.eCmdType.None
         Me.UecText1.ControlType = Valvano.uecText.eTxtType.TextL
         Me.UecText1.CustomComboCtrl = Nothing
         Me.UecText1.DisplayValue = Nothing
@@ -107,7 +107,7 @@ Partial Class frmDatiGenerali
         Me.UecText1.SelectedIndex = -1
         Me.UecText1.SelectedValue = Nothing
         Me.UecText1.SelectionStart = 0
-        Me.UecText1.SubstCR = Valvano.uecText.eSubstCR.SET1
+        Me.UecText1.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.UecText1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.UecText1.TextD = 0.0R
         Me.UecText1.TextFormat = "0"
@@ -137,8 +137,8 @@ Partial Class frmDatiGenerali
         Me.UecText2.BackColor = System.Drawing.SystemColors.Window
         Me.UecText2.BorderColor = System.Drawing.Color.Black
         Me.UecText2.ComboSql = Nothing
-        Me.UecText2.CommandType = Valvano.uecText.eCmdType.SimpleText
-        Me.UecText2.ControlType = Valvano.uecText.eTxtType.[String]
+        Me.UecText2.CommandType = Valvano.uecText.eCmdType.None
+        Me.UecText2.ControlType = Valvano.uecText.eTxtType.Text
         Me.UecText2.CustomComboCtrl = Nothing
         Me.UecText2.DisplayValue = Nothing
         Me.UecText2.DroppedDown = False
@@ -156,7 +156,7 @@ Partial Class frmDatiGenerali
         Me.UecText2.SelectedIndex = -1
         Me.UecText2.SelectedValue = Nothing
         Me.UecText2.SelectionStart = 0
-        Me.UecText2.SubstCR = Valvano.uecText.eSubstCR.SET1
+        Me.UecText2.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.UecText2.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.UecText2.TextD = 0.0R
         Me.UecText2.TextFormat = ""
@@ -170,8 +170,8 @@ Partial Class frmDatiGenerali
         Me.UecText3.BackColor = System.Drawing.SystemColors.Window
         Me.UecText3.BorderColor = System.Drawing.Color.Black
         Me.UecText3.ComboSql = Nothing
-        Me.UecText3.CommandType = Valvano.uecText.eCmdType.SimpleText
-        Me.UecText3.ControlType = Valvano.uecText.eTxtType.[String]
+        Me.UecText3.CommandType = Valvano.uecText.eCmdType.None
+        Me.UecText3.ControlType = Valvano.uecText.eTxtType.Text
         Me.UecText3.CustomComboCtrl = Nothing
         Me.UecText3.DisplayValue = Nothing
         Me.UecText3.DroppedDown = False
@@ -189,7 +189,7 @@ Partial Class frmDatiGenerali
         Me.UecText3.SelectedIndex = -1
         Me.UecText3.SelectedValue = Nothing
         Me.UecText3.SelectionStart = 0
-        Me.UecText3.SubstCR = Valvano.uecText.eSubstCR.SET1
+        Me.UecText3.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.UecText3.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.UecText3.TextD = 0.0R
         Me.UecText3.TextFormat = ""

@@ -4,7 +4,7 @@ Partial Class FrmMdi2014
 
     Friend WithEvents uecTabStrip As System.Windows.Forms.Ribbon
     Friend WithEvents sbIGA As AxObriMex.AxEcStatusBar
-    Friend WithEvents tipToolTip As Edilclima.ctlEcStandardTooltip
+    Friend WithEvents tipToolTip As Valvano.ctlEcStandardTooltip
     Friend WithEvents bgWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents tmrFocus As System.Windows.Forms.Timer
     Friend WithEvents RibbonTabFile As System.Windows.Forms.RibbonTab

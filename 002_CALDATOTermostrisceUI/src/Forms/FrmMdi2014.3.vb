@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.ComponentModel
 Imports System.Data.OleDb
 Imports System.IO
-Imports Edilclima
+Imports Valvano
 Imports CALDATO.Termostrisce.UI.Models
 Imports CALDATO.Termostrisce.UI.Services
 Imports CALDATO.Termostrisce.UI.Modules

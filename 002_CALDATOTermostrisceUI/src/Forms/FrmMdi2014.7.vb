@@ -1,7 +1,7 @@
 Imports System.Runtime.InteropServices
 Imports ECTemplate
-Imports Edilclima.EcBase
-Imports Edilclima.TermoStrisce
+Imports Valvano.EcBase
+Imports Valvano
 Imports CALDATO.Termostrisce.Models.Models
 Imports CALDATO.Termostrisce.UI.Modules
 Imports CALDATO.Termostrisce.UI.Services
@@ -34,7 +34,7 @@ Partial Public Class FrmMdi2014
                     strAppDesc = strAppDesc.Replace("\r", " ")
                     strAppDesc = strAppDesc.Replace("\n", "")
 
-                    Edilclima.EcSystem.MailTo(_PrjManager.OriginalDocFile, strAppDesc, "", "info@vendor.example", "DUCKSTRIP")
+                    Valvano.EcSystem.MailTo(_PrjManager.OriginalDocFile, strAppDesc, "", "info@vendor.example", "DUCKSTRIP")
                 Catch ex As Exception
                     MessageBox.Show(ECStringFormat(My.Resources.Resources.strErr_SendingEmail) & ": " & ex.Message, ECStringFormat(My.Resources.Resources.strQuestWar_Titolo_Attenzione), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
@@ -52,11 +52,11 @@ Partial Public Class FrmMdi2014
     Public Overrides Sub Help(vstrTopic As String)
         ' AddSlash makes sure there is a separator between the install folder and the help file
         ' name.
-        MyBase.Help(vstrTopic, Edilclima.EcSystem.AddSlash(_ManagerForm.PathInstallazione) & HelpFileName)
+        MyBase.Help(vstrTopic, Valvano.EcSystem.AddSlash(_ManagerForm.PathInstallazione) & HelpFileName)
     End Sub
 
     Public Overrides Sub UserManual()
-        MyBase.UserManual(Edilclima.EcSystem.AddSlash(_ManagerForm.PathInstallazione) & HelpFileName)
+        MyBase.UserManual(Valvano.EcSystem.AddSlash(_ManagerForm.PathInstallazione) & HelpFileName)
     End Sub
 
 #Region "Gestione Configurazioni"

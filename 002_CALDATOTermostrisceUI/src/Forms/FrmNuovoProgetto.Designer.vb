@@ -71,8 +71,8 @@ Partial Class FrmNuovoProgetto
         Me.txtNote.BackColor = System.Drawing.SystemColors.Window
         Me.txtNote.BorderColor = System.Drawing.Color.Black
         Me.txtNote.ComboSql = Nothing
-        Me.txtNote.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtNote.ControlType = Valvano.uecText.eTxtType.Normal
+        Me.txtNote.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtNote.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtNote.CustomComboCtrl = Nothing
         Me.txtNote.DisplayValue = Nothing
         Me.txtNote.DroppedDown = False
@@ -90,7 +90,7 @@ Partial Class FrmNuovoProgetto
         Me.txtNote.SelectedIndex = -1
         Me.txtNote.SelectedValue = Nothing
         Me.txtNote.SelectionStart = 0
-        Me.txtNote.SubstCR = Valvano.uecText.eSubstCR.PiPento
+        Me.txtNote.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtNote.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtNote.TextD = 0R
         Me.txtNote.TextFormat = ""
@@ -104,8 +104,8 @@ Partial Class FrmNuovoProgetto
         Me.txtIndirizzo.BackColor = System.Drawing.SystemColors.Window
         Me.txtIndirizzo.BorderColor = System.Drawing.Color.Black
         Me.txtIndirizzo.ComboSql = Nothing
-        Me.txtIndirizzo.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtIndirizzo.ControlType = Valvano.uecText.eTxtType.Normal
+        Me.txtIndirizzo.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtIndirizzo.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtIndirizzo.CustomComboCtrl = Nothing
         Me.txtIndirizzo.DisplayValue = Nothing
         Me.txtIndirizzo.DroppedDown = False
@@ -123,7 +123,7 @@ Partial Class FrmNuovoProgetto
         Me.txtIndirizzo.SelectedIndex = -1
         Me.txtIndirizzo.SelectedValue = Nothing
         Me.txtIndirizzo.SelectionStart = 0
-        Me.txtIndirizzo.SubstCR = Valvano.uecText.eSubstCR.PiPento
+        Me.txtIndirizzo.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtIndirizzo.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtIndirizzo.TextD = 0R
         Me.txtIndirizzo.TextFormat = ""
@@ -152,8 +152,8 @@ Partial Class FrmNuovoProgetto
         Me.txtEdificio.BackColor = System.Drawing.SystemColors.Window
         Me.txtEdificio.BorderColor = System.Drawing.Color.Black
         Me.txtEdificio.ComboSql = Nothing
-        Me.txtEdificio.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtEdificio.ControlType = Valvano.uecText.eTxtType.Normal
+        Me.txtEdificio.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtEdificio.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtEdificio.CustomComboCtrl = Nothing
         Me.txtEdificio.DisplayValue = Nothing
         Me.txtEdificio.DroppedDown = False
@@ -171,7 +171,7 @@ Partial Class FrmNuovoProgetto
         Me.txtEdificio.SelectedIndex = -1
         Me.txtEdificio.SelectedValue = Nothing
         Me.txtEdificio.SelectionStart = 0
-        Me.txtEdificio.SubstCR = Valvano.uecText.eSubstCR.PiPento
+        Me.txtEdificio.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtEdificio.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtEdificio.TextD = 0R
         Me.txtEdificio.TextFormat = ""
@@ -190,8 +190,8 @@ Partial Class FrmNuovoProgetto
         Me.txtProgettista.BackColor = System.Drawing.SystemColors.Window
         Me.txtProgettista.BorderColor = System.Drawing.Color.Black
         Me.txtProgettista.ComboSql = Nothing
-        Me.txtProgettista.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtProgettista.ControlType = Valvano.uecText.eTxtType.Normal
+        Me.txtProgettista.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtProgettista.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtProgettista.CustomComboCtrl = Nothing
         Me.txtProgettista.DisplayValue = Nothing
         Me.txtProgettista.DroppedDown = False
@@ -209,7 +209,7 @@ Partial Class FrmNuovoProgetto
         Me.txtProgettista.SelectedIndex = -1
         Me.txtProgettista.SelectedValue = Nothing
         Me.txtProgettista.SelectionStart = 0
-        Me.txtProgettista.SubstCR = Valvano.uecText.eSubstCR.PiPento
+        Me.txtProgettista.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtProgettista.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtProgettista.TextD = 0R
         Me.txtProgettista.TextFormat = ""

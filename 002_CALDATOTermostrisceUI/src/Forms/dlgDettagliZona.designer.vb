@@ -28,16 +28,16 @@ Partial Class dlgDettagliZona
     Me.btnAvanti = New System.Windows.Forms.Button()
     Me.btnIndietro = New System.Windows.Forms.Button()
     Me.btnOK = New System.Windows.Forms.Button()
-    Me.txtDesc = New Edilclima.uecText()
+    Me.txtDesc = New Valvano.uecText()
     Me.Label2 = New System.Windows.Forms.Label()
-    Me.txtNumero = New Edilclima.uecText()
+    Me.txtNumero = New Valvano.uecText()
     Me.Label1 = New System.Windows.Forms.Label()
-    Me.txtStrisce = New Edilclima.uecText()
+    Me.txtStrisce = New Valvano.uecText()
     Me.Label3 = New System.Windows.Forms.Label()
     Me.grpAccessori = New System.Windows.Forms.GroupBox()
     Me.Panel1 = New System.Windows.Forms.Panel()
     Me.chkApplyToAllZone = New System.Windows.Forms.CheckBox()
-    Me.grdDatiAccessori = New Edilclima.ECGrid.UecDataGridView()
+    Me.grdDatiAccessori = New Valvano.ECGrid.UecDataGridView()
     Me.RibbonPanel1.SuspendLayout()
     Me.grpAccessori.SuspendLayout()
     Me.Panel1.SuspendLayout()
@@ -89,8 +89,8 @@ Partial Class dlgDettagliZona
     Me.txtDesc.BackColor = System.Drawing.SystemColors.Window
     Me.txtDesc.BorderColor = System.Drawing.Color.Black
     Me.txtDesc.ComboSql = Nothing
-    Me.txtDesc.CommandType = Edilclima.uecText.eCmdType.Testo
-    Me.txtDesc.ControlType = Edilclima.uecText.eTxtType.Number
+    Me.txtDesc.CommandType = Valvano.uecText.eCmdType.None
+    Me.txtDesc.ControlType = Valvano.uecText.eTxtType.Text
     Me.txtDesc.CustomComboCtrl = Nothing
     Me.txtDesc.DisplayValue = Nothing
     Me.txtDesc.DroppedDown = False
@@ -108,7 +108,7 @@ Partial Class dlgDettagliZona
     Me.txtDesc.SelectedIndex = -1
     Me.txtDesc.SelectedValue = Nothing
     Me.txtDesc.SelectionStart = 0
-    Me.txtDesc.SubstCR = Edilclima.uecText.eSubstCR.No
+    Me.txtDesc.SubstCR = Valvano.uecText.eSubstCR.None
     Me.txtDesc.TabStop = False
     Me.txtDesc.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
     Me.txtDesc.TextD = 0R
@@ -128,8 +128,8 @@ Partial Class dlgDettagliZona
     Me.txtNumero.BackColor = System.Drawing.SystemColors.Window
     Me.txtNumero.BorderColor = System.Drawing.Color.Black
     Me.txtNumero.ComboSql = Nothing
-    Me.txtNumero.CommandType = Edilclima.uecText.eCmdType.Testo
-    Me.txtNumero.ControlType = Edilclima.uecText.eTxtType.Intero
+    Me.txtNumero.CommandType = Valvano.uecText.eCmdType.None
+    Me.txtNumero.ControlType = Valvano.uecText.eTxtType.TextL
     Me.txtNumero.CustomComboCtrl = Nothing
     Me.txtNumero.DisplayValue = Nothing
     Me.txtNumero.DroppedDown = False
@@ -147,7 +147,7 @@ Partial Class dlgDettagliZona
     Me.txtNumero.SelectedIndex = -1
     Me.txtNumero.SelectedValue = Nothing
     Me.txtNumero.SelectionStart = 0
-    Me.txtNumero.SubstCR = Edilclima.uecText.eSubstCR.No
+    Me.txtNumero.SubstCR = Valvano.uecText.eSubstCR.None
     Me.txtNumero.TabStop = False
     Me.txtNumero.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
     Me.txtNumero.TextD = 0R
@@ -167,8 +167,8 @@ Partial Class dlgDettagliZona
     Me.txtStrisce.BackColor = System.Drawing.SystemColors.Window
     Me.txtStrisce.BorderColor = System.Drawing.Color.Black
     Me.txtStrisce.ComboSql = Nothing
-    Me.txtStrisce.CommandType = Edilclima.uecText.eCmdType.Testo
-    Me.txtStrisce.ControlType = Edilclima.uecText.eTxtType.Number
+    Me.txtStrisce.CommandType = Valvano.uecText.eCmdType.None
+    Me.txtStrisce.ControlType = Valvano.uecText.eTxtType.Text
     Me.txtStrisce.CustomComboCtrl = Nothing
     Me.txtStrisce.DisplayValue = Nothing
     Me.txtStrisce.DroppedDown = False
@@ -186,7 +186,7 @@ Partial Class dlgDettagliZona
     Me.txtStrisce.SelectedIndex = -1
     Me.txtStrisce.SelectedValue = Nothing
     Me.txtStrisce.SelectionStart = 0
-    Me.txtStrisce.SubstCR = Edilclima.uecText.eSubstCR.No
+    Me.txtStrisce.SubstCR = Valvano.uecText.eSubstCR.None
     Me.txtStrisce.TabStop = False
     Me.txtStrisce.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
     Me.txtStrisce.TextD = 0R
@@ -274,15 +274,15 @@ Partial Class dlgDettagliZona
   Friend WithEvents btnAvanti As System.Windows.Forms.Button
   Friend WithEvents btnIndietro As System.Windows.Forms.Button
   Friend WithEvents btnOK As System.Windows.Forms.Button
-  Friend WithEvents txtDesc As Edilclima.uecText
+  Friend WithEvents txtDesc As Valvano.uecText
   Friend WithEvents Label2 As System.Windows.Forms.Label
-  Friend WithEvents txtNumero As Edilclima.uecText
+  Friend WithEvents txtNumero As Valvano.uecText
   Friend WithEvents Label1 As System.Windows.Forms.Label
-  Friend WithEvents txtStrisce As Edilclima.uecText
+  Friend WithEvents txtStrisce As Valvano.uecText
   Friend WithEvents Label3 As System.Windows.Forms.Label
   Friend WithEvents grpAccessori As System.Windows.Forms.GroupBox
   Friend WithEvents Panel1 As System.Windows.Forms.Panel
-  Friend WithEvents grdDatiAccessori As Edilclima.ECGrid.UecDataGridView
+  Friend WithEvents grdDatiAccessori As Valvano.ECGrid.UecDataGridView
   Friend WithEvents chkApplyToAllZone As System.Windows.Forms.CheckBox
 End Class
 End Namespace

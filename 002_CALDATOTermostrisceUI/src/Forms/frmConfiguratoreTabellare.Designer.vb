@@ -28,7 +28,7 @@ Partial Class frmConfiguratoreTabellare
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmConfiguratoreTabellare))
         Me.gbZone = New System.Windows.Forms.GroupBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.grdZone = New Edilclima.ECGrid.UecDataGridView()
+        Me.grdZone = New Valvano.ECGrid.UecDataGridView()
         Me.colZona = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colDesc = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colLungh = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -40,7 +40,7 @@ Partial Class frmConfiguratoreTabellare
         Me.colFab = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.gbTermos = New System.Windows.Forms.GroupBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.grdTermos = New Edilclima.ECGrid.UecDataGridView()
+        Me.grdTermos = New Valvano.ECGrid.UecDataGridView()
         Me.colModello = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colTipo = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colNLinee = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -53,7 +53,7 @@ Partial Class frmConfiguratoreTabellare
         Me.colContH2O = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.gbUnitaS = New System.Windows.Forms.GroupBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.grdAerot = New Edilclima.ECGrid.UecDataGridView()
+        Me.grdAerot = New Valvano.ECGrid.UecDataGridView()
         Me.colModArt = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colPoli = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colMateriale = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -434,11 +434,11 @@ Partial Class frmConfiguratoreTabellare
 
     End Sub
     Friend WithEvents gbZone As System.Windows.Forms.GroupBox
-    Friend WithEvents grdZone As Edilclima.ECGrid.UecDataGridView
+    Friend WithEvents grdZone As Valvano.ECGrid.UecDataGridView
     Friend WithEvents gbTermos As System.Windows.Forms.GroupBox
-    Friend WithEvents grdTermos As Edilclima.ECGrid.UecDataGridView
+    Friend WithEvents grdTermos As Valvano.ECGrid.UecDataGridView
     Friend WithEvents gbUnitaS As System.Windows.Forms.GroupBox
-    Friend WithEvents grdAerot As Edilclima.ECGrid.UecDataGridView
+    Friend WithEvents grdAerot As Valvano.ECGrid.UecDataGridView
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label

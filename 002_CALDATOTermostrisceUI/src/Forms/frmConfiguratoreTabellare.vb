@@ -520,7 +520,7 @@ Public Class frmConfiguratoreTabellare
         End Try
     End Sub
 
-    Private Sub setupGrid(ByRef grid As Edilclima.ECGrid.UecDataGridView)
+    Private Sub setupGrid(ByRef grid As Valvano.ECGrid.UecDataGridView)
         ' Only the designer's columns are shown; generated columns would add every public property
         ' of the bound items.
         grid.AutoGenerateColumns = False

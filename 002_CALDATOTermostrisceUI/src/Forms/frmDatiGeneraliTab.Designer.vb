@@ -39,15 +39,15 @@ Partial Class frmDatiGeneraliTab
         Me.Label8 = New System.Windows.Forms.Label()
         Me.grpboxDatiGenerali = New System.Windows.Forms.GroupBox()
         Me.dtpData = New System.Windows.Forms.DateTimePicker()
-        Me.txtNote = New Edilclima.uecText()
+        Me.txtNote = New Valvano.uecText()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.txtIndirizzo = New Edilclima.uecText()
+        Me.txtIndirizzo = New Valvano.uecText()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.lblIndirizzoCliente = New System.Windows.Forms.Label()
-        Me.txtEdificio = New Edilclima.uecText()
+        Me.txtEdificio = New Valvano.uecText()
         Me.lblNomeClinete = New System.Windows.Forms.Label()
-        Me.txtProgettista = New Edilclima.uecText()
+        Me.txtProgettista = New Valvano.uecText()
         Me.pnlScroll.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox3.SuspendLayout()
@@ -174,8 +174,8 @@ Partial Class frmDatiGeneraliTab
         Me.txtNote.BackColor = System.Drawing.SystemColors.Window
         Me.txtNote.BorderColor = System.Drawing.Color.Black
         Me.txtNote.ComboSql = Nothing
-        Me.txtNote.CommandType = Edilclima.uecText.eCmdType.NoSql
-        Me.txtNote.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtNote.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtNote.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtNote.CustomComboCtrl = Nothing
         Me.txtNote.DisplayValue = Nothing
         Me.txtNote.DroppedDown = False
@@ -193,7 +193,7 @@ Partial Class frmDatiGeneraliTab
         Me.txtNote.SelectedIndex = -1
         Me.txtNote.SelectedValue = Nothing
         Me.txtNote.SelectionStart = 0
-        Me.txtNote.SubstCR = Edilclima.uecText.eSubstCR.LF
+        Me.txtNote.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtNote.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtNote.TextD = 0R
         Me.txtNote.TextFormat = ""
@@ -212,8 +212,8 @@ Partial Class frmDatiGeneraliTab
         Me.txtIndirizzo.BackColor = System.Drawing.SystemColors.Window
         Me.txtIndirizzo.BorderColor = System.Drawing.Color.Black
         Me.txtIndirizzo.ComboSql = Nothing
-        Me.txtIndirizzo.CommandType = Edilclima.uecText.eCmdType.NoSql
-        Me.txtIndirizzo.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtIndirizzo.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtIndirizzo.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtIndirizzo.CustomComboCtrl = Nothing
         Me.txtIndirizzo.DisplayValue = Nothing
         Me.txtIndirizzo.DroppedDown = False
@@ -231,7 +231,7 @@ Partial Class frmDatiGeneraliTab
         Me.txtIndirizzo.SelectedIndex = -1
         Me.txtIndirizzo.SelectedValue = Nothing
         Me.txtIndirizzo.SelectionStart = 0
-        Me.txtIndirizzo.SubstCR = Edilclima.uecText.eSubstCR.LF
+        Me.txtIndirizzo.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtIndirizzo.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtIndirizzo.TextD = 0R
         Me.txtIndirizzo.TextFormat = ""
@@ -260,8 +260,8 @@ Partial Class frmDatiGeneraliTab
         Me.txtEdificio.BackColor = System.Drawing.SystemColors.Window
         Me.txtEdificio.BorderColor = System.Drawing.Color.Black
         Me.txtEdificio.ComboSql = Nothing
-        Me.txtEdificio.CommandType = Edilclima.uecText.eCmdType.NoSql
-        Me.txtEdificio.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtEdificio.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtEdificio.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtEdificio.CustomComboCtrl = Nothing
         Me.txtEdificio.DisplayValue = Nothing
         Me.txtEdificio.DroppedDown = False
@@ -279,7 +279,7 @@ Partial Class frmDatiGeneraliTab
         Me.txtEdificio.SelectedIndex = -1
         Me.txtEdificio.SelectedValue = Nothing
         Me.txtEdificio.SelectionStart = 0
-        Me.txtEdificio.SubstCR = Edilclima.uecText.eSubstCR.LF
+        Me.txtEdificio.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtEdificio.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtEdificio.TextD = 0R
         Me.txtEdificio.TextFormat = ""
@@ -298,8 +298,8 @@ Partial Class frmDatiGeneraliTab
         Me.txtProgettista.BackColor = System.Drawing.SystemColors.Window
         Me.txtProgettista.BorderColor = System.Drawing.Color.Black
         Me.txtProgettista.ComboSql = Nothing
-        Me.txtProgettista.CommandType = Edilclima.uecText.eCmdType.NoSql
-        Me.txtProgettista.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtProgettista.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtProgettista.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtProgettista.CustomComboCtrl = Nothing
         Me.txtProgettista.DisplayValue = Nothing
         Me.txtProgettista.DroppedDown = False
@@ -317,7 +317,7 @@ Partial Class frmDatiGeneraliTab
         Me.txtProgettista.SelectedIndex = -1
         Me.txtProgettista.SelectedValue = Nothing
         Me.txtProgettista.SelectionStart = 0
-        Me.txtProgettista.SubstCR = Edilclima.uecText.eSubstCR.LF
+        Me.txtProgettista.SubstCR = Valvano.uecText.eSubstCR.None
         Me.txtProgettista.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtProgettista.TextD = 0R
         Me.txtProgettista.TextFormat = ""
@@ -346,14 +346,14 @@ Partial Class frmDatiGeneraliTab
     End Sub
     Friend WithEvents pnlScroll As Panel
     Friend WithEvents grpboxDatiGenerali As GroupBox
-    Friend WithEvents txtEdificio As Edilclima.uecText
+    Friend WithEvents txtEdificio As Valvano.uecText
     Friend WithEvents lblIndirizzoCliente As Label
     Friend WithEvents lblNomeClinete As Label
-    Friend WithEvents txtProgettista As Edilclima.uecText
+    Friend WithEvents txtProgettista As Valvano.uecText
     Friend WithEvents Label7 As Label
-    Friend WithEvents txtNote As Edilclima.uecText
+    Friend WithEvents txtNote As Valvano.uecText
     Friend WithEvents Label6 As Label
-    Friend WithEvents txtIndirizzo As Edilclima.uecText
+    Friend WithEvents txtIndirizzo As Valvano.uecText
     Friend WithEvents Label5 As Label
     Friend WithEvents dtpData As DateTimePicker
     Friend WithEvents GroupBox3 As GroupBox

@@ -1,5 +1,5 @@
-Imports Edilclima
-Imports Edilclima.EcBase
+Imports Valvano
+Imports Valvano.EcBase
 Imports ECTemplate
 Imports CALDATO.Termostrisce.Common
 Imports CALDATO.Termostrisce.UI.Modules.mdlGlobals

@@ -235,8 +235,8 @@ Partial Class frmEditLineeTermostrisce
         Me.txtDescZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtDescZona.BorderColor = System.Drawing.Color.Black
         Me.txtDescZona.ComboSql = Nothing
-        Me.txtDescZona.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtDescZona.ControlType = Valvano.uecText.eTxtType.Stringa
+        Me.txtDescZona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtDescZona.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtDescZona.CustomComboCtrl = Nothing
         Me.txtDescZona.DisplayValue = Nothing
         Me.txtDescZona.DroppedDown = False
@@ -254,7 +254,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtDescZona.SelectedIndex = -1
         Me.txtDescZona.SelectedValue = Nothing
         Me.txtDescZona.SelectionStart = 0
-        Me.txtDescZona.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtDescZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtDescZona.TabStop = False
         Me.txtDescZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtDescZona.TextD = 0R
@@ -284,8 +284,8 @@ Partial Class frmEditLineeTermostrisce
         Me.txtNumeroZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtNumeroZona.BorderColor = System.Drawing.Color.Black
         Me.txtNumeroZona.ComboSql = Nothing
-        Me.txtNumeroZona.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtNumeroZona.ControlType = Valvano.uecText.eTxtType.Stringa
+        Me.txtNumeroZona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtNumeroZona.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtNumeroZona.CustomComboCtrl = Nothing
         Me.txtNumeroZona.DisplayValue = Nothing
         Me.txtNumeroZona.DroppedDown = False
@@ -303,7 +303,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtNumeroZona.SelectedIndex = -1
         Me.txtNumeroZona.SelectedValue = Nothing
         Me.txtNumeroZona.SelectionStart = 0
-        Me.txtNumeroZona.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtNumeroZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtNumeroZona.TabStop = False
         Me.txtNumeroZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtNumeroZona.TextD = 0R
@@ -323,7 +323,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtLargZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtLargZona.BorderColor = System.Drawing.Color.Black
         Me.txtLargZona.ComboSql = Nothing
-        Me.txtLargZona.CommandType = Valvano.uecText.eCmdType.Text
+        Me.txtLargZona.CommandType = Valvano.uecText.eCmdType.None
         Me.txtLargZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLargZona.CustomComboCtrl = Nothing
         Me.txtLargZona.DisplayValue = Nothing
@@ -342,7 +342,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtLargZona.SelectedIndex = -1
         Me.txtLargZona.SelectedValue = Nothing
         Me.txtLargZona.SelectionStart = 0
-        Me.txtLargZona.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtLargZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtLargZona.TabStop = False
         Me.txtLargZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtLargZona.TextD = 0R
@@ -357,7 +357,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtLungZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtLungZona.BorderColor = System.Drawing.Color.Black
         Me.txtLungZona.ComboSql = Nothing
-        Me.txtLungZona.CommandType = Valvano.uecText.eCmdType.Text
+        Me.txtLungZona.CommandType = Valvano.uecText.eCmdType.None
         Me.txtLungZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLungZona.CustomComboCtrl = Nothing
         Me.txtLungZona.DisplayValue = Nothing
@@ -376,7 +376,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtLungZona.SelectedIndex = -1
         Me.txtLungZona.SelectedValue = Nothing
         Me.txtLungZona.SelectionStart = 0
-        Me.txtLungZona.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtLungZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtLungZona.TabStop = False
         Me.txtLungZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtLungZona.TextD = 0R
@@ -429,8 +429,8 @@ Partial Class frmEditLineeTermostrisce
         Me.txtDPMax.BackColor = System.Drawing.SystemColors.Window
         Me.txtDPMax.BorderColor = System.Drawing.Color.Black
         Me.txtDPMax.ComboSql = Nothing
-        Me.txtDPMax.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtDPMax.ControlType = Valvano.uecText.eTxtType.DoubleFloat
+        Me.txtDPMax.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtDPMax.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtDPMax.CustomComboCtrl = Nothing
         Me.txtDPMax.DisplayValue = Nothing
         Me.txtDPMax.DroppedDown = False
@@ -448,7 +448,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtDPMax.SelectedIndex = -1
         Me.txtDPMax.SelectedValue = Nothing
         Me.txtDPMax.SelectionStart = 0
-        Me.txtDPMax.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtDPMax.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtDPMax.TabStop = False
         Me.txtDPMax.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtDPMax.TextD = 0R
@@ -473,8 +473,8 @@ Partial Class frmEditLineeTermostrisce
         Me.txtContH2O.BackColor = System.Drawing.SystemColors.Window
         Me.txtContH2O.BorderColor = System.Drawing.Color.Black
         Me.txtContH2O.ComboSql = Nothing
-        Me.txtContH2O.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtContH2O.ControlType = Valvano.uecText.eTxtType.DoubleFloat
+        Me.txtContH2O.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtContH2O.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtContH2O.CustomComboCtrl = Nothing
         Me.txtContH2O.DisplayValue = Nothing
         Me.txtContH2O.DroppedDown = False
@@ -492,7 +492,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtContH2O.SelectedIndex = -1
         Me.txtContH2O.SelectedValue = Nothing
         Me.txtContH2O.SelectionStart = 0
-        Me.txtContH2O.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtContH2O.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtContH2O.TabStop = False
         Me.txtContH2O.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtContH2O.TextD = 0R
@@ -512,8 +512,8 @@ Partial Class frmEditLineeTermostrisce
         Me.txtResaTot.BackColor = System.Drawing.SystemColors.Window
         Me.txtResaTot.BorderColor = System.Drawing.Color.Black
         Me.txtResaTot.ComboSql = Nothing
-        Me.txtResaTot.CommandType = Valvano.uecText.eCmdType.Text
-        Me.txtResaTot.ControlType = Valvano.uecText.eTxtType.DoubleFloat
+        Me.txtResaTot.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtResaTot.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtResaTot.CustomComboCtrl = Nothing
         Me.txtResaTot.DisplayValue = Nothing
         Me.txtResaTot.DroppedDown = False
@@ -531,7 +531,7 @@ Partial Class frmEditLineeTermostrisce
         Me.txtResaTot.SelectedIndex = -1
         Me.txtResaTot.SelectedValue = Nothing
         Me.txtResaTot.SelectionStart = 0
-        Me.txtResaTot.SubstCR = Valvano.uecText.eSubstCR.Si
+        Me.txtResaTot.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtResaTot.TabStop = False
         Me.txtResaTot.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtResaTot.TextD = 0R

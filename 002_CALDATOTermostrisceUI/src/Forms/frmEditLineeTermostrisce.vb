@@ -378,7 +378,7 @@ Public Class frmEditLineeTermostrisce
     ''' </summary>
     Private Sub setupGrid()
         Dim speedCell As New ECGrid.UecTextDataGridViewCell
-        speedCell.CommandType = uecText.eCmdType.Text
+        speedCell.CommandType = uecText.eCmdType.None
         speedCell.TextType = uecText.eTxtType.Numerico
         speedCell.UecReadOnly = False
         speedCell.TextAlign = HorizontalAlignment.Right

@@ -141,8 +141,8 @@ Partial Class frmGestSottozone
         Me.txtDescZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtDescZona.BorderColor = System.Drawing.Color.Black
         Me.txtDescZona.ComboSql = Nothing
-        Me.txtDescZona.CommandType = Valvano.uecText.eCmdType.NoVariable
-        Me.txtDescZona.ControlType = Valvano.uecText.eTxtType.TextString
+        Me.txtDescZona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtDescZona.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtDescZona.CustomComboCtrl = Nothing
         Me.txtDescZona.DisplayValue = Nothing
         Me.txtDescZona.DroppedDown = False
@@ -160,7 +160,7 @@ Partial Class frmGestSottozone
         Me.txtDescZona.SelectedIndex = -1
         Me.txtDescZona.SelectedValue = Nothing
         Me.txtDescZona.SelectionStart = 0
-        Me.txtDescZona.SubstCR = Valvano.uecText.eSubstCR.Enabled
+        Me.txtDescZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtDescZona.TabStop = False
         Me.txtDescZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtDescZona.TextD = 0
@@ -190,8 +190,8 @@ Partial Class frmGestSottozone
         Me.txtNumeroZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtNumeroZona.BorderColor = System.Drawing.Color.Black
         Me.txtNumeroZona.ComboSql = Nothing
-        Me.txtNumeroZona.CommandType = Valvano.uecText.eCmdType.NoVariable
-        Me.txtNumeroZona.ControlType = Valvano.uecText.eTxtType.TextString
+        Me.txtNumeroZona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtNumeroZona.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtNumeroZona.CustomComboCtrl = Nothing
         Me.txtNumeroZona.DisplayValue = Nothing
         Me.txtNumeroZona.DroppedDown = False
@@ -209,7 +209,7 @@ Partial Class frmGestSottozone
         Me.txtNumeroZona.SelectedIndex = -1
         Me.txtNumeroZona.SelectedValue = Nothing
         Me.txtNumeroZona.SelectionStart = 0
-        Me.txtNumeroZona.SubstCR = Valvano.uecText.eSubstCR.Enabled
+        Me.txtNumeroZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtNumeroZona.TabStop = False
         Me.txtNumeroZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtNumeroZona.TextD = 0
@@ -234,7 +234,7 @@ Partial Class frmGestSottozone
         Me.txtLargZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtLargZona.BorderColor = System.Drawing.Color.Black
         Me.txtLargZona.ComboSql = Nothing
-        Me.txtLargZona.CommandType = Valvano.uecText.eCmdType.NoVariable
+        Me.txtLargZona.CommandType = Valvano.uecText.eCmdType.None
         Me.txtLargZona.ControlType = Valvano.uecText.eTxtType.TextLongPositive
         Me.txtLargZona.CustomComboCtrl = Nothing
         Me.txtLargZona.DisplayValue = Nothing
@@ -253,7 +253,7 @@ Partial Class frmGestSottozone
         Me.txtLargZona.SelectedIndex = -1
         Me.txtLargZona.SelectedValue = Nothing
         Me.txtLargZona.SelectionStart = 0
-        Me.txtLargZona.SubstCR = Valvano.uecText.eSubstCR.Enabled
+        Me.txtLargZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtLargZona.TabStop = False
         Me.txtLargZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtLargZona.TextD = 0
@@ -268,7 +268,7 @@ Partial Class frmGestSottozone
         Me.txtLungZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtLungZona.BorderColor = System.Drawing.Color.Black
         Me.txtLungZona.ComboSql = Nothing
-        Me.txtLungZona.CommandType = Valvano.uecText.eCmdType.NoVariable
+        Me.txtLungZona.CommandType = Valvano.uecText.eCmdType.None
         Me.txtLungZona.ControlType = Valvano.uecText.eTxtType.TextLongPositive
         Me.txtLungZona.CustomComboCtrl = Nothing
         Me.txtLungZona.DisplayValue = Nothing
@@ -287,7 +287,7 @@ Partial Class frmGestSottozone
         Me.txtLungZona.SelectedIndex = -1
         Me.txtLungZona.SelectedValue = Nothing
         Me.txtLungZona.SelectionStart = 0
-        Me.txtLungZona.SubstCR = Valvano.uecText.eSubstCR.Enabled
+        Me.txtLungZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtLungZona.TabStop = False
         Me.txtLungZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtLungZona.TextD = 0

@@ -321,8 +321,8 @@ Public Class frmGestSottozone
         grdDatiSottozone.AutoGenerateColumns = False
 
         Dim ContentTemplate1 As New UecTextDataGridViewCell()
-        ContentTemplate1.CommandType = uecText.eCmdType.NoVariable
-        ContentTemplate1.TextType = uecText.eTxtType.TextDouble
+        ContentTemplate1.CommandType = uecText.eCmdType.None
+        ContentTemplate1.TextType = uecText.eTxtType.Numerico
         ContentTemplate1.TextFormat = "0.0"
         ContentTemplate1.UecReadOnly = False
         ContentTemplate1.TextAlign = HorizontalAlignment.Right
@@ -331,7 +331,7 @@ Public Class frmGestSottozone
         colLungSzona.CellTemplate = ContentTemplate1
 
         Dim ContentTemplate2 As New UecTextDataGridViewCell()
-        ContentTemplate2.CommandType = uecText.eCmdType.NoVariable
+        ContentTemplate2.CommandType = uecText.eCmdType.None
         ContentTemplate2.TextType = uecText.eTxtType.TextLongPositive
         ContentTemplate2.UecReadOnly = False
         ContentTemplate2.TextAlign = HorizontalAlignment.Right

@@ -24,16 +24,16 @@ Partial Class frmReportSelect
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReportSelect))
-        Me.edtSconto2 = New Edilclima.uecText()
+        Me.edtSconto2 = New Valvano.uecText()
         Me.Label14 = New System.Windows.Forms.Label()
-        Me.edtSconto3 = New Edilclima.uecText()
+        Me.edtSconto3 = New Valvano.uecText()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
-        Me.edtSconto1 = New Edilclima.uecText()
+        Me.edtSconto1 = New Valvano.uecText()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
-        Me.edtMaggiorazione = New Edilclima.uecText()
+        Me.edtMaggiorazione = New Valvano.uecText()
         Me.pnlCommands = New EcRibbonStyle.RibbonPanel()
         Me.btnAnnulla = New System.Windows.Forms.Button()
         Me.btnStampa = New System.Windows.Forms.Button()
@@ -72,8 +72,8 @@ Partial Class frmReportSelect
         Me.edtSconto2.BackColor = System.Drawing.SystemColors.Window
         Me.edtSconto2.BorderColor = System.Drawing.Color.Black
         Me.edtSconto2.ComboSql = Nothing
-        Me.edtSconto2.CommandType = Edilclima.uecText.eCmdType.ctByCode
-        Me.edtSconto2.ControlType = Edilclima.uecText.eTxtType.txtNumeric
+        Me.edtSconto2.CommandType = Valvano.uecText.eCmdType.None
+        Me.edtSconto2.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.edtSconto2.CustomComboCtrl = Nothing
         Me.edtSconto2.DisplayValue = Nothing
         Me.edtSconto2.DroppedDown = False
@@ -91,7 +91,7 @@ Partial Class frmReportSelect
         Me.edtSconto2.SelectedIndex = -1
         Me.edtSconto2.SelectedValue = Nothing
         Me.edtSconto2.SelectionStart = 0
-        Me.edtSconto2.SubstCR = Edilclima.uecText.eSubstCR.SubstCRWithBlank
+        Me.edtSconto2.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.edtSconto2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.edtSconto2.TextD = 0.0R
         Me.edtSconto2.TextFormat = "0"
@@ -110,8 +110,8 @@ Partial Class frmReportSelect
         Me.edtSconto3.BackColor = System.Drawing.SystemColors.Window
         Me.edtSconto3.BorderColor = System.Drawing.Color.Black
         Me.edtSconto3.ComboSql = Nothing
-        Me.edtSconto3.CommandType = Edilclima.uecText.eCmdType.ctByCode
-        Me.edtSconto3.ControlType = Edilclima.uecText.eTxtType.txtNumeric
+        Me.edtSconto3.CommandType = Valvano.uecText.eCmdType.None
+        Me.edtSconto3.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.edtSconto3.CustomComboCtrl = Nothing
         Me.edtSconto3.DisplayValue = Nothing
         Me.edtSconto3.DroppedDown = False
@@ -129,7 +129,7 @@ Partial Class frmReportSelect
         Me.edtSconto3.SelectedIndex = -1
         Me.edtSconto3.SelectedValue = Nothing
         Me.edtSconto3.SelectionStart = 0
-        Me.edtSconto3.SubstCR = Edilclima.uecText.eSubstCR.SubstCRWithBlank
+        Me.edtSconto3.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.edtSconto3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.edtSconto3.TextD = 0.0R
         Me.edtSconto3.TextFormat = "0"
@@ -153,8 +153,8 @@ Partial Class frmReportSelect
         Me.edtSconto1.BackColor = System.Drawing.SystemColors.Window
         Me.edtSconto1.BorderColor = System.Drawing.Color.Black
         Me.edtSconto1.ComboSql = Nothing
-        Me.edtSconto1.CommandType = Edilclima.uecText.eCmdType.ctByCode
-        Me.edtSconto1.ControlType = Edilclima.uecText.eTxtType.txtNumeric
+        Me.edtSconto1.CommandType = Valvano.uecText.eCmdType.None
+        Me.edtSconto1.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.edtSconto1.CustomComboCtrl = Nothing
         Me.edtSconto1.DisplayValue = Nothing
         Me.edtSconto1.DroppedDown = False
@@ -172,7 +172,7 @@ Partial Class frmReportSelect
         Me.edtSconto1.SelectedIndex = -1
         Me.edtSconto1.SelectedValue = Nothing
         Me.edtSconto1.SelectionStart = 0
-        Me.edtSconto1.SubstCR = Edilclima.uecText.eSubstCR.SubstCRWithBlank
+        Me.edtSconto1.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.edtSconto1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.edtSconto1.TextD = 0.0R
         Me.edtSconto1.TextFormat = "0"
@@ -201,8 +201,8 @@ Partial Class frmReportSelect
         Me.edtMaggiorazione.BackColor = System.Drawing.SystemColors.Window
         Me.edtMaggiorazione.BorderColor = System.Drawing.Color.Black
         Me.edtMaggiorazione.ComboSql = Nothing
-        Me.edtMaggiorazione.CommandType = Edilclima.uecText.eCmdType.ctByCode
-        Me.edtMaggiorazione.ControlType = Edilclima.uecText.eTxtType.txtNumeric
+        Me.edtMaggiorazione.CommandType = Valvano.uecText.eCmdType.None
+        Me.edtMaggiorazione.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.edtMaggiorazione.CustomComboCtrl = Nothing
         Me.edtMaggiorazione.DisplayValue = Nothing
         Me.edtMaggiorazione.DroppedDown = False
@@ -220,7 +220,7 @@ Partial Class frmReportSelect
         Me.edtMaggiorazione.SelectedIndex = -1
         Me.edtMaggiorazione.SelectedValue = Nothing
         Me.edtMaggiorazione.SelectionStart = 0
-        Me.edtMaggiorazione.SubstCR = Edilclima.uecText.eSubstCR.SubstCRWithBlank
+        Me.edtMaggiorazione.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.edtMaggiorazione.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.edtMaggiorazione.TextD = 0.0R
         Me.edtMaggiorazione.TextFormat = "0"
@@ -425,10 +425,10 @@ Partial Class frmReportSelect
     Friend WithEvents pnlCommands As EcRibbonStyle.RibbonPanel
     Friend WithEvents btnAnnulla As System.Windows.Forms.Button
     Friend WithEvents btnStampa As System.Windows.Forms.Button
-    Friend WithEvents edtMaggiorazione As Edilclima.uecText
-    Friend WithEvents edtSconto3 As Edilclima.uecText
-    Friend WithEvents edtSconto2 As Edilclima.uecText
-    Friend WithEvents edtSconto1 As Edilclima.uecText
+    Friend WithEvents edtMaggiorazione As Valvano.uecText
+    Friend WithEvents edtSconto3 As Valvano.uecText
+    Friend WithEvents edtSconto2 As Valvano.uecText
+    Friend WithEvents edtSconto1 As Valvano.uecText
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label

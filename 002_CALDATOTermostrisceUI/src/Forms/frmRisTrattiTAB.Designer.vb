@@ -25,7 +25,7 @@ Partial Class frmRisTrattiTAB
   Private Sub InitializeComponent()
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRisTrattiTAB))
     Dim dataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-    Me.gridTratti = New Edilclima.ECGrid.UecDataGridView()
+    Me.gridTratti = New Valvano.ECGrid.UecDataGridView()
     CType(Me.gridTratti, System.ComponentModel.ISupportInitialize).BeginInit()
     Me.SuspendLayout()
     '
@@ -74,6 +74,6 @@ Partial Class frmRisTrattiTAB
 
   End Sub
 
-  Friend WithEvents gridTratti As Edilclima.ECGrid.UecDataGridView
+  Friend WithEvents gridTratti As Valvano.ECGrid.UecDataGridView
 End Class
 End Namespace

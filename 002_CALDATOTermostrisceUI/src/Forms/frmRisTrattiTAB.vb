@@ -3,7 +3,7 @@ Imports CALDATO.Termostrisce.UI.Managers
 Imports CALDATO.Termostrisce.UI.Classes
 Imports CALDATO.Termostrisce.UI.Modules
 Imports CALDATO.Termostrisce.UI.My.Resources
-Imports Edilclima.EcBase
+Imports Valvano.EcBase
 Imports mdStrutture
 
 Namespace Forms

@@ -25,7 +25,7 @@ Partial Class frmRisZoneTAB
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRisZoneTAB))
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.gridZone = New Edilclima.ECGrid.UecDataGridView()
+        Me.gridZone = New Valvano.ECGrid.UecDataGridView()
         CType(Me.gridZone, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -73,6 +73,6 @@ Partial Class frmRisZoneTAB
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents gridZone As Edilclima.ECGrid.UecDataGridView
+    Friend WithEvents gridZone As Valvano.ECGrid.UecDataGridView
 End Class
 End Namespace

@@ -1,4 +1,4 @@
-Imports Edilclima.ECGrid
+Imports Valvano.ECGrid
 Imports CALDATO.Termostrisce.UI.Managers
 Imports CALDATO.Termostrisce.UI.Modules
 Imports CALDATO.Termostrisce.UI.CammaInvisibile
@@ -114,19 +114,19 @@ Public Class frmRisZoneTAB
         uecColVerPot.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
 
 
-        uecColPiano.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Piano) '"Piano"
-        uecColZona.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_ZonaEdificio) '"Zona"
-        uecColProgr.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Numero) ' "Numero"
+        uecColPiano.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Piano) '"Piano"
+        uecColZona.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_ZonaEdificio) '"Zona"
+        uecColProgr.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Numero) ' "Numero"
         ' CR LF puts the unit on a second header line. The designer header style wraps text and
         ' auto-sizes the header height to fit it.
-        uecColTemp.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Temperature) & Chr(13) + Chr(10) & "[°C]" ' "Temp. [°C]"
-        uecColLungh.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Lunghezza) & Chr(13) + Chr(10) & "[m]"
-        uecColLargh.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Larghezza) & Chr(13) + Chr(10) & "[m]"
-        uecColSup.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Superficie) & Chr(13) + Chr(10) & "[m²]"
-        uecColAlt.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Altezza) & Chr(13) + Chr(10) & "[m]"
-        uecColFabb.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_Fabbisogno) & Chr(13) + Chr(10) & "[W]"
-        uecColPotSt.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_PotFornita) & Chr(13) + Chr(10) & "[W]"
-        uecColVerPot.HeaderText = Edilclima.EcBase.ECStringFormat(My.Resources.Resources.strLab_PotSufficiente)
+        uecColTemp.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Temperature) & Chr(13) + Chr(10) & "[°C]" ' "Temp. [°C]"
+        uecColLungh.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Lunghezza) & Chr(13) + Chr(10) & "[m]"
+        uecColLargh.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Larghezza) & Chr(13) + Chr(10) & "[m]"
+        uecColSup.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Superficie) & Chr(13) + Chr(10) & "[m²]"
+        uecColAlt.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Altezza) & Chr(13) + Chr(10) & "[m]"
+        uecColFabb.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_Fabbisogno) & Chr(13) + Chr(10) & "[W]"
+        uecColPotSt.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_PotFornita) & Chr(13) + Chr(10) & "[W]"
+        uecColVerPot.HeaderText = Valvano.EcBase.ECStringFormat(My.Resources.Resources.strLab_PotSufficiente)
         '
         i = gridZone.Columns.Add(uecColZona)
         gridZone.Columns(i).Name = "colZona"

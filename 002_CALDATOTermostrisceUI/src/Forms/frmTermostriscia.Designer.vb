@@ -199,7 +199,7 @@ Partial Class frmTermostriscia
         Me.txtAltezzaTerms.BorderColor = System.Drawing.Color.Black
         Me.txtAltezzaTerms.ComboSql = Nothing
         Me.txtAltezzaTerms.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtAltezzaTerms.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtAltezzaTerms.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtAltezzaTerms.CustomComboCtrl = Nothing
         Me.txtAltezzaTerms.DisplayValue = Nothing
         Me.txtAltezzaTerms.DroppedDown = False
@@ -292,7 +292,7 @@ Partial Class frmTermostriscia
         Me.txtContH2O.BorderColor = System.Drawing.Color.Black
         Me.txtContH2O.ComboSql = Nothing
         Me.txtContH2O.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtContH2O.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtContH2O.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtContH2O.CustomComboCtrl = Nothing
         Me.txtContH2O.DisplayValue = Nothing
         Me.txtContH2O.DroppedDown = False
@@ -336,7 +336,7 @@ Partial Class frmTermostriscia
         Me.txtPortata.BorderColor = System.Drawing.Color.Black
         Me.txtPortata.ComboSql = Nothing
         Me.txtPortata.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtPortata.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtPortata.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtPortata.CustomComboCtrl = Nothing
         Me.txtPortata.DisplayValue = Nothing
         Me.txtPortata.DroppedDown = False
@@ -424,7 +424,7 @@ Partial Class frmTermostriscia
         Me.txtDp.BorderColor = System.Drawing.Color.Black
         Me.txtDp.ComboSql = Nothing
         Me.txtDp.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtDp.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtDp.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtDp.CustomComboCtrl = Nothing
         Me.txtDp.DisplayValue = Nothing
         Me.txtDp.DroppedDown = False
@@ -468,7 +468,7 @@ Partial Class frmTermostriscia
         Me.txtResaTot.BorderColor = System.Drawing.Color.Black
         Me.txtResaTot.ComboSql = Nothing
         Me.txtResaTot.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtResaTot.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtResaTot.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtResaTot.CustomComboCtrl = Nothing
         Me.txtResaTot.DisplayValue = Nothing
         Me.txtResaTot.DroppedDown = False
@@ -512,7 +512,7 @@ Partial Class frmTermostriscia
         Me.txtResaM.BorderColor = System.Drawing.Color.Black
         Me.txtResaM.ComboSql = Nothing
         Me.txtResaM.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtResaM.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtResaM.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtResaM.CustomComboCtrl = Nothing
         Me.txtResaM.DisplayValue = Nothing
         Me.txtResaM.DroppedDown = False
@@ -556,7 +556,7 @@ Partial Class frmTermostriscia
         Me.txtFabZona.BorderColor = System.Drawing.Color.Black
         Me.txtFabZona.ComboSql = Nothing
         Me.txtFabZona.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtFabZona.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtFabZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtFabZona.CustomComboCtrl = Nothing
         Me.txtFabZona.DisplayValue = Nothing
         Me.txtFabZona.DroppedDown = False
@@ -650,7 +650,7 @@ Partial Class frmTermostriscia
         Me.txtNumLinee.BorderColor = System.Drawing.Color.Black
         Me.txtNumLinee.ComboSql = Nothing
         Me.txtNumLinee.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtNumLinee.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtNumLinee.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtNumLinee.CustomComboCtrl = Nothing
         Me.txtNumLinee.DisplayValue = Nothing
         Me.txtNumLinee.DroppedDown = False
@@ -739,7 +739,7 @@ Partial Class frmTermostriscia
         Me.txtLargZona.BorderColor = System.Drawing.Color.Black
         Me.txtLargZona.ComboSql = Nothing
         Me.txtLargZona.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtLargZona.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtLargZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLargZona.CustomComboCtrl = Nothing
         Me.txtLargZona.DisplayValue = Nothing
         Me.txtLargZona.DroppedDown = False
@@ -778,7 +778,7 @@ Partial Class frmTermostriscia
         Me.txtLungZona.BorderColor = System.Drawing.Color.Black
         Me.txtLungZona.ComboSql = Nothing
         Me.txtLungZona.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtLungZona.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtLungZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLungZona.CustomComboCtrl = Nothing
         Me.txtLungZona.DisplayValue = Nothing
         Me.txtLungZona.DroppedDown = False
@@ -916,7 +916,7 @@ Partial Class frmTermostriscia
         Me.txtLungLinee.BorderColor = System.Drawing.Color.Black
         Me.txtLungLinee.ComboSql = Nothing
         Me.txtLungLinee.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtLungLinee.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtLungLinee.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLungLinee.CustomComboCtrl = Nothing
         Me.txtLungLinee.DisplayValue = Nothing
         Me.txtLungLinee.DroppedDown = False
@@ -954,7 +954,7 @@ Partial Class frmTermostriscia
         Me.txtMaxLungLinee.BorderColor = System.Drawing.Color.Black
         Me.txtMaxLungLinee.ComboSql = Nothing
         Me.txtMaxLungLinee.CommandType = Valvano.uecText.eCmdType.None
-        Me.txtMaxLungLinee.ControlType = Valvano.uecText.eTxtType.NoChange
+        Me.txtMaxLungLinee.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtMaxLungLinee.CustomComboCtrl = Nothing
         Me.txtMaxLungLinee.DisplayValue = Nothing
         Me.txtMaxLungLinee.DroppedDown = False

@@ -30,10 +30,10 @@ Partial Class frmZona
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnAnnulla = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.txtNumero = New Edilclima.uecText()
-        Me.txtDesc = New Edilclima.uecText()
+        Me.txtNumero = New Valvano.uecText()
+        Me.txtDesc = New Valvano.uecText()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.txtSupPianta = New Edilclima.uecText()
+        Me.txtSupPianta = New Valvano.uecText()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -41,31 +41,31 @@ Partial Class frmZona
         Me.gbTipoCalcolo = New System.Windows.Forms.GroupBox()
         Me.pnlCalcPerc = New System.Windows.Forms.Panel()
         Me.Label26 = New System.Windows.Forms.Label()
-        Me.txtPerc_SumPerc = New Edilclima.uecText()
+        Me.txtPerc_SumPerc = New Valvano.uecText()
         Me.Label27 = New System.Windows.Forms.Label()
         Me.Label28 = New System.Windows.Forms.Label()
-        Me.txtPerc_Zona = New Edilclima.uecText()
+        Me.txtPerc_Zona = New Valvano.uecText()
         Me.Label29 = New System.Windows.Forms.Label()
         Me.Label18 = New System.Windows.Forms.Label()
         Me.Label16 = New System.Windows.Forms.Label()
-        Me.txtFabTot = New Edilclima.uecText()
+        Me.txtFabTot = New Valvano.uecText()
         Me.Label19 = New System.Windows.Forms.Label()
         Me.lblCalcPerc = New System.Windows.Forms.Label()
-        Me.txtFabZona = New Edilclima.uecText()
+        Me.txtFabZona = New Valvano.uecText()
         Me.lblCalcVol = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
         Me.lblCalcQ = New System.Windows.Forms.Label()
         Me.pnlCalcVol = New System.Windows.Forms.Panel()
         Me.Label22 = New System.Windows.Forms.Label()
-        Me.txtVol_SumVol = New Edilclima.uecText()
+        Me.txtVol_SumVol = New Valvano.uecText()
         Me.Label23 = New System.Windows.Forms.Label()
         Me.Label20 = New System.Windows.Forms.Label()
-        Me.txtVol_Zona = New Edilclima.uecText()
+        Me.txtVol_Zona = New Valvano.uecText()
         Me.Label21 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.txtLung = New Edilclima.uecText()
+        Me.txtLung = New Valvano.uecText()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.txtLarg = New Edilclima.uecText()
+        Me.txtLarg = New Valvano.uecText()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
@@ -74,7 +74,7 @@ Partial Class frmZona
         Me.cmbTempAmb = New System.Windows.Forms.ComboBox()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label30 = New System.Windows.Forms.Label()
-        Me.txtVol = New Edilclima.uecText()
+        Me.txtVol = New Valvano.uecText()
         Me.pnlCommands.SuspendLayout()
         Me.gbTipoCalcolo.SuspendLayout()
         Me.pnlCalcPerc.SuspendLayout()
@@ -139,8 +139,8 @@ Partial Class frmZona
         Me.txtNumero.BackColor = System.Drawing.SystemColors.Window
         Me.txtNumero.BorderColor = System.Drawing.Color.Black
         Me.txtNumero.ComboSql = Nothing
-        Me.txtNumero.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtNumero.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtNumero.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtNumero.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtNumero.CustomComboCtrl = Nothing
         Me.txtNumero.DisplayValue = Nothing
         Me.txtNumero.DroppedDown = False
@@ -158,7 +158,7 @@ Partial Class frmZona
         Me.txtNumero.SelectedIndex = -1
         Me.txtNumero.SelectedValue = Nothing
         Me.txtNumero.SelectionStart = 0
-        Me.txtNumero.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtNumero.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtNumero.TabStop = False
         Me.txtNumero.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtNumero.TextD = 0R
@@ -173,8 +173,8 @@ Partial Class frmZona
         Me.txtDesc.BackColor = System.Drawing.SystemColors.Window
         Me.txtDesc.BorderColor = System.Drawing.Color.Black
         Me.txtDesc.ComboSql = Nothing
-        Me.txtDesc.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtDesc.ControlType = Edilclima.uecText.eTxtType.Name
+        Me.txtDesc.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtDesc.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtDesc.CustomComboCtrl = Nothing
         Me.txtDesc.DisplayValue = Nothing
         Me.txtDesc.DroppedDown = False
@@ -192,7 +192,7 @@ Partial Class frmZona
         Me.txtDesc.SelectedIndex = -1
         Me.txtDesc.SelectedValue = Nothing
         Me.txtDesc.SelectionStart = 0
-        Me.txtDesc.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtDesc.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtDesc.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtDesc.TextD = 0R
         Me.txtDesc.TextFormat = ""
@@ -211,8 +211,8 @@ Partial Class frmZona
         Me.txtSupPianta.BackColor = System.Drawing.SystemColors.Window
         Me.txtSupPianta.BorderColor = System.Drawing.Color.Black
         Me.txtSupPianta.ComboSql = Nothing
-        Me.txtSupPianta.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtSupPianta.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtSupPianta.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtSupPianta.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtSupPianta.CustomComboCtrl = Nothing
         Me.txtSupPianta.DisplayValue = Nothing
         Me.txtSupPianta.DroppedDown = False
@@ -230,7 +230,7 @@ Partial Class frmZona
         Me.txtSupPianta.SelectedIndex = -1
         Me.txtSupPianta.SelectedValue = Nothing
         Me.txtSupPianta.SelectionStart = 0
-        Me.txtSupPianta.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtSupPianta.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtSupPianta.TabStop = False
         Me.txtSupPianta.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtSupPianta.TextD = 0R
@@ -301,8 +301,8 @@ Partial Class frmZona
         Me.txtPerc_SumPerc.BackColor = System.Drawing.SystemColors.Window
         Me.txtPerc_SumPerc.BorderColor = System.Drawing.Color.Black
         Me.txtPerc_SumPerc.ComboSql = Nothing
-        Me.txtPerc_SumPerc.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtPerc_SumPerc.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtPerc_SumPerc.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtPerc_SumPerc.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtPerc_SumPerc.CustomComboCtrl = Nothing
         Me.txtPerc_SumPerc.DisplayValue = Nothing
         Me.txtPerc_SumPerc.DroppedDown = False
@@ -320,7 +320,7 @@ Partial Class frmZona
         Me.txtPerc_SumPerc.SelectedIndex = -1
         Me.txtPerc_SumPerc.SelectedValue = Nothing
         Me.txtPerc_SumPerc.SelectionStart = 0
-        Me.txtPerc_SumPerc.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtPerc_SumPerc.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtPerc_SumPerc.TabStop = False
         Me.txtPerc_SumPerc.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtPerc_SumPerc.TextD = 0R
@@ -345,8 +345,8 @@ Partial Class frmZona
         Me.txtPerc_Zona.BackColor = System.Drawing.SystemColors.Window
         Me.txtPerc_Zona.BorderColor = System.Drawing.Color.Black
         Me.txtPerc_Zona.ComboSql = Nothing
-        Me.txtPerc_Zona.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtPerc_Zona.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtPerc_Zona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtPerc_Zona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtPerc_Zona.CustomComboCtrl = Nothing
         Me.txtPerc_Zona.DisplayValue = Nothing
         Me.txtPerc_Zona.DroppedDown = False
@@ -364,7 +364,7 @@ Partial Class frmZona
         Me.txtPerc_Zona.SelectedIndex = -1
         Me.txtPerc_Zona.SelectedValue = Nothing
         Me.txtPerc_Zona.SelectionStart = 0
-        Me.txtPerc_Zona.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtPerc_Zona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtPerc_Zona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtPerc_Zona.TextD = 0R
         Me.txtPerc_Zona.TextFormat = "0"
@@ -393,8 +393,8 @@ Partial Class frmZona
         Me.txtFabTot.BackColor = System.Drawing.SystemColors.Window
         Me.txtFabTot.BorderColor = System.Drawing.Color.Black
         Me.txtFabTot.ComboSql = Nothing
-        Me.txtFabTot.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtFabTot.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtFabTot.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtFabTot.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtFabTot.CustomComboCtrl = Nothing
         Me.txtFabTot.DisplayValue = Nothing
         Me.txtFabTot.DroppedDown = False
@@ -412,7 +412,7 @@ Partial Class frmZona
         Me.txtFabTot.SelectedIndex = -1
         Me.txtFabTot.SelectedValue = Nothing
         Me.txtFabTot.SelectionStart = 0
-        Me.txtFabTot.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtFabTot.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtFabTot.TabStop = False
         Me.txtFabTot.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtFabTot.TextD = 0R
@@ -437,8 +437,8 @@ Partial Class frmZona
         Me.txtFabZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtFabZona.BorderColor = System.Drawing.Color.Black
         Me.txtFabZona.ComboSql = Nothing
-        Me.txtFabZona.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtFabZona.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtFabZona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtFabZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtFabZona.CustomComboCtrl = Nothing
         Me.txtFabZona.DisplayValue = Nothing
         Me.txtFabZona.DroppedDown = False
@@ -456,7 +456,7 @@ Partial Class frmZona
         Me.txtFabZona.SelectedIndex = -1
         Me.txtFabZona.SelectedValue = Nothing
         Me.txtFabZona.SelectionStart = 0
-        Me.txtFabZona.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtFabZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtFabZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtFabZona.TextD = 0R
         Me.txtFabZona.TextFormat = "0"
@@ -501,8 +501,8 @@ Partial Class frmZona
         Me.txtVol_SumVol.BackColor = System.Drawing.SystemColors.Window
         Me.txtVol_SumVol.BorderColor = System.Drawing.Color.Black
         Me.txtVol_SumVol.ComboSql = Nothing
-        Me.txtVol_SumVol.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtVol_SumVol.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtVol_SumVol.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtVol_SumVol.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtVol_SumVol.CustomComboCtrl = Nothing
         Me.txtVol_SumVol.DisplayValue = Nothing
         Me.txtVol_SumVol.DroppedDown = False
@@ -520,7 +520,7 @@ Partial Class frmZona
         Me.txtVol_SumVol.SelectedIndex = -1
         Me.txtVol_SumVol.SelectedValue = Nothing
         Me.txtVol_SumVol.SelectionStart = 0
-        Me.txtVol_SumVol.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtVol_SumVol.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtVol_SumVol.TabStop = False
         Me.txtVol_SumVol.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtVol_SumVol.TextD = 0R
@@ -545,8 +545,8 @@ Partial Class frmZona
         Me.txtVol_Zona.BackColor = System.Drawing.SystemColors.Window
         Me.txtVol_Zona.BorderColor = System.Drawing.Color.Black
         Me.txtVol_Zona.ComboSql = Nothing
-        Me.txtVol_Zona.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtVol_Zona.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtVol_Zona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtVol_Zona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtVol_Zona.CustomComboCtrl = Nothing
         Me.txtVol_Zona.DisplayValue = Nothing
         Me.txtVol_Zona.DroppedDown = False
@@ -564,7 +564,7 @@ Partial Class frmZona
         Me.txtVol_Zona.SelectedIndex = -1
         Me.txtVol_Zona.SelectedValue = Nothing
         Me.txtVol_Zona.SelectionStart = 0
-        Me.txtVol_Zona.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtVol_Zona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtVol_Zona.TabStop = False
         Me.txtVol_Zona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtVol_Zona.TextD = 0R
@@ -589,8 +589,8 @@ Partial Class frmZona
         Me.txtLung.BackColor = System.Drawing.SystemColors.Window
         Me.txtLung.BorderColor = System.Drawing.Color.Black
         Me.txtLung.ComboSql = Nothing
-        Me.txtLung.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtLung.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtLung.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtLung.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLung.CustomComboCtrl = Nothing
         Me.txtLung.DisplayValue = Nothing
         Me.txtLung.DroppedDown = False
@@ -608,7 +608,7 @@ Partial Class frmZona
         Me.txtLung.SelectedIndex = -1
         Me.txtLung.SelectedValue = Nothing
         Me.txtLung.SelectionStart = 0
-        Me.txtLung.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtLung.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtLung.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtLung.TextD = 0R
         Me.txtLung.TextFormat = "0"
@@ -627,8 +627,8 @@ Partial Class frmZona
         Me.txtLarg.BackColor = System.Drawing.SystemColors.Window
         Me.txtLarg.BorderColor = System.Drawing.Color.Black
         Me.txtLarg.ComboSql = Nothing
-        Me.txtLarg.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtLarg.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtLarg.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtLarg.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtLarg.CustomComboCtrl = Nothing
         Me.txtLarg.DisplayValue = Nothing
         Me.txtLarg.DroppedDown = False
@@ -646,7 +646,7 @@ Partial Class frmZona
         Me.txtLarg.SelectedIndex = -1
         Me.txtLarg.SelectedValue = Nothing
         Me.txtLarg.SelectionStart = 0
-        Me.txtLarg.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtLarg.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtLarg.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtLarg.TextD = 0R
         Me.txtLarg.TextFormat = "0"
@@ -703,8 +703,8 @@ Partial Class frmZona
         Me.txtVol.BackColor = System.Drawing.SystemColors.Window
         Me.txtVol.BorderColor = System.Drawing.Color.Black
         Me.txtVol.ComboSql = Nothing
-        Me.txtVol.CommandType = Edilclima.uecText.eCmdType.Text
-        Me.txtVol.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtVol.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtVol.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtVol.CustomComboCtrl = Nothing
         Me.txtVol.DisplayValue = Nothing
         Me.txtVol.DroppedDown = False
@@ -722,7 +722,7 @@ Partial Class frmZona
         Me.txtVol.SelectedIndex = -1
         Me.txtVol.SelectedValue = Nothing
         Me.txtVol.SelectionStart = 0
-        Me.txtVol.SubstCR = Edilclima.uecText.eSubstCR.SubstCRwithSpace
+        Me.txtVol.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtVol.TabStop = False
         Me.txtVol.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtVol.TextD = 0R
@@ -776,10 +776,10 @@ Partial Class frmZona
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnAnnulla As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtNumero As Edilclima.uecText
-    Friend WithEvents txtDesc As Edilclima.uecText
+    Friend WithEvents txtNumero As Valvano.uecText
+    Friend WithEvents txtDesc As Valvano.uecText
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtSupPianta As Edilclima.uecText
+    Friend WithEvents txtSupPianta As Valvano.uecText
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
@@ -787,29 +787,29 @@ Partial Class frmZona
     Friend WithEvents gbTipoCalcolo As System.Windows.Forms.GroupBox
     Friend WithEvents pnlCalcPerc As System.Windows.Forms.Panel
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents txtPerc_SumPerc As Edilclima.uecText
+    Friend WithEvents txtPerc_SumPerc As Valvano.uecText
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Label28 As System.Windows.Forms.Label
-    Friend WithEvents txtPerc_Zona As Edilclima.uecText
-    Friend WithEvents txtVolume As Edilclima.uecText
+    Friend WithEvents txtPerc_Zona As Valvano.uecText
+    Friend WithEvents txtVolume As Valvano.uecText
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents pnlCalcVol As System.Windows.Forms.Panel
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    Friend WithEvents txtFabTot As Edilclima.uecText
+    Friend WithEvents txtFabTot As Valvano.uecText
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents Label22 As System.Windows.Forms.Label
-    Friend WithEvents txtVol_SumVol As Edilclima.uecText
+    Friend WithEvents txtVol_SumVol As Valvano.uecText
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label20 As System.Windows.Forms.Label
-    Friend WithEvents txtVol_Zona As Edilclima.uecText
+    Friend WithEvents txtVol_Zona As Valvano.uecText
     Friend WithEvents Label21 As System.Windows.Forms.Label
-    Friend WithEvents txtFabZona As Edilclima.uecText
+    Friend WithEvents txtFabZona As Valvano.uecText
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents txtLung As Edilclima.uecText
+    Friend WithEvents txtLung As Valvano.uecText
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents txtLarg As Edilclima.uecText
+    Friend WithEvents txtLarg As Valvano.uecText
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
@@ -823,6 +823,6 @@ Partial Class frmZona
     Friend WithEvents lblCalcPerc As System.Windows.Forms.Label
     Friend WithEvents lblCalcVol As System.Windows.Forms.Label
     Friend WithEvents lblCalcQ As System.Windows.Forms.Label
-    Friend WithEvents txtVol As Edilclima.uecText
+    Friend WithEvents txtVol As Valvano.uecText
 End Class
 End Namespace

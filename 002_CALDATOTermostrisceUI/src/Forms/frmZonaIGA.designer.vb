@@ -27,7 +27,7 @@ Partial Class frmZonaIGA
         Me.pnlCommands = New EcRibbonStyle.RibbonPanel()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnAnnulla = New System.Windows.Forms.Button()
-        Me.txtVol = New Edilclima.uecText()
+        Me.txtVol = New Valvano.uecText()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.cmbTempAmb = New System.Windows.Forms.ComboBox()
         Me.Label13 = New System.Windows.Forms.Label()
@@ -36,24 +36,24 @@ Partial Class frmZonaIGA
         Me.Label10 = New System.Windows.Forms.Label()
         Me.cmbAltezza = New System.Windows.Forms.ComboBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.txtSupPianta = New Edilclima.uecText()
+        Me.txtSupPianta = New Valvano.uecText()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.txtDesc = New Edilclima.uecText()
+        Me.txtDesc = New Valvano.uecText()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.txtFabbisogno = New Edilclima.uecText()
+        Me.txtFabbisogno = New Valvano.uecText()
         Me.lblFabbisogno = New System.Windows.Forms.Label()
         Me.lblFabbisognoUM = New System.Windows.Forms.Label()
         Me.pnlDatiGeom = New System.Windows.Forms.Panel()
         Me.lblTotZone = New System.Windows.Forms.Label()
         Me.lblTotZoneUM = New System.Windows.Forms.Label()
-        Me.txtTotZone = New Edilclima.uecText()
+        Me.txtTotZone = New Valvano.uecText()
         Me.pnlFabbisDaPercent = New System.Windows.Forms.Panel()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.txtFabbisDaPercent = New Edilclima.uecText()
+        Me.txtFabbisDaPercent = New Valvano.uecText()
         Me.imgWarFabbisogno = New System.Windows.Forms.PictureBox()
-        Me.txtNumZona = New Edilclima.uecText()
+        Me.txtNumZona = New Valvano.uecText()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.pnlCommands.SuspendLayout()
         Me.pnlDatiGeom.SuspendLayout()
@@ -98,8 +98,8 @@ Partial Class frmZonaIGA
         Me.txtVol.BackColor = System.Drawing.SystemColors.Window
         Me.txtVol.BorderColor = System.Drawing.Color.Black
         Me.txtVol.ComboSql = Nothing
-        Me.txtVol.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtVol.ControlType = Edilclima.uecText.eTxtType.DoubleNumber
+        Me.txtVol.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtVol.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtVol.CustomComboCtrl = Nothing
         Me.txtVol.DisplayValue = Nothing
         Me.txtVol.DroppedDown = False
@@ -117,7 +117,7 @@ Partial Class frmZonaIGA
         Me.txtVol.SelectedIndex = -1
         Me.txtVol.SelectedValue = Nothing
         Me.txtVol.SelectionStart = 0
-        Me.txtVol.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtVol.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtVol.TabStop = False
         Me.txtVol.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtVol.TextD = 0R
@@ -178,8 +178,8 @@ Partial Class frmZonaIGA
         Me.txtSupPianta.BackColor = System.Drawing.SystemColors.Window
         Me.txtSupPianta.BorderColor = System.Drawing.Color.Black
         Me.txtSupPianta.ComboSql = Nothing
-        Me.txtSupPianta.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtSupPianta.ControlType = Edilclima.uecText.eTxtType.DoubleNumber
+        Me.txtSupPianta.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtSupPianta.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtSupPianta.CustomComboCtrl = Nothing
         Me.txtSupPianta.DisplayValue = Nothing
         Me.txtSupPianta.DroppedDown = False
@@ -197,7 +197,7 @@ Partial Class frmZonaIGA
         Me.txtSupPianta.SelectedIndex = -1
         Me.txtSupPianta.SelectedValue = Nothing
         Me.txtSupPianta.SelectionStart = 0
-        Me.txtSupPianta.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtSupPianta.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtSupPianta.TabStop = False
         Me.txtSupPianta.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtSupPianta.TextD = 0R
@@ -217,8 +217,8 @@ Partial Class frmZonaIGA
         Me.txtDesc.BackColor = System.Drawing.SystemColors.Window
         Me.txtDesc.BorderColor = System.Drawing.Color.Black
         Me.txtDesc.ComboSql = Nothing
-        Me.txtDesc.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtDesc.ControlType = Edilclima.uecText.eTxtType.Text
+        Me.txtDesc.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtDesc.ControlType = Valvano.uecText.eTxtType.Text
         Me.txtDesc.CustomComboCtrl = Nothing
         Me.txtDesc.DisplayValue = Nothing
         Me.txtDesc.DroppedDown = False
@@ -236,7 +236,7 @@ Partial Class frmZonaIGA
         Me.txtDesc.SelectedIndex = -1
         Me.txtDesc.SelectedValue = Nothing
         Me.txtDesc.SelectionStart = 0
-        Me.txtDesc.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtDesc.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtDesc.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.txtDesc.TextD = 0R
         Me.txtDesc.TextFormat = ""
@@ -260,8 +260,8 @@ Partial Class frmZonaIGA
         Me.txtFabbisogno.BackColor = System.Drawing.SystemColors.Window
         Me.txtFabbisogno.BorderColor = System.Drawing.Color.Black
         Me.txtFabbisogno.ComboSql = Nothing
-        Me.txtFabbisogno.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtFabbisogno.ControlType = Edilclima.uecText.eTxtType.DoubleNumber
+        Me.txtFabbisogno.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtFabbisogno.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtFabbisogno.CustomComboCtrl = Nothing
         Me.txtFabbisogno.DisplayValue = Nothing
         Me.txtFabbisogno.DroppedDown = False
@@ -279,7 +279,7 @@ Partial Class frmZonaIGA
         Me.txtFabbisogno.SelectedIndex = -1
         Me.txtFabbisogno.SelectedValue = Nothing
         Me.txtFabbisogno.SelectionStart = 0
-        Me.txtFabbisogno.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtFabbisogno.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtFabbisogno.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtFabbisogno.TextD = 0R
         Me.txtFabbisogno.TextFormat = "0.0"
@@ -324,8 +324,8 @@ Partial Class frmZonaIGA
         Me.txtTotZone.BackColor = System.Drawing.SystemColors.Window
         Me.txtTotZone.BorderColor = System.Drawing.Color.Black
         Me.txtTotZone.ComboSql = Nothing
-        Me.txtTotZone.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtTotZone.ControlType = Edilclima.uecText.eTxtType.DoubleNumber
+        Me.txtTotZone.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtTotZone.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtTotZone.CustomComboCtrl = Nothing
         Me.txtTotZone.DisplayValue = Nothing
         Me.txtTotZone.DroppedDown = False
@@ -343,7 +343,7 @@ Partial Class frmZonaIGA
         Me.txtTotZone.SelectedIndex = -1
         Me.txtTotZone.SelectedValue = Nothing
         Me.txtTotZone.SelectionStart = 0
-        Me.txtTotZone.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtTotZone.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtTotZone.TabStop = False
         Me.txtTotZone.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtTotZone.TextD = 0R
@@ -376,8 +376,8 @@ Partial Class frmZonaIGA
         Me.txtFabbisDaPercent.BackColor = System.Drawing.SystemColors.Window
         Me.txtFabbisDaPercent.BorderColor = System.Drawing.Color.Black
         Me.txtFabbisDaPercent.ComboSql = Nothing
-        Me.txtFabbisDaPercent.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtFabbisDaPercent.ControlType = Edilclima.uecText.eTxtType.DoubleNumber
+        Me.txtFabbisDaPercent.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtFabbisDaPercent.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtFabbisDaPercent.CustomComboCtrl = Nothing
         Me.txtFabbisDaPercent.DisplayValue = Nothing
         Me.txtFabbisDaPercent.DroppedDown = False
@@ -395,7 +395,7 @@ Partial Class frmZonaIGA
         Me.txtFabbisDaPercent.SelectedIndex = -1
         Me.txtFabbisDaPercent.SelectedValue = Nothing
         Me.txtFabbisDaPercent.SelectionStart = 0
-        Me.txtFabbisDaPercent.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtFabbisDaPercent.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtFabbisDaPercent.TabStop = False
         Me.txtFabbisDaPercent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtFabbisDaPercent.TextD = 0R
@@ -416,8 +416,8 @@ Partial Class frmZonaIGA
         Me.txtNumZona.BackColor = System.Drawing.SystemColors.Window
         Me.txtNumZona.BorderColor = System.Drawing.Color.Black
         Me.txtNumZona.ComboSql = Nothing
-        Me.txtNumZona.CommandType = Edilclima.uecText.eCmdType.Table
-        Me.txtNumZona.ControlType = Edilclima.uecText.eTxtType.Numeric
+        Me.txtNumZona.CommandType = Valvano.uecText.eCmdType.None
+        Me.txtNumZona.ControlType = Valvano.uecText.eTxtType.Numerico
         Me.txtNumZona.CustomComboCtrl = Nothing
         Me.txtNumZona.DisplayValue = Nothing
         Me.txtNumZona.DroppedDown = False
@@ -435,7 +435,7 @@ Partial Class frmZonaIGA
         Me.txtNumZona.SelectedIndex = -1
         Me.txtNumZona.SelectedValue = Nothing
         Me.txtNumZona.SelectionStart = 0
-        Me.txtNumZona.SubstCR = Edilclima.uecText.eSubstCR.Blank
+        Me.txtNumZona.SubstCR = Valvano.uecText.eSubstCR.Blanck
         Me.txtNumZona.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txtNumZona.TextD = 0R
         Me.txtNumZona.TextFormat = "0"
@@ -487,7 +487,7 @@ End Sub
     Friend WithEvents pnlCommands As EcRibbonStyle.RibbonPanel
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnAnnulla As System.Windows.Forms.Button
-    Friend WithEvents txtVol As Edilclima.uecText
+    Friend WithEvents txtVol As Valvano.uecText
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents cmbTempAmb As System.Windows.Forms.ComboBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
@@ -496,24 +496,24 @@ End Sub
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents cmbAltezza As System.Windows.Forms.ComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents txtSupPianta As Edilclima.uecText
+    Friend WithEvents txtSupPianta As Valvano.uecText
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents txtDesc As Edilclima.uecText
+    Friend WithEvents txtDesc As Valvano.uecText
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtFabbisogno As Edilclima.uecText
+    Friend WithEvents txtFabbisogno As Valvano.uecText
     Friend WithEvents lblFabbisogno As System.Windows.Forms.Label
     Friend WithEvents lblFabbisognoUM As System.Windows.Forms.Label
     Friend WithEvents pnlDatiGeom As System.Windows.Forms.Panel
     Friend WithEvents lblTotZone As System.Windows.Forms.Label
     Friend WithEvents lblTotZoneUM As System.Windows.Forms.Label
-    Friend WithEvents txtTotZone As Edilclima.uecText
+    Friend WithEvents txtTotZone As Valvano.uecText
     Friend WithEvents pnlFabbisDaPercent As System.Windows.Forms.Panel
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents txtFabbisDaPercent As Edilclima.uecText
+    Friend WithEvents txtFabbisDaPercent As Valvano.uecText
     Friend WithEvents imgWarFabbisogno As System.Windows.Forms.PictureBox
-    Friend WithEvents txtNumZona As Edilclima.uecText
+    Friend WithEvents txtNumZona As Valvano.uecText
     Friend WithEvents Label7 As System.Windows.Forms.Label
 End Class
 End Namespace

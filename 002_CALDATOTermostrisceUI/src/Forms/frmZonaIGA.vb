@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports Edilclima.EcBase
+Imports Valvano.EcBase
 Imports CALDATO.Termostrisce.UI.Modules
 
 

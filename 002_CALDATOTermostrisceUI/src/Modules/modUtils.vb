@@ -1,5 +1,5 @@
 Imports System.Globalization
-Imports Edilclima.EcSystem
+Imports Valvano.EcSystem
 
 Namespace Modules
     Public Module modUtils

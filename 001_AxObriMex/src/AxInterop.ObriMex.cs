@@ -7,7 +7,7 @@ namespace AxObriMex
     [System.Windows.Forms.AxHost.ClsidAttribute("{059ddc09-0e91-4b82-ba9b-b566b2e94983}")]
     [System.ComponentModel.DefaultEvent("IGAAction")]
     [System.ComponentModel.DesignTimeVisible(true)]
-    public class AxEcIGA : System.Windows.Forms.AxHost
+    public class AxEcIGA : AxHost
     {
         /// <summary>
         /// Typed COM interface of the hosted control. It stays null until AttachInterfaces
@@ -25,7 +25,7 @@ namespace AxObriMex
         /// Connection to the control's event interface. DetachSink uses it to disconnect. It stays
         /// null if CreateSink failed before assigning it.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
 
 #region "Events"
         /// <summary>
@@ -3957,7 +3957,7 @@ namespace AxObriMex
                 eventMulticaster = new AxEcIGAEventMulticaster(this);
                 // The call fails if ocx is null, which happens when AttachInterfaces failed. The
                 // catch below hides that failure, and cookie stays null.
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(ObriMex._DEcIGAEvents));
+                cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(ObriMex._DEcIGAEvents));
             }
             catch (System.Exception)
             {

@@ -6,7 +6,7 @@ namespace AxObriMex {
     [System.ComponentModel.DefaultEvent("SelectedFloorChanged")]
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{d1a2a576-ea8f-4bab-8fc8-e3a07ae7f039}")]
-    public class AxEcFloorsCmb : System.Windows.Forms.AxHost {
+    public class AxEcFloorsCmb : AxHost {
         
         /// <summary>
         /// Stays null until AttachInterfaces succeeds. Every public method checks it first so a
@@ -23,7 +23,7 @@ namespace AxObriMex {
         /// <summary>
         /// Handle of the connection-point subscription. DetachSink uses it to stop event delivery.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         
         /// <summary>
         /// Backing delegates for the public events. They are read and replaced only through the
@@ -305,7 +305,7 @@ namespace AxObriMex {
                 // Connects the multicaster to the control's connection point for the
                 // _DEcFloorsCmbEvents interface. Any exception is caught, so event hookup can fail
                 // without stopping the control from loading.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ObriMex._DEcFloorsCmbEvents));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ObriMex._DEcFloorsCmbEvents));
             }
             catch (System.Exception) {
             }
@@ -456,7 +456,7 @@ namespace AxObriMex {
     [System.ComponentModel.DefaultEvent("SelectedLayerChanged")]
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{d32e8078-93c5-410e-99bf-ebb3a7051f65}")]
-    public class AxEcLayersCmb : System.Windows.Forms.AxHost {
+    public class AxEcLayersCmb : AxHost {
         
         /// <summary>
         /// Stays null until AttachInterfaces succeeds. Every public method checks it before
@@ -466,7 +466,7 @@ namespace AxObriMex {
         
         private AxEcLayersCmbEventMulticaster eventMulticaster;
         
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         
         /// <summary>
         /// Backing delegates are changed only through the compare-exchange accessors and are null
@@ -756,7 +756,7 @@ namespace AxObriMex {
         protected override void CreateSink() {
             try {
                 this.eventMulticaster = new AxEcLayersCmbEventMulticaster(this);
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ObriMex._DEcLayersCmbEvents));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ObriMex._DEcLayersCmbEvents));
             }
             catch (System.Exception) {
             }

@@ -10,7 +10,7 @@ namespace AxObriMex
 	/// </summary>
 	[System.Windows.Forms.AxHost.ClsidAttribute("{09c7a9f0-1e24-4d61-9646-df4fa2271e1f}")]
 	[DesignTimeVisible( true), DefaultEvent("SelectedLDimChanged")]
-	public  class AxEcLDimsCmb : System.Windows.Forms.AxHost
+	public  class AxEcLDimsCmb : AxHost
 	{
 		/// <summary>
 		/// Stays null until AttachInterfaces succeeds; every wrapper method checks it and throws
@@ -226,7 +226,7 @@ namespace AxObriMex
 		/// to the Raise methods below.
 		/// </summary>
 		private AxEcLDimsCmbEventMulticaster eventMulticaster;
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private AxHost.ConnectionPointCookie cookie;
 		/// <summary>
 		/// Exceptions are swallowed, so if ocx is null or the connection fails, no events are
 		/// raised and nothing reports it.
@@ -238,7 +238,7 @@ namespace AxObriMex
 				eventMulticaster = new AxEcLDimsCmbEventMulticaster( this );
 				// The cookie ties the sink to the control's event interface; DetachSink needs it
 				// to disconnect.
-				cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie( this.ocx, eventMulticaster , typeof( ObriMex._DEcLDimsCmbEvents ) );
+				cookie = new AxHost.ConnectionPointCookie( this.ocx, eventMulticaster , typeof( ObriMex._DEcLDimsCmbEvents ) );
 			}
 			catch(System.Exception)
 			{

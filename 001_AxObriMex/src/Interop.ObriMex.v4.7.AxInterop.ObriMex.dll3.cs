@@ -10,7 +10,7 @@ namespace AxObriMex
 	[System.Windows.Forms.AxHost.ClsidAttribute("{eaa6e0b1-80ff-480e-996a-adc3dbd1b1d1}")]
 	[DefaultEvent("SBItemLButtonDblClk")]
 	[DesignTimeVisible( true)]
-	public  class AxEcStatusBar : System.Windows.Forms.AxHost
+	public  class AxEcStatusBar : AxHost
 	{
 		/// <summary>
 		/// Null until AttachInterfaces succeeds; each method below throws
@@ -321,7 +321,7 @@ namespace AxObriMex
 		/// Created together with the cookie in CreateSink and tied to this instance's events.
 		/// </summary>
 		private AxEcStatusBarEventMulticaster eventMulticaster;
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private AxHost.ConnectionPointCookie cookie;
 		/// <summary>
 		/// Exceptions are swallowed, so if the connection fails the mouse and button events are
 		/// never raised.
@@ -331,7 +331,7 @@ namespace AxObriMex
 			try
 			{
 				eventMulticaster = new AxEcStatusBarEventMulticaster( this );
-				cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie( this.ocx, eventMulticaster , typeof( ObriMex._DEcStatusBarEvents ) );
+				cookie = new AxHost.ConnectionPointCookie( this.ocx, eventMulticaster , typeof( ObriMex._DEcStatusBarEvents ) );
 			}
 			catch(System.Exception)
 			{

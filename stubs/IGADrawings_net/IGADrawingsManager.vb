@@ -6,6 +6,7 @@ Namespace IGADrawings_net
 
         Private m_Control As ObriMex._DEcIGA
         Private m_NTTDBPath As String = ""
+        Private m_Command As Integer
 
         Public Property IGAControl As Object
             Get
@@ -20,6 +21,16 @@ Namespace IGADrawings_net
         Public Sub IGASetNTTDBPath(path As String)
             m_NTTDBPath = path
         End Sub
+
+        ''' <summary>
+        ''' Starts a drawing command (node, line, block, text: its command-bar item id); the user places
+        ''' the object in the drawing, which is not drawn here. 0 when started, 1 with no control.
+        ''' </summary>
+        Public Function IGAExecCommand(cmdID As Integer) As Integer
+            If m_Control Is Nothing Then Return 1
+            m_Command = cmdID
+            Return 0
+        End Function
 
     End Class
 

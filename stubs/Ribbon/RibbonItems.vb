@@ -306,6 +306,7 @@ Namespace System.Windows.Forms
         Private _visible As Boolean = True
         Private _buttonMoreVisible As Boolean = True
         Private _buttonMoreEnabled As Boolean = True
+        Private _enabled As Boolean = True
         Private ReadOnly _items As RibbonItemCollection
 
         Friend Tab As RibbonTab
@@ -339,6 +340,19 @@ Namespace System.Windows.Forms
             Set(value As Boolean)
                 _visible = value
                 Changed()
+            End Set
+        End Property
+
+        ''' <summary>Enabling or disabling the panel does the same to each of its items.</summary>
+        Public Property Enabled As Boolean
+            Get
+                Return _enabled
+            End Get
+            Set(value As Boolean)
+                _enabled = value
+                For Each item As RibbonItem In _items
+                    item.Enabled = value
+                Next
             End Set
         End Property
 

@@ -9,6 +9,7 @@ Namespace Termostrisce_net
         Private m_NTTDBPath As String = ""
         Private m_ZonaID As String = ""
         Private m_ZonaPiano As Integer
+        Private m_Command As Integer
         ' Sub-zone string and drawn strip model of each zone, by "zone id|floor".
         Private ReadOnly m_Sottozone As New Dictionary(Of String, String)
         Private ReadOnly m_Strisce As New Dictionary(Of String, String)
@@ -74,6 +75,26 @@ Namespace Termostrisce_net
         Public Function DefineSottozoneZona(zonaId As String, numPiano As Integer, orientamenti As Object()) As Integer
             Return 1
         End Function
+
+        ''' <summary>
+        ''' Starts one of the plug-in's drawing commands, named by its command-bar item id (start node,
+        ''' common/supply/return/connection sections, building perimeter, zone, unit heater), for the
+        ''' given network group and strip connection kind; automatico lets the plug-in lay the sections
+        ''' itself. The user places the entity in the drawing, which is not drawn here, so the command
+        ''' only becomes the one in progress. 0 when started, 1 with no control.
+        ''' </summary>
+        Public Function IGAExecCommand(cmdID As Integer, gruppo As Integer, tipo As Integer, automatico As Boolean) As Integer
+            If m_Control Is Nothing Then Return 1
+            m_Command = cmdID
+            Return 0
+        End Function
+
+        ''' <summary>The command-bar item id of the last command started, 0 before any.</summary>
+        Public ReadOnly Property IGACurrentCommand As Integer
+            Get
+                Return m_Command
+            End Get
+        End Property
 
         Private Function ZonaKey() As String
             Return m_ZonaID & "|" & m_ZonaPiano.ToString()

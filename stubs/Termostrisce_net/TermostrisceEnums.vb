@@ -91,13 +91,10 @@ Namespace Termostrisce_net
         enLegendaVentilatori = 1
     End Enum
 
-End Namespace
-
-' The plug-in's entity-type codes (the nTTType of the drawing events). frmRisultati reaches them
-' through its Imports CALDATO.Termostrisce.Common. Numbers as the result grids test them: zones 3,
-' strips 4, segments 6 to 9; the unit heaters take the free 5.
-Namespace CALDATO.Termostrisce.Common
-
+    ''' <summary>
+    ''' The plug-in's entity-type codes (the nTTType of the drawing events), numbered as the result
+    ''' grids test them: zones 3, strips 4, segments 6 to 9; the unit heaters take the free 5.
+    ''' </summary>
     Public Enum enumTermoNTTType As Integer
         TERMO_Zone_Terminali = 3
         TERMO_Tratto_Elettrico = 4

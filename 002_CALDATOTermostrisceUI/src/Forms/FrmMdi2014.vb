@@ -182,12 +182,6 @@ Partial Public Class FrmMdi2014
     Private _bReloadimpianti As Boolean
     Private lastChildFormID As Integer
     Private _calcoloRete As Boolean
-    ''' <summary>
-    ''' Sends a window message and blocks until the target window's procedure returns. The meaning
-    ''' of wParam, lParam and the result depends on msg. Like the other Declare without a modifier,
-    ''' this is Public.
-    ''' </summary>
-    Declare Auto Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal msg As Int32, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
     Private IGA_BkColor As Integer
 End Class
 

@@ -518,7 +518,7 @@ Public Class dlgDettagliZona
     Dim sqlQuery As String = "DELETE FROM DatiAccessori WHERE IDZona = " & zonaID.ToString
     Try
       ' False only when the command throws; deleting zero rows still counts as success.
-      _workDatabaseProvider.ExecuteNonQuery(sqlQuery, Nothing)
+      _workDatabaseProvider.ExecuteNonQuery(sqlQuery)
       b = True
     Catch ex As Exception
       b = False
@@ -555,7 +555,7 @@ Public Class dlgDettagliZona
               Float2SQL(obj.dblQuantity.ToString) & ")"
             Try
               ' An insert counts as done only if it reports at least one affected row.
-              save = _workDatabaseProvider.ExecuteNonQuery(sqlQuery, Nothing) > 0
+              save = _workDatabaseProvider.ExecuteNonQuery(sqlQuery) > 0
             Catch ex As Exception
               save = False
             End Try

@@ -695,7 +695,7 @@ Public Class frmTermostriscia
 
         Dim sottoz As String = ""
         If bsSottozone IsNot Nothing Then
-            sottoz = _zona.get_ElencoSottolinee(bsSottozone)
+            sottoz = _zona.ElencoSottolinee(bsSottozone)
         End If
 
         If sottoz.Length > 0 Then

@@ -76,6 +76,15 @@ Public Module SbConstants
         eHAttaccoDx = 1
         eVAttaccoTop = 2
         eVAttaccoButtom = 3
+        ' The same orientations under the names of the subzone and strip-line editors.
+        Orizzontale = eHAttaccoSx
+        OrizzontaleSup = eHAttaccoDx
+        VerticaleSx = eVAttaccoTop
+        VerticaleDx = eVAttaccoButtom
+        SUD = eHAttaccoSx
+        EST = eHAttaccoDx
+        OVEST = eVAttaccoTop
+        NORD = eVAttaccoButtom
     End Enum
     Public Enum ETipoCalcoloTermostriscia
         eAuto = 0

@@ -556,6 +556,7 @@ Public Module mdlGlobals
     ''' </summary>
     Public Enum NetworkEditingMode As Byte
         NoActionMode = 0                '<Nessun'azione
+        None = NoActionMode
         LegendaBocchetteMode = 1        '<Inserimento legenda bocchette
         LegendaCanaliMode = 2           '<Inserimento legenda canali
         LegendaVentilatoreMode = 3

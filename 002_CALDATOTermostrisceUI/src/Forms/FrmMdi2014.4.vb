@@ -304,7 +304,7 @@ Partial Public Class FrmMdi2014
                 resOK = True
 
             Else
-                MessageBox.Show(My.Resources.str_WrongProjectVersion, My.Resources.strErr_Warning, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(My.Resources.LocalizedResources.strWrongProjectVersion, My.Resources.strErr_Warning, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 resOK = False
             End If

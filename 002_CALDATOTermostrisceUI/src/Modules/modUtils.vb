@@ -6,9 +6,11 @@ Namespace Modules
 
         Public Function IniGetLanguage() As String
 
-            ' The default is the two-letter code of the current UI culture, and the stored or
-            ' default value is always lower-cased.
-            Return IniGet(AddSlash(AddSlash(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)) & "GARREREL") & "SBTermostrisce.ini", "Options", "Language", CultureInfo.CurrentUICulture.TwoLetterISOLanguageName).ToLower
+            ' The default is the two-letter code of the current UI culture, or "it" when that is the
+            ' invariant culture (no language); the stored or default value is always lower-cased.
+            Dim uiLanguage As String = CultureInfo.CurrentUICulture.TwoLetterISOLanguageName
+            If uiLanguage = CultureInfo.InvariantCulture.TwoLetterISOLanguageName Then uiLanguage = "it"
+            Return IniGet(AddSlash(AddSlash(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)) & "GARREREL") & "SBTermostrisce.ini", "Options", "Language", uiLanguage).ToLower
 
         End Function
 

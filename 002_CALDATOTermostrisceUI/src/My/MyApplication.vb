@@ -16,9 +16,7 @@ Namespace My
     End Sub
 
     Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-        ' The relative path resolves against the current working directory, which may differ from
-        ' the executable's folder.
-        XmlConfigurator.Configure(New FileInfo("log4net.config"))
+        XmlConfigurator.Configure(New FileInfo(Path.Combine(My.Application.Info.DirectoryPath, "log4net.config")))
     End Sub
  End Class
 End Namespace

@@ -422,9 +422,15 @@ Public Class SqlDatabaseProvider
     Public Sub CreateDatabaseReport(title As String)
         Dim testConnection = New SQLite.SQLiteConnection(_databaseConnection)
 
-        Dim reportPath = BuildTargetPath(title)
-
-        System.IO.File.AppendAllText(reportPath, StrDup(50, "-") + Environment.NewLine)
+        Dim reportPath As String
+        Try
+            reportPath = BuildTargetPath(title)
+            System.IO.File.AppendAllText(reportPath, StrDup(50, "-") + Environment.NewLine)
+        Catch ex As Exception
+            ' No report where the reports folder cannot be written (a common folder, for a plain user).
+            LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
+            Return
+        End Try
 
         Try
 

@@ -195,8 +195,8 @@ Partial Public Class FrmMdi2014
                 End If
             Else
                 CType(ManagerForm, frmMain).ValoriMDI(mfrmNuovoProgetto.txtProgettista.TextS,
-                                                      mfrmNuovoProgetto.txtIndirizzo.TextS,
                                                       mfrmNuovoProgetto.txtEdificio.TextS,
+                                                      mfrmNuovoProgetto.txtIndirizzo.TextS,
                                                       mfrmNuovoProgetto.txtNote.TextS,
                                                       mfrmNuovoProgetto.dtpData.Value.ToString(ECStringFormat(strLab_DateFormat)),
                                                       eTipoPrj)

@@ -27,7 +27,7 @@ Namespace Classes
                     With _rtfBuilder
                         q.ToList() _
                             .ForEach(Sub(item)
-                                         StampaTabellaLunghezzeLinee(item, itemZona.ID)
+                                         StampaTabellaLunghezzeLinee(item, item.ID)
                                          _rtfBuilder.NewLine(True)
 
                                          ' Accessories print only when ElencaComputoAccessori
@@ -276,6 +276,7 @@ Namespace Classes
                     ' The rows were loaded ordered by IDLinea and then NumeroLinea, so that is the
                     ' order they are listed in.
                     _rtfBuilder.CreateTable(arrWidth, True)
+                    _rtfBuilder.CloseSection()
                     _rtfBuilder.CloseSection()
                     ' The single-length branch leaves res False even though it prints a row.
                     res = True

@@ -9,8 +9,6 @@ Imports System.Resources
 Namespace Classes
     Partial Public Class ReportBuilder
 
-        Private Property _rtfBuilder As RtfBuilder
-
         ''' <summary>
         ''' Writes one zone block: name, description, floor area with width and length, height,
         ''' volume, temperature and demand, then the rows for the zone's calculation method. The

@@ -16,8 +16,6 @@ Partial Public Class ReportBuilder
 
 #End Region
 
-    Private Property _rtfBuilder As RtfBuilder
-
     ''' <summary>
     ''' Replaces _elencoComputo with a single total row, so call it only after the detail table that
     ''' accumulated _localTotale has been written.

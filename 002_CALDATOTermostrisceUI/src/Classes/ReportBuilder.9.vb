@@ -33,6 +33,7 @@ Partial Public Class ReportBuilder
         TabellaTotaleScontatoUSPDett = 18
         TabellaComputoTermoAcc = 19
         TabellaPrezziTermoAcc = 20
+        TabellaRiepilogoAccessoriAeraulici = 21
     End Enum
 
 End Class

@@ -89,8 +89,7 @@ Partial Public Class ReportBuilder
 
         Try
             Dim db As TermostrisceContext = _termostrisceProvider.db
-            ' Without general data the method returns here, before the sections are closed and the
-            ' output is closed.
+            ' Without general data only the title is written.
             If Not db.DatiGenerali.Any() Then Return
 
             Dim item = db.DatiGenerali.FirstOrDefault(Function(a) a.ID = _idDatiGenerali)
@@ -103,11 +102,11 @@ Partial Public Class ReportBuilder
                 BuildDatiCapitolato()
             End If
 
-            _rtfBuilder.CloseAllSections()
-            _rtfBuilder.Close()
-
         Catch ex As Exception
             LogProvider.LogException($"{Me.GetType().Name}.{System.Reflection.MethodInfo.GetCurrentMethod().Name}", ex)
+        Finally
+            _rtfBuilder.CloseAllSections()
+            _rtfBuilder.Close()
         End Try
     End Sub
 
@@ -221,9 +220,12 @@ Partial Public Class ReportBuilder
             Dim lst = db.Tratti.Where(Function(t1) t1.TipoRete = tipoReteA Or t1.TipoRete = tipoReteB) _
                     .Select(Function(t1) New With {.nodoIniziale = t1.NI, .nodoFinale = t1.NF, .totaleLunghezza = t1.Lunghezza, .iDCatalogo = t1.IDArchTubo,
                                                    .totaleDPTubo = t1.DPTubo, .totaleDPBil = t1.DPBil, .totaleDPTermo = t1.DPTermo, .totaleDPValle = t1.DPValle,
-                                                   t1.Portata, t1.Velocita}) _
+                                                   t1.Portata, t1.Velocita, t1.DPAccid}) _
                     .OrderBy(Function(t1) t1.nodoIniziale).ThenBy(Function(t2) t2.nodoFinale) _
                     .ToList
+            lst.ForEach(Sub(t) _elencoTubazioni.Add(New ItemTubazioni With {.Nodi = t.nodoIniziale & "-" & t.nodoFinale, .TotaleLunghezza = t.totaleLunghezza,
+                .TotaleCurve = t.DPAccid, .DNTubo = GetDNTubo(t.iDCatalogo), .Portata = t.Portata, .Velocita = t.Velocita, .TotaleDPBil = t.totaleDPBil,
+                .TotaleDPTermo = t.totaleDPTermo, .TotaleDPTubo = t.totaleDPTubo, .TotaleDPValle = t.totaleDPValle}))
 
             If _elencoTubazioni.Count = 0 Then Exit Sub
 

@@ -13,10 +13,10 @@ INSERT INTO Listini (Code, Descr, [order], updateDate) VALUES ('it', 'Listino It
 CREATE TABLE Prodotti (
     IDProd INTEGER PRIMARY KEY AUTOINCREMENT,
     id INTEGER, Model TEXT, version TEXT, tube_number TEXT, Category TEXT, GruppoDatiTecnici INTEGER,
-    description_it TEXT, description_en TEXT, description_fr TEXT);
-INSERT INTO Prodotti (id, Model, version, tube_number, Category, GruppoDatiTecnici, description_it, description_en, description_fr) VALUES
-    (1, 'DS 600', '1', '4', 'PR', 1, 'Termostriscia radiante 600 mm, 4 tubi', 'Radiant strip 600 mm, 4 tubes', 'Panneau rayonnant 600 mm, 4 tubes'),
-    (2, 'AE 25', '1', '0', 'BA', 2, 'Aerotermo 25 kW', 'Unit heater 25 kW', 'Aérotherme 25 kW');
+    description_it TEXT, description_en TEXT, description_fr TEXT, price_it DOUBLE);
+INSERT INTO Prodotti (id, Model, version, tube_number, Category, GruppoDatiTecnici, description_it, description_en, description_fr, price_it) VALUES
+    (1, 'DS 600', '1', '4', 'PR', 1, 'Termostriscia radiante 600 mm, 4 tubi', 'Radiant strip 600 mm, 4 tubes', 'Panneau rayonnant 600 mm, 4 tubes', 50),
+    (2, 'AE 25', '1', '0', 'BA', 2, 'Aerotermo 25 kW', 'Unit heater 25 kW', 'Aérotherme 25 kW', 1200);
 
 -- Strip technical data: output per metre C1*dT^N1 (W/m), line drop Kdp*G^Espdp/10 (daPa/m),
 -- water per metre of strip and per collector (litres); one row per execution and pipe diameter.
@@ -78,9 +78,14 @@ CREATE TABLE CategorieAccessori (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     description_it TEXT, description_en TEXT, description_fr TEXT, um_it TEXT, um_en TEXT, um_fr TEXT,
     enabled_it INTEGER DEFAULT 1, enabled_en INTEGER DEFAULT 1, enabled_fr INTEGER DEFAULT 1, [order] INTEGER);
+INSERT INTO CategorieAccessori (description_it, description_en, description_fr, um_it, um_en, um_fr, [order]) VALUES
+    ('Staffe di sospensione', 'Suspension brackets', 'Étriers de suspension', 'pz', 'pcs', 'pcs', 1);
 
 CREATE TABLE Accessori (
     IDAcc INTEGER PRIMARY KEY AUTOINCREMENT,
-    id INTEGER, code TEXT, category_id INTEGER, description_it TEXT, description_en TEXT, description_fr TEXT);
+    id INTEGER, code TEXT, category_id INTEGER, description_it TEXT, description_en TEXT, description_fr TEXT, price_it DOUBLE);
+INSERT INTO Accessori (id, code, category_id, description_it, description_en, description_fr, price_it) VALUES
+    (1, 'ST 600', 1, 'Staffa di sospensione per DS 600', 'Suspension bracket for DS 600', 'Étrier de suspension pour DS 600', 12.5);
 
 CREATE TABLE LinkAccProd (IDLink INTEGER PRIMARY KEY AUTOINCREMENT, item_id INTEGER, accessory_id INTEGER);
+INSERT INTO LinkAccProd (item_id, accessory_id) VALUES (1, 1);

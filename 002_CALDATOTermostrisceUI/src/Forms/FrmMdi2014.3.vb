@@ -127,7 +127,6 @@ Partial Public Class FrmMdi2014
             strUnits = "m"
             strFormat = "%.3f"
 
-            m_TmpTABWorkConnection = New OleDbConnection
 
             ' Ticks every 200 ms from construction onward.
             timerCmdBarResize = New Timer

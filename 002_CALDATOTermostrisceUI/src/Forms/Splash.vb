@@ -69,11 +69,11 @@ Public Class Splash
                     ' Without an Info row the date is never read, so no list line shows.
                     _versListino = CLng(dt.Rows(0)("Versione"))
                     ' Doubling quotes keeps the code inside the SQL string literal.
-                    strSelect = "SELECT Listini.updateData FROM Listini WHERE (Listini.Code='" & Replace(ListinoCode, "'", "''") & "')"
+                    strSelect = "SELECT Listini.updateDate FROM Listini WHERE (Listini.Code='" & Replace(ListinoCode, "'", "''") & "')"
                     dt = db.GetDataTable(strSelect)
                     If (Not dt Is Nothing) Then
                         If dt.Rows.Count > 0 Then
-                            _dataAggListino = CStr(dt.Rows(0)("updateData"))
+                            _dataAggListino = CStr(dt.Rows(0)("updateDate"))
                         End If
                     End If
                 End If

@@ -624,7 +624,7 @@ Partial Public Class FrmMdi2014
 
             Dim mblnSuccess As Boolean = True
             Dim mrsTMP As OleDbDataReader = Nothing
-            Dim mcmdTMP As New OleDbCommand
+            Dim mcmdTMP As OleDbCommand
 
             Try
                 _mProjectDataGenerali.ProjectDataProvider.Load(_sqlDatabaseProvider)
@@ -728,7 +728,7 @@ Partial Public Class FrmMdi2014
         ''' last assigned: False if neither save had returned.
         ''' </summary>
         Protected Overrides Function SaveProject(AskFileName As Boolean, IsClosing As Boolean, ByRef CancelPressed As Boolean) As Boolean
-            Dim rtado As New OleDbCommand
+            Dim rtado As OleDbCommand
             Dim mblnSuccess As Boolean
 
             Try

@@ -203,8 +203,8 @@ Public Class frmRisTrattiTAB
     Me.gridTratti.Columns("colDPValle").ReadOnly = True
     Me.gridTratti.Columns("colDPValle").DefaultCellStyle.BackColor = Color.LemonChiffon
     Me.gridTratti.Columns("colDPValle").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-    Me.gridTratti.Columns("colDPterm").ReadOnly = True
-    Me.gridTratti.Columns("colDPterm").DefaultCellStyle.BackColor = Color.LemonChiffon
+    Me.gridTratti.Columns("colDPTerm").ReadOnly = True
+    Me.gridTratti.Columns("colDPTerm").DefaultCellStyle.BackColor = Color.LemonChiffon
     Me.gridTratti.Columns("colDPTerm").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
     Me.gridTratti.ReadOnly = False

@@ -194,10 +194,10 @@ Public Class frmEditLineeTermostrisce
                     ' The recalculation covers every line of the zone, not just the visible
                     ' sub-zone. The three totals come back through the last three arguments.
                     If calcolo.RicalcolaRese(bsAllLineeDS, LunghLinee, resaTot, contH2O) Then
-                        ' ResetBindings refreshes the derived Dp, output and water columns and can
-                        ' move the current row, so the position is restored afterwards.
+                        ' Repainting shows the derived Dp, output and water columns again; the rows
+                        ' are not rebuilt while the grid is still moving to the next cell.
                         Dim currIdx As Integer = bsLineeDS.Position
-                        bsLineeDS.ResetBindings(False)
+                        grdLinee.Invalidate()
                         bsLineeDS.Position = currIdx
                         txtDPMax.TextD = LunghLinee
                         txtContH2O.TextD = contH2O

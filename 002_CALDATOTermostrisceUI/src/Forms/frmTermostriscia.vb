@@ -887,7 +887,7 @@ Public Class frmTermostriscia
                                         If MessageBox.Show(ECStringFormat(My.Resources.strWarnDeletePanels), _
                                            ECStringFormat(My.Resources.strQuestWar_Titolo_Attenzione), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                                             'elimino termostrisce precedenti per la zona selezionata
-                                            handleData = _frmMdiParent.ProjectDataGenerali.PlantInput.DeleteCalcoloDuckStrip(_termostriscia, _sqLitedatabaseProvider)
+                                            handleData = _frmMdiParent.ProjectDataGenerali.PlantInput.DeleteCalcoloDuckStrip(calcoloZona, _sqLitedatabaseProvider)
                                         Else
                                             ' Refusing the deletion stops the whole save and keeps
                                             ' the dialog open.
@@ -1220,7 +1220,7 @@ Public Class frmTermostriscia
                     For Each sottoz As Sottozona In frmGestSottozone.Sottozone
                         Dim newSottoz As New Sottozona
                         newSottoz.Clone(sottoz)
-                        _zona.Sottozone.Add(sottoz)
+                        _zona.Sottozone.Add(newSottoz)
                     Next
 
                 End If
@@ -1259,7 +1259,7 @@ Public Class frmTermostriscia
                         For Each source As Sottozona In frmGestSottozone.Sottozone
                             Dim sottoz As New Sottozona
                             sottoz.Clone(source)
-                            bsSottozone.Add(source)
+                            bsSottozone.Add(sottoz)
                         Next
 
                     End If
@@ -1278,7 +1278,7 @@ Public Class frmTermostriscia
                     For Each source As Sottozona In frmGestSottozone.Sottozone
                         Dim sottoz As New Sottozona
                         sottoz.Clone(source)
-                        bsSottozone.Add(source)
+                        bsSottozone.Add(sottoz)
                     Next
 
                 End If
@@ -1318,7 +1318,7 @@ Public Class frmTermostriscia
                         'viene fatto in un secondo in modo da assicurarsi che non ci siano altre sottozone da rimuovere sul database...
                         Dim sourceSelected As New Sottozona
                         sourceSelected.Clone(source)
-                        _zona.AddSottozona(source)
+                        _zona.AddSottozona(sourceSelected)
                     Next
 
                     'salvo le sottozone...
@@ -1329,7 +1329,7 @@ Public Class frmTermostriscia
                         For Each sottoz As Sottozona In _zona.Sottozone
                             Dim newSottoz As New Sottozona
                             newSottoz.Clone(sottoz)
-                            bsSottozone.Add(sottoz)
+                            bsSottozone.Add(newSottoz)
                         Next
                     End If
 

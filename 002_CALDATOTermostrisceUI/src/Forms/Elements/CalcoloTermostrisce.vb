@@ -308,7 +308,7 @@ Namespace Forms.Elements
         Return False
       ElseIf PortataUnTubo > PortataMax Then
         If ShowMessage Then
-          MSG = My.Resources.strWat_Text_PortataInferioreLimite_1 & Format(PortataMin, "0") & My.Resources.strWat_Text_PortataInferioreLimite_2
+          MSG = My.Resources.strWat_Text_PortataSuperioreLimite_1 & Format(PortataMax, "0") & My.Resources.strWat_Text_PortataSuperioreLimite_2
           MessageBox.Show(MSG, My.Resources.strQuestWar_Titolo_Attenzione, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
         Eccessiva = True
@@ -462,7 +462,7 @@ Namespace Forms.Elements
       Dim Kfatt As Double = 1.0
       Dim i As Integer
       Dim sz As Integer
-      ' Kfatt halves the per-metre output stored at the baseline for eBAbbinati.
+      ' Kfatt halves the per-metre output stored for eBAbbinati.
       If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eBAbbinati Then Kfatt = 2.0
       Dim x As Double
       Dim KDPunTerm As Double
@@ -557,7 +557,7 @@ Namespace Forms.Elements
                     risult.NLin = NLin
                     risult.DLin = LinMax
                     risult.Resa = NLin * (RID + ridin * sz)
-                    risult.ResaLin = RLLin
+                    risult.ResaLin = RLLin / Kfatt
                     risult.ResaColl = ridin
                     risult.GLin = GLin
                     risult.GTubo = GLinTubo
@@ -742,10 +742,11 @@ Namespace Forms.Elements
                 risult.IDModello = .IDDatiArch
                 risult.GruppoDatiTecnici = .GruppoDatiTecnici
                 risult.DescrizioneModello = .Model
+                risult.LarghModello = .Larghezza
                 risult.NLin = NumLin
                 risult.DLin = LinMax
                 risult.Resa = NumLin * (RID + RidinMXCOLL * sz)
-                risult.ResaLin = RLLin
+                risult.ResaLin = RLLin / Kfatt
                 risult.ResaColl = RidinMXCOLL
                 risult.GLin = DPunTerm
                 risult.GTubo = GLinTubo

@@ -2462,5 +2462,23 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to La portata è superiore al limite massimo di .
+        '''</summary>
+        Friend ReadOnly Property strWat_Text_PortataSuperioreLimite_1() As String
+            Get
+                Return ResourceManager.GetString("strWat_Text_PortataSuperioreLimite_1", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to  kg/h..
+        '''</summary>
+        Friend ReadOnly Property strWat_Text_PortataSuperioreLimite_2() As String
+            Get
+                Return ResourceManager.GetString("strWat_Text_PortataSuperioreLimite_2", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

@@ -476,7 +476,7 @@ Namespace Forms.Elements
 
       ' sz counts subzones and multiplies the collector terms. It stays 1 for every other type.
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -526,7 +526,7 @@ Namespace Forms.Elements
               Select Case TipoAndataRitorno
                 Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                   x = r.KdpCollB
-                Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                   x = r.KdpCollD
               End Select
               espDP = r.Espdp
@@ -564,7 +564,7 @@ Namespace Forms.Elements
                     Select Case TipoAndataRitorno
                       Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                         x = r.KdpCollB
-                      Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                      Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                         x = r.KdpCollD
                     End Select
                     espDP = r.Espdp
@@ -676,7 +676,7 @@ Namespace Forms.Elements
 
       ' Soltanto per zone di Tipo D in Serie
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -719,7 +719,7 @@ Namespace Forms.Elements
               Select Case TipoAndataRitorno
                 Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                   x = .KdpCollB
-                Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                   x = .KdpCollD
               End Select
               espDP = .Espdp
@@ -753,7 +753,7 @@ Namespace Forms.Elements
                 Select Case TipoAndataRitorno
                   Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                     x = .KdpCollB
-                  Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                  Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                     x = .KdpCollD
                 End Select
                 espDP = .Espdp
@@ -862,7 +862,7 @@ Namespace Forms.Elements
 
       ' Soltanto per zone di Tipo D in Serie
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -894,7 +894,7 @@ Namespace Forms.Elements
         Select Case TipoAndataRitorno
           Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
             x = d.KdpCollB
-          Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+          Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
             x = d.KdpCollD
         End Select
         espDP = d.Espdp
@@ -999,7 +999,7 @@ Namespace Forms.Elements
 
       ' Soltanto per zone di Tipo D in Serie
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -1031,7 +1031,7 @@ Namespace Forms.Elements
         Select Case TipoAndataRitorno
           Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
             x = d.KdpCollB
-          Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+          Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
             x = d.KdpCollD
         End Select
         espDP = d.Espdp

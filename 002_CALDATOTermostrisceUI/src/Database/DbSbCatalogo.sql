@@ -1,6 +1,6 @@
 -- Product catalogue: the build makes Database/DbSbCatalogo.dat from this text.
 -- The reference rows are the ones the program needs (languages, price list, orientations, pipes);
--- the strip "DS 600" and the unit heater "AE 25" are sample products with plausible data.
+-- the strips "DS 600" and "DS 900" and the unit heater "AE 25" are sample products with plausible data.
 CREATE TABLE Info (Versione INTEGER);
 INSERT INTO Info (Versione) VALUES (1);
 
@@ -16,7 +16,8 @@ CREATE TABLE Prodotti (
     description_it TEXT, description_en TEXT, description_fr TEXT, price_it DOUBLE);
 INSERT INTO Prodotti (id, Model, version, tube_number, Category, GruppoDatiTecnici, description_it, description_en, description_fr, price_it) VALUES
     (1, 'DS 600', '1', '4', 'PR', 1, 'Termostriscia radiante 600 mm, 4 tubi', 'Radiant strip 600 mm, 4 tubes', 'Panneau rayonnant 600 mm, 4 tubes', 50),
-    (2, 'AE 25', '1', '0', 'BA', 2, 'Aerotermo 25 kW', 'Unit heater 25 kW', 'Aérotherme 25 kW', 1200);
+    (2, 'AE 25', '1', '0', 'BA', 2, 'Aerotermo 25 kW', 'Unit heater 25 kW', 'Aérotherme 25 kW', 1200),
+    (3, 'DS 900', '1', '6', 'PR', 3, 'Termostriscia radiante 900 mm, 6 tubi', 'Radiant strip 900 mm, 6 tubes', 'Panneau rayonnant 900 mm, 6 tubes', 70);
 
 -- Strip technical data: output per metre C1*dT^N1 (W/m), line drop Kdp*G^Espdp/10 (daPa/m),
 -- water per metre of strip and per collector (litres); one row per execution and pipe diameter.
@@ -29,7 +30,11 @@ INSERT INTO DatiTecniciDS (GruppoDatiTecnici, Esecuzione, DiamTubi, Ntubi, Largh
     (1, 1, 18, 4, 0.6, 1.95, 1.95, 1.25, 1.25, 0.15, 0.00066, 0.00070, 1.75, 0.80, 1.2),
     (1, 2, 18, 4, 0.6, 1.90, 1.90, 1.25, 1.25, 0.15, 0.00066, 0.00070, 1.75, 0.80, 1.2),
     (1, 1, 28, 4, 0.6, 2.10, 2.10, 1.25, 1.25, 0.15, 0.00012, 0.00013, 1.75, 1.96, 2.5),
-    (1, 2, 28, 4, 0.6, 2.05, 2.05, 1.25, 1.25, 0.15, 0.00012, 0.00013, 1.75, 1.96, 2.5);
+    (1, 2, 28, 4, 0.6, 2.05, 2.05, 1.25, 1.25, 0.15, 0.00012, 0.00013, 1.75, 1.96, 2.5),
+    (3, 1, 18, 6, 0.9, 2.90, 2.90, 1.25, 1.25, 0.15, 0.00032, 0.00034, 1.75, 1.20, 1.8),
+    (3, 2, 18, 6, 0.9, 2.85, 2.85, 1.25, 1.25, 0.15, 0.00032, 0.00034, 1.75, 1.20, 1.8),
+    (3, 1, 28, 6, 0.9, 3.10, 3.10, 1.25, 1.25, 0.15, 0.00006, 0.00006, 1.75, 2.94, 3.8),
+    (3, 2, 28, 6, 0.9, 3.05, 3.05, 1.25, 1.25, 0.15, 0.00006, 0.00006, 1.75, 2.94, 3.8);
 
 -- Unit-heater technical data: output ResaAcqua (W) at 62.5 K mean water to room, ResaVapore at
 -- 105 K; coil drop Kae*Portata^Esp (daPa, kg/h). One row per coil (1 copper, 2 steel) and poles.

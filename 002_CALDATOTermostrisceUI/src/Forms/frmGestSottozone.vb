@@ -140,7 +140,7 @@ Public Class frmGestSottozone
             ' When the form opened with no subzones, the source is created here and bound to the
             ' grid on the first add.
             If bsSottozone Is Nothing Then
-                bsSottozone = New BindingSource
+                bsSottozone = New BindingSource With {.DataSource = GetType(Sottozona)}
                 grdDatiSottozone.DataSource = bsSottozone
             End If
             Dim IndexNewSubzona As Integer = bsSottozone.Add(newSubzona)

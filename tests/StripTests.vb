@@ -5,6 +5,9 @@ Imports CALDATO.Termostrisce.UI.Forms.Elements
 Imports CALDATO.Termostrisce.UI.Modules.SbConstants
 Imports CALDATO.Termostrisce.UI.Services
 
+' Tests that answer the program's dialogs look for them among all open forms: they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The strip calculation of a zone and its line editor on the shipped catalogue, joined as the strip
 ''' dialog and the line dialog join them: the main window's general data (85 °C, 10 K, standard

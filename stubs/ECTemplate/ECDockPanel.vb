@@ -214,6 +214,7 @@ Namespace ECTemplate
                     If d IsNot c AndAlso d.DockState = DockState.Document Then d.Visible = False
                 Next
             End If
+            Dim activated As Boolean = c IsNot _activeContent
             _activeContent = c
             UpdateLayout()
             c.Visible = True
@@ -223,6 +224,8 @@ Namespace ECTemplate
                 If Not w.Visible Then w.Show(FindForm())
             End If
             If c.DockState = DockState.Document Then SetActiveDocument(c) Else UpdateTabs()
+            ' The content brought to the front is the active one: its Activated event follows.
+            If activated Then c.RaiseActivated()
         End Sub
 
         Friend Sub HideContent(c As ECMDIChild)

@@ -109,6 +109,10 @@ Namespace ECTemplate
             End Get
         End Property
 
+        Friend Sub RaiseActivated()
+            OnActivated(EventArgs.Empty)
+        End Sub
+
         ''' <summary>Writes the form's pending data to the project; the window calls it before saving.</summary>
         Public Overridable Function SaveFormData() As Boolean
             Return True

@@ -392,7 +392,9 @@ Partial Public Class FrmMdi2014
         ' Printing runs only while the pipe-calculation command is enabled; both DXF exports use
         ' the same gate.
         If Me.CmdBar.cmdCalcoliTubi.Enabled = True Then
-            mfrmRisultati.StampaDiretta()
+            If Not mfrmRisultati.StampaDiretta() Then
+                MessageBox.Show(ECStringFormat(My.Resources.strErr_Text_StampaDisegno), ECStringFormat(My.Resources.strQuestWar_Titolo_Attenzione), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End If
         End If
     End Sub
 
@@ -417,7 +419,9 @@ Partial Public Class FrmMdi2014
 
 
             If defaultPath.Length > 0 Then
-                mfrmRisultati.EsportaDXFPiani(defaultPath)
+                If Not mfrmRisultati.EsportaDXFPiani(defaultPath) Then
+                    MessageBox.Show(ECStringFormat(My.Resources.strErr_Text_EsportazioneDXF), ECStringFormat(My.Resources.strQuestWar_Titolo_Attenzione), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End If
             End If
 
         End If
@@ -449,7 +453,9 @@ Partial Public Class FrmMdi2014
             End If
 
             If defaultFileName.Length > 0 Then
-                mfrmRisultati.EsportaDXF_Asson(defaultFileName)
+                If Not mfrmRisultati.EsportaDXF_Asson(defaultFileName) Then
+                    MessageBox.Show(ECStringFormat(My.Resources.strErr_Text_EsportazioneDXF), ECStringFormat(My.Resources.strQuestWar_Titolo_Attenzione), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End If
             End If
 
         End If

@@ -154,23 +154,22 @@ Partial Public Class FrmMdi2014
     Private m_TmpTABWorkConnection As OleDbConnection
 
     ''' <summary>
-    ''' Reads one key from an INI file into lpReturnedString. The StringBuilder must already have a
-    ''' capacity of at least nSize characters. If the section or key is missing, lpDefault is copied
-    ''' instead. The return value is the number of characters copied, not counting the terminating
-    ''' null. A value of nSize - 1 means the text was cut short to fit the buffer.
+    ''' Reads one key from an INI file into lpReturnedString, through the managed ini helper. If the
+    ''' section or key is missing, lpDefault is copied instead; the text is cut to nSize - 1
+    ''' characters. The return value is the number of characters copied.
     ''' </summary>
-    Private Declare Auto Function GetPrivateProfileString Lib "kernel32.dll" (lpApplicationName As String, lpKeyName As String, lpDefault As String, lpReturnedString As System.Text.StringBuilder, nSize As Integer, lpFileName As String) As Integer
+    Private Function GetPrivateProfileString(lpApplicationName As String, lpKeyName As String, lpDefault As String, lpReturnedString As System.Text.StringBuilder, nSize As Integer, lpFileName As String) As Integer
+        lpReturnedString.Clear().Append(Strings.Left(Valvano.EcSystem.IniGet(lpFileName, lpApplicationName, lpKeyName, lpDefault), nSize - 1))
+        Return lpReturnedString.Length
+    End Function
     ''' <summary>
-    ''' Writes or replaces one key in an INI file; a missing file or section is created. A Declare
-    ''' inside a class defaults to Public, so this entry point can be called from outside the form,
-    ''' unlike GetPrivateProfileString above. Auto selects the ANSI or Unicode export to match the
-    ''' platform's string marshalling.
+    ''' Writes or replaces one key in an INI file, through the managed ini helper; a missing file or
+    ''' section is created.
     ''' </summary>
-    Declare Auto Function WritePrivateProfileString Lib "kernel32" _
-            (ByVal lpApplicationName As String, _
-             ByVal lpKeyName As String, _
-             ByVal lpString As String, _
-             ByVal lpFileName As String) As Long
+    Function WritePrivateProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
+        Valvano.EcSystem.IniSet(lpFileName, lpApplicationName, lpKeyName, lpString)
+        Return 1
+    End Function
 
     ''' <summary>
     ''' Like tmrFocus, this is a UI-thread timer, so its Tick handler can resize controls directly.

@@ -253,9 +253,10 @@ Public Class frmRisTrattiTAB
   Public Function LoadGrid(ByVal rete As Rete) As Boolean
     Dim res As Boolean = True
     setupGriglia = True
-    ' State is cleared before loading, so a failed or throwing load leaves an empty grid and no
-    ' network rather than stale rows.
+    ' State is cleared before loading (an edit in progress is dropped), so a failed or throwing
+    ' load leaves an empty grid and no network rather than stale rows.
     _rete = Nothing
+    gridTratti.CancelEdit()
     gridTratti.Rows.Clear()
     _tratti.Clear()
     mNumRows = 0
@@ -592,12 +593,15 @@ Public Class frmRisTrattiTAB
         'Remove an existing event-handler, if present, to avoid adding multiple handlers when the editing control is reused.
         RemoveHandler cmb.SelectedIndexChanged, AddressOf cmbDN_SelectedIndexChanged
 
-        If Not IsNothing(lastTrattoData) Then
-          If lastTrattoData.Gruppo > 0 Then
-            ' The combo list is reloaded for the pipe group of the cached row. A group of 0 keeps
-            ' the list already bound.
-            uecColDNTubo.DataSource = CaricaDiametriPossibili(lastTrattoData.Gruppo)
+        Dim editedTratto As gridTrattoData = LoadTrattoData(_tratti.Item(gridTratti.CurrentCell.RowIndex))
+        If Not IsNothing(editedTratto) Then
+          If editedTratto.Gruppo > 0 Then
+            ' The combo list is reloaded for the pipe group of the row being edited. A group of 0
+            ' keeps the list already bound.
+            uecColDNTubo.DataSource = CaricaDiametriPossibili(editedTratto.Gruppo)
           End If
+          ' The list opens on the pipe of the section.
+          cmb.SelectedValue = editedTratto.IDtubo
         End If
 
         AddHandler cmb.SelectedIndexChanged, AddressOf cmbDN_SelectedIndexChanged
@@ -614,6 +618,20 @@ Public Class frmRisTrattiTAB
     lastTrattoData = Nothing
     If gridTratti.Rows.Count > 0 Then
       gridTratti.CurrentCell = gridTratti(0, 0)
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' The DN cell holds the pipe ID and shows the diameter of that pipe in the DN list.
+  ''' </summary>
+  Private Sub gridTratti_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles gridTratti.CellFormatting
+    If gridTratti.Columns(e.ColumnIndex).Name = "colDNTubo" AndAlso uecColDNTubo.DataSource IsNot Nothing Then
+      For Each tubo As cmbDNTubo In CType(uecColDNTubo.DataSource, BindingList(Of cmbDNTubo))
+        If tubo.IDTubo.Equals(e.Value) Then
+          e.Value = tubo.DNTubo
+          e.FormattingApplied = True
+        End If
+      Next
     End If
   End Sub
 

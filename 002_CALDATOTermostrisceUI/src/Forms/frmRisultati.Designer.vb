@@ -140,7 +140,7 @@ Partial Class frmRisultati
         resources.ApplyResources(Me.mnuZoom, "mnuZoom")
         Me.mnuZoom.ImageScalingSize = New System.Drawing.Size(28, 28)
         Me.mnuZoom.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuZoomIN, Me.mnuZoomOut, Me.mnuZoomAll, Me.mnuZoomWin, Me.mnuZoomUndo})
-        Me.mnuZoom.Name = "mnContextViste"
+        Me.mnuZoom.Name = "mnuZoom"
         Me.mnuZoom.ShowCheckMargin = True
         '
         'mnuZoomIN

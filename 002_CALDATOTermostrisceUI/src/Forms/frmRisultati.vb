@@ -142,7 +142,7 @@ Public Class frmRisultati
         DefColor = 1
         ' ReleaseComObject returns the remaining reference count, so the loop runs until the
         ' wrapper holds no references before the variable is reused.
-        Do While DefColor > 0
+        Do While DefColor > 0 AndAlso GiallowColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(GiallowColor)
             DefColor = System.Runtime.InteropServices.Marshal.ReleaseComObject(GiallowColor)
         Loop
         GiallowColor = Nothing
@@ -155,7 +155,7 @@ Public Class frmRisultati
             IGAView.IGAModifyColor(GiallowColor)
         End If
         DefColor = 1
-        Do While DefColor > 0
+        Do While DefColor > 0 AndAlso GiallowColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(GiallowColor)
             DefColor = System.Runtime.InteropServices.Marshal.ReleaseComObject(GiallowColor)
         Loop
         GiallowColor = Nothing
@@ -168,7 +168,7 @@ Public Class frmRisultati
             IGAView.IGAModifyColor(GiallowColor)
         End If
         DefColor = 1
-        Do While DefColor > 0
+        Do While DefColor > 0 AndAlso GiallowColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(GiallowColor)
             DefColor = System.Runtime.InteropServices.Marshal.ReleaseComObject(GiallowColor)
         Loop
         GiallowColor = Nothing
@@ -317,7 +317,7 @@ Public Class frmRisultati
             If IGAOpened Then
                 CloseIGAView()
             End If
-            If IO.Directory.Exists(_frmMdiParent.WorkDocFolder + "\IGAView") AndAlso IO.Directory.Exists(_frmMdiParent.WorkDocFolder + "\IGAView\IGA") Then
+            If IO.Directory.Exists(IO.Path.Combine(_frmMdiParent.WorkDocFolder, "IGAView")) AndAlso IO.Directory.Exists(IO.Path.Combine(_frmMdiParent.WorkDocFolder, "IGAView", "IGA")) Then
                 IGAView.IGAShowDrawArea(0)
                 '--- Carica il motore IGA
                 _termostrisceManager = New Termostrisce_net.IGATERMOManager
@@ -353,7 +353,7 @@ Public Class frmRisultati
                 Me._termostrisceManager.IGASetNTTDBPath(FolderAndFilePathProvider.BuildWorkingDatabaseName(_frmMdiParent.WorkDocFolder))
                 _termostrisceViewManager = _termostrisceManager.CreateTERMOViewManager()
 
-                If IGAView.IGASetWorkMainFolder(_frmMdiParent.WorkDocFolder + "\IGAView") Then
+                If IGAView.IGASetWorkMainFolder(IO.Path.Combine(_frmMdiParent.WorkDocFolder, "IGAView")) Then
                     Dim bOpen As Boolean = False
                     ' True opens with IGAOpenWork; False uses IGAOpenWorkEx(0).
                     If bSetZCoordsFactor Then
@@ -403,14 +403,14 @@ Public Class frmRisultati
                 Me.IGAView.IGAReleasePlugins()
                 Dim i As Int32 = 1
                 If Not IsNothing(_termostrisceViewManager) Then
-                    Do While i > 0
+                    Do While i > 0 AndAlso System.Runtime.InteropServices.Marshal.IsComObject(_termostrisceViewManager)
                         i = System.Runtime.InteropServices.Marshal.ReleaseComObject(_termostrisceViewManager)
                     Loop
                     _termostrisceViewManager = Nothing
                 End If
                 i = 1
                 If Not IsNothing(_termostrisceManager) Then
-                    Do While i > 0
+                    Do While i > 0 AndAlso System.Runtime.InteropServices.Marshal.IsComObject(_termostrisceManager)
                         i = System.Runtime.InteropServices.Marshal.ReleaseComObject(_termostrisceManager)
                     Loop
                     _termostrisceManager = Nothing
@@ -419,13 +419,13 @@ Public Class frmRisultati
 
                 i = 1
                 If Not IsNothing(m_DrawingsManager) Then
-                    Do While i > 0
+                    Do While i > 0 AndAlso System.Runtime.InteropServices.Marshal.IsComObject(m_DrawingsManager)
                         i = System.Runtime.InteropServices.Marshal.ReleaseComObject(m_DrawingsManager)
                     Loop
                     m_DrawingsManager = Nothing
                 End If
 
-                If IO.Directory.Exists(_frmMdiParent.WorkDocFolder + "\IGAView") AndAlso IO.Directory.Exists(_frmMdiParent.WorkDocFolder + "\IGAView\IGA") Then
+                If IO.Directory.Exists(IO.Path.Combine(_frmMdiParent.WorkDocFolder, "IGAView")) AndAlso IO.Directory.Exists(IO.Path.Combine(_frmMdiParent.WorkDocFolder, "IGAView", "IGA")) Then
                     IGAView.IGAShowDrawArea(0)
                     Me.IGAView.IGAEndWork()
                     Me.IGAView.IGAClearDrawArea()
@@ -795,6 +795,9 @@ Public Class frmRisultati
                                 If Control.ModifierKeys = Keys.Control Then
                                     Dim ExistontedPos As Int32 = -1
                                     Dim ind As Int32
+                                    If IsNothing(Me._SelectedNTTs) Then
+                                        ReDim Me._SelectedNTTs(0)
+                                    End If
                                     For ind = LBound(Me._SelectedNTTs) To UBound(Me._SelectedNTTs)
                                         If Not (IsNothing(Me._SelectedNTTs(UBound(Me._SelectedNTTs)))) Then
                                             If Me._SelectedNTTs(ind).NTTDbcID = e.nTTDBCId And Me._SelectedNTTs(ind).NTTFloorID = e.floorID And Me._SelectedNTTs(ind).NTTType = e.nTTType Then
@@ -804,9 +807,6 @@ Public Class frmRisultati
                                         End If
                                     Next
                                     If ExistontedPos < 0 Then
-                                        If IsNothing(Me._SelectedNTTs) Then
-                                            ReDim Me._SelectedNTTs(0)
-                                        End If
                                         If IsNothing(Me._SelectedNTTs(UBound(Me._SelectedNTTs))) Then
                                             Me._SelectedNTTs(UBound(Me._SelectedNTTs)) = New SelectedNTT
                                         End If
@@ -1360,9 +1360,12 @@ Public Class frmRisultati
     End Sub
     Public Sub DeleteAllLegende(ByVal bProceed As Boolean)
     End Sub
-    Public Sub StampaDiretta()
-        Me.IGAView.IGAPrintDrawing()
-    End Sub
+    ''' <summary>
+    ''' True when the drawing was printed (the control returns 0).
+    ''' </summary>
+    Public Function StampaDiretta() As Boolean
+        Return Me.IGAView.IGAPrintDrawing() = 0
+    End Function
     ''' <summary>
     ''' Modified is assigned on every call: True when the dialog returns 0, False otherwise.
     ''' </summary>

@@ -33,7 +33,7 @@ Public Class ucImpiantiCalcoli
     End Sub
 
     Private Shared Function NewNavButton(name As String, text As String, position As Integer) As Button
-        Return New Button With {.Name = name, .Text = text, .Size = New Size(40, 24), .Location = New Point(3 + position * 44, 29), .Enabled = False}
+        Return New Button With {.Name = name, .Text = text, .Size = New Size(40, 24), .Location = New Point(3 + position * 44, 29)}
     End Function
 
     Private Sub cmbImpiantiTabCalcoli_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbImpiantiTabCalcoli.SelectedIndexChanged

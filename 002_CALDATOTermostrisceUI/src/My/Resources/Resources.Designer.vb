@@ -2462,5 +2462,23 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Esportazione DXF non riuscita..
+        '''</summary>
+        Friend ReadOnly Property strErr_Text_EsportazioneDXF() As String
+            Get
+                Return ResourceManager.GetString("strErr_Text_EsportazioneDXF", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Stampa del disegno non riuscita..
+        '''</summary>
+        Friend ReadOnly Property strErr_Text_StampaDisegno() As String
+            Get
+                Return ResourceManager.GetString("strErr_Text_StampaDisegno", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

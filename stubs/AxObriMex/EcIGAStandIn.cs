@@ -1,5 +1,6 @@
 // Stand-in for the CAD control's drawing area (EcIGA, hosted by AxEcIGA): it keeps the work, view, zoom,
-// floor, selection and colour state its callers read back and raises the matching events; it draws no plant.
+// floor (those of the work's IGA.ini), selection and colour state its callers read back and raises the
+// matching events; it draws no plant.
 namespace AxObriMex
 {
     using System;
@@ -79,6 +80,7 @@ namespace AxObriMex
             }
             workOpen = true;
             zoomUndo = 0;
+            ReadFloors();
             Repaint();
             Raise<_DEcIGAEvents>(s => s.IGAWorkStatusChanged((int)enumIGAWorkStatus.IGA_NORMAL_VIEW));
             return true;
@@ -364,6 +366,45 @@ namespace AxObriMex
         public int IGAChooseViewCoordZMultiplier()
         {
             return 1;
+        }
+
+        // The floors of an opened work are those its IGA.ini lists: [IMPOSTAZIONI] PIANI, [PIANOn] ID.
+        private void ReadFloors()
+        {
+            floors.Clear();
+            string ini = Path.Combine(Path.Combine(workMainFolder, igaFolderName), "IGA.ini");
+            if (!File.Exists(ini))
+            {
+                return;
+            }
+            var values = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            string section = "";
+            foreach (string raw in File.ReadAllLines(ini))
+            {
+                string line = raw.Trim();
+                int eq = line.IndexOf('=');
+                if (line.StartsWith("[") && line.EndsWith("]"))
+                {
+                    section = line.Substring(1, line.Length - 2);
+                }
+                else if (eq > 0)
+                {
+                    values[section + "|" + line.Substring(0, eq).Trim()] = line.Substring(eq + 1).Trim();
+                }
+            }
+            string value;
+            int count, id;
+            if (!values.TryGetValue("IMPOSTAZIONI|PIANI", out value) || !int.TryParse(value, out count))
+            {
+                return;
+            }
+            for (int n = 1; n <= count; n++)
+            {
+                if (values.TryGetValue("PIANO" + n + "|ID", out value) && int.TryParse(value, out id) && id > 0)
+                {
+                    floors.Add(id);
+                }
+            }
         }
 
         internal override void Paint(Graphics g, Rectangle bounds)

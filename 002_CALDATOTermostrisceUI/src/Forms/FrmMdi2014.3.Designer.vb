@@ -33,6 +33,7 @@ Partial Class FrmMdi2014
     Friend WithEvents TabPanelIGAViste_Ris As System.Windows.Forms.RibbonPanel
     Friend WithEvents btnOrbita3D_Ris As System.Windows.Forms.RibbonButton
     Friend WithEvents btnPianta_Ris As System.Windows.Forms.RibbonButton
+    Friend WithEvents cmdDistanzaPiani As System.Windows.Forms.RibbonButton
     Friend WithEvents btnViste_Ris As System.Windows.Forms.RibbonButton
     Friend WithEvents mnVistaSO As System.Windows.Forms.RibbonButton
     Friend WithEvents mnVistaSE As System.Windows.Forms.RibbonButton

@@ -468,7 +468,7 @@ Partial Public Class FrmMdi2014
         mfrmDatiGenerali._bReloadImpianti = True
     End Sub
 
-    Private Sub cmdDistanzaPiani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDistanzaPiani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDistanzaPiani.Click
         mfrmRisultati.CambiaDistPiani()
 
     End Sub

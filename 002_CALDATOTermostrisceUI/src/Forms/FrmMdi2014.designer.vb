@@ -99,6 +99,7 @@ Partial Class FrmMdi2014
         Me.TabPanelIGAViste_Ris = New System.Windows.Forms.RibbonPanel
         Me.btnOrbita3D_Ris = New System.Windows.Forms.RibbonButton
         Me.btnPianta_Ris = New System.Windows.Forms.RibbonButton
+        Me.cmdDistanzaPiani = New System.Windows.Forms.RibbonButton
         Me.btnViste_Ris = New System.Windows.Forms.RibbonButton
         Me.mnVistaSO = New System.Windows.Forms.RibbonButton
         Me.mnVistaSE = New System.Windows.Forms.RibbonButton
@@ -858,6 +859,7 @@ Partial Class FrmMdi2014
         Me.TabPanelIGAViste_Ris.ButtonMoreVisible = False
         Me.TabPanelIGAViste_Ris.Items.Add(Me.btnOrbita3D_Ris)
         Me.TabPanelIGAViste_Ris.Items.Add(Me.btnPianta_Ris)
+        Me.TabPanelIGAViste_Ris.Items.Add(Me.cmdDistanzaPiani)
         Me.TabPanelIGAViste_Ris.Items.Add(Me.btnViste_Ris)
         resources.ApplyResources(Me.TabPanelIGAViste_Ris, "TabPanelIGAViste_Ris")
         '
@@ -872,6 +874,10 @@ Partial Class FrmMdi2014
         Me.btnPianta_Ris.Image = CType(resources.GetObject("btnPianta_Ris.Image"), System.Drawing.Image)
         Me.btnPianta_Ris.SmallImage = CType(resources.GetObject("btnPianta_Ris.SmallImage"), System.Drawing.Image)
         resources.ApplyResources(Me.btnPianta_Ris, "btnPianta_Ris")
+        '
+        'cmdDistanzaPiani
+        '
+        resources.ApplyResources(Me.cmdDistanzaPiani, "cmdDistanzaPiani")
         '
         'btnViste_Ris
         '

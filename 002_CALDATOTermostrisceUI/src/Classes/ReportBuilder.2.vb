@@ -30,9 +30,27 @@ Namespace Classes
                     query.
                     ToList.
                     ForEach(Sub(t)
-
-                                _rtfBuilder.NewLine()
-
+                                ' One block per unit: model and quantity, then its data rows.
+                                _rtfBuilder.AddSpaceAfter(60)
+                                _rtfBuilder.InsertTab(ERtfTab.Rtftleft, 2754)
+                                _rtfBuilder.InsertTab(ERtfTab.Rtftleft, 5103)
+                                _rtfBuilder.InsertTab(ERtfTab.Rtftleft, 6379)
+                                WriteText(My.Resources.ReportLabels._426, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+                                _rtfBuilder.AddTab()
+                                WriteText(t.Modello, 10, True, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+                                _rtfBuilder.EndBold()
+                                _rtfBuilder.AddTab()
+                                WriteText(My.Resources.ReportLabels._753, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+                                _rtfBuilder.AddTab()
+                                WriteText(CStr(t.qty), 10, True, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+                                _rtfBuilder.EndBold()
+                                _rtfBuilder.NewLine(True)
+                                WriteUspRow(My.Resources.ReportLabels._744, CType(t.Batteria, Modules.SbConstants.eTipoTubiBatteriaUSP).ToString().Substring(1), "")
+                                WriteUspRow(My.Resources.ReportLabels._745, CStr(t.Poli), "")
+                                WriteUspRow(My.Resources.ReportLabels._751, t.Resa.ToString("F0"), "W")
+                                WriteUspRow(My.Resources.ReportLabels._418, t.Portata.ToString("F0"), "kg/h")
+                                WriteUspRow(My.Resources.ReportLabels._754, t.DP.ToString("F0"), "daPa")
+                                WriteUspRow(My.Resources.ReportLabels._752, t.ContenutoAcqua.ToString("F1"), "dm³")
                             End Sub)
 
                 End If
@@ -43,6 +61,19 @@ Namespace Classes
             End Try
         End Sub
 
+        ''' <summary>One data row of a unit: label, value in bold, unit.</summary>
+        Private Sub WriteUspRow(label As String, value As String, unit As String)
+            _rtfBuilder.AddSpaceAfter(60)
+            _rtfBuilder.InsertTab(ERtfTab.Rtftleft, 2754)
+            _rtfBuilder.InsertTab(ERtfTab.Rtftleft, 3686)
+            WriteText(label, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+            _rtfBuilder.AddTab()
+            WriteText(value, 10, True, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+            _rtfBuilder.EndBold()
+            _rtfBuilder.AddTab()
+            WriteText(unit, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+            _rtfBuilder.NewLine(True)
+        End Sub
 
     End Class
 End Namespace

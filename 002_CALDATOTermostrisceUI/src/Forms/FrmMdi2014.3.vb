@@ -469,8 +469,8 @@ Partial Public Class FrmMdi2014
         End Sub 'cmdFileOpen_Click
 
         ''' <summary>
-        ''' The wait form stays up while the report is built and copied. It is closed only after the
-        ''' exported file has been handed to the shell.
+        ''' The wait form stays up while the report is built and copied, and is closed before the
+        ''' exported file is handed to the shell.
         ''' </summary>
         Private Sub mnEsportaRTF_Click(sender As Object, e As EventArgs) Handles btnEsporta.Click, mnEsportaRTF.Click, rbExport.Click
             Dim mfrmReportSelect As New frmReportSelect
@@ -508,27 +508,28 @@ Partial Public Class FrmMdi2014
 
                 Finally
                     File.Delete(mstrTempFile)
+                    mformWaitForMe.Close()
+                    mformWaitForMe.Dispose()
+                    mformWaitForMe = Nothing
                 End Try
 
 
                 If blnCREATED Then
                     ' Opens the exported file with the application the shell associates with its
-                    ' extension.
+                    ' extension; where there is none, the user is told where the file is.
                     Dim psi As New ProcessStartInfo()
                     psi.Verb = "open"
                     psi.WindowStyle = ProcessWindowStyle.Normal
                     psi.FileName = mfrmReportSelect.ExportFileName
                     psi.UseShellExecute = True
 
-
-                    Process.Start(psi)
-
+                    Try
+                        Process.Start(psi)
+                    Catch ex As Exception
+                        MessageBox.Show(String.Format(EcBase.ECStringFormat(My.Resources.strInfo_ReportNotOpened), psi.FileName), My.Resources.strQuestWar_Titolo_Attenzione, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End Try
 
                 End If
-
-                mformWaitForMe.Close()
-                mformWaitForMe.Dispose()
-                mformWaitForMe = Nothing
 
             End If
 

@@ -192,6 +192,8 @@ Public Class frmReportSelect
         Me.chkComputi.Checked = _bComputo
         Me.rbPrezziListino.Checked = _bPrezziListino
         Me.rbFileRTF.Checked = _bFileRTF
+        ' The report is written as RTF only, so the PDF choice is not offered.
+        Me.rbFilePDF.Enabled = False
     End Sub
 #End Region
 

@@ -2462,5 +2462,14 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Il report è stato salvato in:\n{0}\nNon è disponibile un programma per aprirlo..
+        '''</summary>
+        Friend ReadOnly Property strInfo_ReportNotOpened() As String
+            Get
+                Return ResourceManager.GetString("strInfo_ReportNotOpened", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

@@ -107,8 +107,9 @@ Public Class Settings
                 Exit Sub
             End If
 
+            ' No increase (0, as new projects start) is a valid choice.
             _IncrFabbisogno = txtIncrFabb.TextD
-            If _IncrFabbisogno <= 0 Then
+            If _IncrFabbisogno < 0 Then
                 MessageBox.Show(ECStringFormat(My.Resources.strWarnInvalidIncrFabb), ECStringFormat(My.Resources.strQuestWar_Titolo_Attenzione), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If

@@ -8,10 +8,11 @@ Public Class myEnums
 End Class
 
 ''' <summary>
-''' Whether the project has its results drawing: Settings.InputGrafico is given the Boolean, so True
-''' arrives as -1.
+''' Settings.InputGrafico is given the Boolean "the results view exists", so True arrives as -1: the
+''' colour and the calculation values are offered; None (no results view) leaves the calculation
+''' values as they are; True_ does not offer the colour.
 ''' </summary>
 Public Enum eInputGrafico
     None = 0
-    True_ = -1
+    True_ = 1
 End Enum

@@ -1935,7 +1935,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Indicare un incremento del fabbisogno maggiore di zero..
+        '''  Looks up a localized string similar to L'incremento del fabbisogno non può essere negativo..
         '''</summary>
         Friend ReadOnly Property strWarnInvalidIncrFabb() As String
             Get

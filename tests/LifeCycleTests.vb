@@ -6,6 +6,7 @@ Imports CALDATO.Termostrisce.UI.Forms
 ''' The project life cycle through the program's main window, shown as the program shows it (its
 ''' application manager frmMain, the ini and recent list in a settings folder of the test's own).
 ''' </summary>
+<Xunit.Collection("Windows")>
 Public Class LifeCycleTests
     Implements IDisposable
 

@@ -1935,7 +1935,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Indicare un incremento del fabbisogno maggiore di zero..
+        '''  Looks up a localized string similar to L'incremento del fabbisogno non può essere negativo..
         '''</summary>
         Friend ReadOnly Property strWarnInvalidIncrFabb() As String
             Get
@@ -2478,6 +2478,15 @@ Namespace My.Resources
         Friend ReadOnly Property strErr_Text_StampaDisegno() As String
             Get
                 Return ResourceManager.GetString("strErr_Text_StampaDisegno", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Il report è stato salvato in:\n{0}\nNon è disponibile un programma per aprirlo..
+        '''</summary>
+        Friend ReadOnly Property strInfo_ReportNotOpened() As String
+            Get
+                Return ResourceManager.GetString("strInfo_ReportNotOpened", resourceCulture)
             End Get
         End Property
     End Module

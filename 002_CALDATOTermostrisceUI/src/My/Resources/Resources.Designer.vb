@@ -1935,7 +1935,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Indicare un incremento del fabbisogno maggiore di zero..
+        '''  Looks up a localized string similar to L'incremento del fabbisogno non può essere negativo..
         '''</summary>
         Friend ReadOnly Property strWarnInvalidIncrFabb() As String
             Get
@@ -2460,6 +2460,33 @@ Namespace My.Resources
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomW", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Esportazione DXF non riuscita..
+        '''</summary>
+        Friend ReadOnly Property strErr_Text_EsportazioneDXF() As String
+            Get
+                Return ResourceManager.GetString("strErr_Text_EsportazioneDXF", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Stampa del disegno non riuscita..
+        '''</summary>
+        Friend ReadOnly Property strErr_Text_StampaDisegno() As String
+            Get
+                Return ResourceManager.GetString("strErr_Text_StampaDisegno", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string similar to Il report è stato salvato in:\n{0}\nNon è disponibile un programma per aprirlo..
+        '''</summary>
+        Friend ReadOnly Property strInfo_ReportNotOpened() As String
+            Get
+                Return ResourceManager.GetString("strInfo_ReportNotOpened", resourceCulture)
             End Get
         End Property
 

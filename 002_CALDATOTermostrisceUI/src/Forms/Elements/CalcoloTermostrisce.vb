@@ -308,7 +308,7 @@ Namespace Forms.Elements
         Return False
       ElseIf PortataUnTubo > PortataMax Then
         If ShowMessage Then
-          MSG = My.Resources.strWat_Text_PortataInferioreLimite_1 & Format(PortataMin, "0") & My.Resources.strWat_Text_PortataInferioreLimite_2
+          MSG = My.Resources.strWat_Text_PortataSuperioreLimite_1 & Format(PortataMax, "0") & My.Resources.strWat_Text_PortataSuperioreLimite_2
           MessageBox.Show(MSG, My.Resources.strQuestWar_Titolo_Attenzione, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
         Eccessiva = True
@@ -462,7 +462,7 @@ Namespace Forms.Elements
       Dim Kfatt As Double = 1.0
       Dim i As Integer
       Dim sz As Integer
-      ' Kfatt halves the per-metre output stored at the baseline for eBAbbinati.
+      ' Kfatt halves the per-metre output stored for eBAbbinati.
       If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eBAbbinati Then Kfatt = 2.0
       Dim x As Double
       Dim KDPunTerm As Double
@@ -476,7 +476,7 @@ Namespace Forms.Elements
 
       ' sz counts subzones and multiplies the collector terms. It stays 1 for every other type.
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -526,7 +526,7 @@ Namespace Forms.Elements
               Select Case TipoAndataRitorno
                 Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                   x = r.KdpCollB
-                Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                   x = r.KdpCollD
               End Select
               espDP = r.Espdp
@@ -557,14 +557,14 @@ Namespace Forms.Elements
                     risult.NLin = NLin
                     risult.DLin = LinMax
                     risult.Resa = NLin * (RID + ridin * sz)
-                    risult.ResaLin = RLLin
+                    risult.ResaLin = RLLin / Kfatt
                     risult.ResaColl = ridin
                     risult.GLin = GLin
                     risult.GTubo = GLinTubo
                     Select Case TipoAndataRitorno
                       Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                         x = r.KdpCollB
-                      Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                      Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                         x = r.KdpCollD
                     End Select
                     espDP = r.Espdp
@@ -676,7 +676,7 @@ Namespace Forms.Elements
 
       ' Soltanto per zone di Tipo D in Serie
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -719,7 +719,7 @@ Namespace Forms.Elements
               Select Case TipoAndataRitorno
                 Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                   x = .KdpCollB
-                Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                   x = .KdpCollD
               End Select
               espDP = .Espdp
@@ -742,17 +742,18 @@ Namespace Forms.Elements
                 risult.IDModello = .IDDatiArch
                 risult.GruppoDatiTecnici = .GruppoDatiTecnici
                 risult.DescrizioneModello = .Model
+                risult.LarghModello = .Larghezza
                 risult.NLin = NumLin
                 risult.DLin = LinMax
                 risult.Resa = NumLin * (RID + RidinMXCOLL * sz)
-                risult.ResaLin = RLLin
+                risult.ResaLin = RLLin / Kfatt
                 risult.ResaColl = RidinMXCOLL
                 risult.GLin = DPunTerm
                 risult.GTubo = GLinTubo
                 Select Case TipoAndataRitorno
                   Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
                     x = .KdpCollB
-                  Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+                  Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
                     x = .KdpCollD
                 End Select
                 espDP = .Espdp
@@ -861,7 +862,7 @@ Namespace Forms.Elements
 
       ' Soltanto per zone di Tipo D in Serie
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -893,7 +894,7 @@ Namespace Forms.Elements
         Select Case TipoAndataRitorno
           Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
             x = d.KdpCollB
-          Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+          Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
             x = d.KdpCollD
         End Select
         espDP = d.Espdp
@@ -998,7 +999,7 @@ Namespace Forms.Elements
 
       ' Soltanto per zone di Tipo D in Serie
       sz = 1
-      If TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
+      If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eDSerie AndAlso Not Sottozone Is Nothing Then
         LungLinea = 0.0
         For i = LBound(Sottozone) To UBound(Sottozone)
           LungLinea += Sottozone(i).LunghTermo
@@ -1030,7 +1031,7 @@ Namespace Forms.Elements
         Select Case TipoAndataRitorno
           Case SbConstants.eTipoPosAttTermostriscia.eBSerire, SbConstants.eTipoPosAttTermostriscia.eBAbbinati, SbConstants.eTipoPosAttTermostriscia.eBStessoLato
             x = d.KdpCollB
-          Case SbConstants.eTipoPosAttTermostriscia.eDSerie
+          Case SbConstants.eTipoPosAttTermostriscia.eDSerie, SbConstants.eTipoPosAttTermostriscia.eDStessoLato
             x = d.KdpCollD
         End Select
         espDP = d.Espdp

@@ -1,6 +1,7 @@
 -- Product catalogue: the build makes Database/DbSbCatalogo.dat from this text.
 -- The reference rows are the ones the program needs (languages, price list, orientations, pipes);
--- the strip "DS 600" and the unit heater "AE 25" are sample products with plausible data.
+-- the strip "DS 600", the unit heater "AE 25" and the accessory categories with their accessories
+-- are samples with plausible data.
 CREATE TABLE Info (Versione INTEGER);
 INSERT INTO Info (Versione) VALUES (1);
 
@@ -79,13 +80,19 @@ CREATE TABLE CategorieAccessori (
     description_it TEXT, description_en TEXT, description_fr TEXT, um_it TEXT, um_en TEXT, um_fr TEXT,
     enabled_it INTEGER DEFAULT 1, enabled_en INTEGER DEFAULT 1, enabled_fr INTEGER DEFAULT 1, [order] INTEGER);
 INSERT INTO CategorieAccessori (description_it, description_en, description_fr, um_it, um_en, um_fr, [order]) VALUES
-    ('Staffe di sospensione', 'Suspension brackets', 'Étriers de suspension', 'pz', 'pcs', 'pcs', 1);
+    ('Staffe di sospensione', 'Suspension brackets', 'Étriers de suspension', 'pz', 'pcs', 'pcs', 1),
+    ('Giunti di collegamento', 'Joint kits', 'Kits de jonction', 'pz', 'pcs', 'pcs', 2),
+    ('Testate di chiusura', 'End caps', 'Têtes de fermeture', 'pz', 'pcs', 'pcs', 3),
+    ('Isolamento superiore', 'Top insulation', 'Isolation supérieure', 'm', 'm', 'm', 4);
 
 CREATE TABLE Accessori (
     IDAcc INTEGER PRIMARY KEY AUTOINCREMENT,
     id INTEGER, code TEXT, category_id INTEGER, description_it TEXT, description_en TEXT, description_fr TEXT, price_it DOUBLE);
 INSERT INTO Accessori (id, code, category_id, description_it, description_en, description_fr, price_it) VALUES
-    (1, 'ST 600', 1, 'Staffa di sospensione per DS 600', 'Suspension bracket for DS 600', 'Étrier de suspension pour DS 600', 12.5);
+    (1, 'ST 600', 1, 'Staffa di sospensione per DS 600', 'Suspension bracket for DS 600', 'Étrier de suspension pour DS 600', 12.5),
+    (2, 'GC 600', 2, 'Giunto di collegamento per DS 600', 'Joint kit for DS 600', 'Kit de jonction pour DS 600', 18),
+    (3, 'TC 600', 3, 'Testata di chiusura per DS 600', 'End cap for DS 600', 'Tête de fermeture pour DS 600', 35),
+    (4, 'IS 600', 4, 'Isolamento superiore per DS 600', 'Top insulation for DS 600', 'Isolation supérieure pour DS 600', 9);
 
 CREATE TABLE LinkAccProd (IDLink INTEGER PRIMARY KEY AUTOINCREMENT, item_id INTEGER, accessory_id INTEGER);
-INSERT INTO LinkAccProd (item_id, accessory_id) VALUES (1, 1);
+INSERT INTO LinkAccProd (item_id, accessory_id) VALUES (1, 1), (1, 2), (1, 3), (1, 4);

@@ -251,7 +251,8 @@ Public Class FrmAerotermi
         Dim rowIndx As Int32 = -1
         Dim count As Int32 = 0
         Dim currIdArch As Int32 = -1
-        If grdAerot.Rows.Count > 0 Then
+        ' While the grid is rebound its rows are still there but it has no current cell.
+        If grdAerot.Rows.Count > 0 AndAlso grdAerot.CurrentCell IsNot Nothing Then
             rowIndx = grdAerot.CurrentCell.RowIndex
             For Each e As DatiTecniciAerotermo In _bsAerotArc
                 If count = rowIndx Then

@@ -113,7 +113,7 @@ Partial Class frmConfiguratoreTabellare
         'colZona
         '
         Me.colZona.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.colZona.DataPropertyName = "Zona"
+        Me.colZona.DataPropertyName = "pz"
         resources.ApplyResources(Me.colZona, "colZona")
         Me.colZona.Name = "colZona"
         Me.colZona.ReadOnly = True

@@ -347,10 +347,28 @@ Public Class frmConfiguratoreTabellare
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' Returns the zone next to currIDZona (towards -1 or +1) in the grid's order, and its index in
+    ''' currIndexInList; at either end the zone itself. Nothing when the zones cannot be read.
+    ''' </summary>
     Public Function moveToZona(ByVal currIDZona As Integer, ByVal towards As Integer, ByRef currIndexInList As Integer) As Zona
-        Return Nothing
+        Dim bindingZone As BindingSource = Nothing
+        If Not _frmMdiParent.ProjectDataGenerali.PlantInput.LoadAllZone(_SqLiteDbManagerTmp, bindingZone) OrElse bindingZone.Count = 0 Then
+            Return Nothing
+        End If
+        Dim index As Integer = currIndexInList
+        For i As Integer = 0 To bindingZone.Count - 1
+            If CType(bindingZone(i), Zona).ID = currIDZona Then
+                index = i
+                Exit For
+            End If
+        Next
+        currIndexInList = Math.Min(Math.Max(index + towards, 0), bindingZone.Count - 1)
+        Return CType(bindingZone(currIndexInList), Zona)
     End Function
     Public Sub ShowAccessoriZona()
+        ' A project with no zones has no grid source and no zone to show.
+        If grdZone.DataSource Is Nothing Then Return
         Dim frmPopupDettagliZona As New dlgDettagliZona
         frmPopupDettagliZona.ParentConfigTab = Me
         ' Passes the row index of the selected zone, not its ID.
@@ -503,8 +521,36 @@ Public Class frmConfiguratoreTabellare
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' Returns the unit heater next to currIDArt (towards -1 or +1) among those of its zone, in the
+    ''' grid's order and with its catalogue data, and its index in currIndexInList; at either end
+    ''' the heater itself. Nothing when the heaters cannot be read.
+    ''' </summary>
     Public Function moveToAerot(ByVal currIDArt As Integer, ByVal towards As Integer, ByRef currIndexInList As Integer) As Aerotermo
-        Return Nothing
+        Dim bindingList As BindingSource = Nothing
+        Dim idZona As Integer = -1
+        If _frmMdiParent.ProjectDataGenerali.PlantInput.LoadAerotermiInZone(_SqLiteDbManagerTmp, bindingList) AndAlso bindingList IsNot Nothing Then
+            For Each aerot As Aerotermo In bindingList
+                If aerot.IDAero = currIDArt Then
+                    idZona = aerot.IDZona
+                End If
+            Next
+        End If
+        If Not _frmMdiParent.ProjectDataGenerali.PlantInput.LoadAerotermiInZona(idZona, _SqLiteDbManagerTmp, bindingList) OrElse bindingList Is Nothing Then
+            Return Nothing
+        End If
+        Dim index As Integer = currIndexInList
+        For i As Integer = 0 To bindingList.Count - 1
+            If CType(bindingList(i), Aerotermo).IDAero = currIDArt Then
+                index = i
+                Exit For
+            End If
+        Next
+        currIndexInList = Math.Min(Math.Max(index + towards, 0), bindingList.Count - 1)
+        Dim found As Aerotermo = CType(bindingList(currIndexInList), Aerotermo)
+        Dim archivioManager As New ArchivioProdottiManager
+        archivioManager.LoadDatiTecniciAerotermo(found, _mSqLiteDbManagerArchivio)
+        Return found
     End Function
 #End Region
 
@@ -680,8 +726,7 @@ Public Class frmConfiguratoreTabellare
                 bindingCalcoli.Position = Math.Min(Math.Max(setPosition, 0), bindingCalcoli.Count - 1)
             End If
         End If
-        ' Buttons are refreshed here, but LoadAerotermiInZona does not refresh them; LoadGridsData
-        ' calls CheckRibbonButtons at its end.
+        ' Buttons are refreshed here and again by LoadAerotermiInZona once the heaters are loaded.
         CheckRibbonButtons()
     End Sub
     Private Sub loadCalcoloDuckStripInZone(ByVal setPosition As Integer)
@@ -711,8 +756,8 @@ Public Class frmConfiguratoreTabellare
             frmAerotermiTmp.SqLitedatabaseProvider = _SqLiteDbManagerTmp
             frmAerotermiTmp.SqLiteDbManagerArchivio = _mSqLiteDbManagerArchivio
             ' Counts the heaters in the zone before the dialog opens, so a newly added one is not
-            ' included.
-            frmAerotermiTmp.LastIndexAerot = bindingList.Count - 1
+            ' included; a zone with none gives no list.
+            frmAerotermiTmp.LastIndexAerot = If(bindingList IsNot Nothing, bindingList.Count - 1, -1)
             If currAerot IsNot Nothing Then
                 frmAerotermiTmp.CurrIndexAerot = currIndexInList
             Else
@@ -755,6 +800,7 @@ Public Class frmConfiguratoreTabellare
             grdAerot.DataSource = bindingList
             bindingList.Position = Math.Min(Math.Max(setPosition, 0), bindingList.Count - 1)
         End If
+        CheckRibbonButtons()
     End Sub
     Private Sub LoadAerotermiInZone(ByVal setPosition As Integer)
         Dim archivioManager As New ArchivioProdottiManager

@@ -487,11 +487,12 @@ Public Class frmDatiGeneraliTab
             If CDbl(cmbTempMand.Text) > 0 Then
                 Dim temp As Double = Convert.ToDouble(cmbTempMand.Text)
 
-                ' A value below 30 shows a warning, resets the text to 30 and keeps the focus on
-                ' the combo.
+                ' A value below 30 shows a warning, resets the text and the stored value to 30 and
+                ' keeps the focus on the combo.
                 If temp < 30 Then
                     MessageBox.Show(ECStringFormat(My.Resources.Resources.strErr_SuppyTemTooLow), ECStringFormat(My.Resources.Resources.strErr_Warning), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     cmbTempMand.Text = 30
+                    temp = 30
                     e.Cancel = True
                 End If
 

@@ -524,7 +524,7 @@ Public Class frmRisZoneTAB
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub gridZone_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridZone.CellDoubleClick
-        OpenAccessoriZona(e.RowIndex)
+        If e.RowIndex >= 0 Then OpenAccessoriZona(e.RowIndex)
 
     End Sub
     Public Sub ShowAccessoriZona()

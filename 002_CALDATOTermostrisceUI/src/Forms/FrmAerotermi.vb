@@ -355,8 +355,9 @@ Public Class FrmAerotermi
     Private Sub MoveToAerot(ByVal direction As Int32)
         If HandleData() Then
             CurrAerot = FrmConfiTab.moveToAerot(CurrAerot.IDAero, direction, CurrIndexAerot)
-            ' Load is run again to rebind the grid and the buttons to the heater just returned.
-            ' _isInitialized is already True at this point.
+            ' Load is run again, as at the first load, to set the radios, the grid and the buttons
+            ' to the heater just returned.
+            _isInitialized = False
             Me.frmAerotermi_Load(Nothing, Nothing)
         End If
     End Sub

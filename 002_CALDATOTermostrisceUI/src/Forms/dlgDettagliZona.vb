@@ -309,6 +309,8 @@ Public Class dlgDettagliZona
     ' also updates the modified flags.
     col1.ReadOnly = True
     col1.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
+    ' With an empty header the first sizing leaves no room for the box.
+    col1.MinimumWidth = 24
     col1.HeaderText = ""
     col1.ToolTipText = ""
     col1.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

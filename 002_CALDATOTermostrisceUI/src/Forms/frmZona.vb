@@ -480,7 +480,9 @@ Public Class frmZona
         ' and the form stays on it.
         If Me.handleData() Then
             mZona = mFrmConfiTab.moveToZona(mZona.ID, direction, mCurrIndexZone)
-            ' Reloads the form with the zone returned for the new position.
+            ' Reloads the form with the zone returned for the new position, as at the first load,
+            ' so filling the boxes does not recompute the demand from the previous zone's volume.
+            isInitialized = False
             Me.frmZona_Load(Nothing, Nothing)
         End If
 

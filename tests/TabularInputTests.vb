@@ -1,0 +1,248 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports CALDATO.Termostrisce.UI.Classes
+Imports CALDATO.Termostrisce.UI.Forms
+Imports CALDATO.Termostrisce.UI.Services
+
+''' <summary>
+''' The tabular input of a new project through the main window's own forms: general data, the
+''' configurator with its zone, demand and unit-heater dialogs, and the zone accessories of the summary.
+''' </summary>
+Public Class TabularInputTests
+    Implements IDisposable
+
+    Private Class MainWindow
+        Inherits FrmMdi2014
+
+        Public Function NewProjectCommand() As Boolean
+            Return NewProject()
+        End Function
+
+        Public Function SaveCommand(file As String) As Boolean
+            _PrjManager.OriginalDocFile = file
+            Dim cancelled As Boolean
+            Return SaveProject(False, False, cancelled)
+        End Function
+
+        Public Function CloseCommand() As Boolean
+            Return CloseProject()
+        End Function
+    End Class
+
+    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "termo_tab_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _settings As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+    Private ReadOnly _manager As frmMain
+    Private ReadOnly _windows As New List(Of MainWindow)
+
+    Public Sub New()
+        Directory.CreateDirectory(_folder)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(_folder, "config"))
+        _manager = New frmMain()
+    End Sub
+
+    Private Function ShowWindow() As MainWindow
+        Dim w As New MainWindow()
+        w.CreateProject()
+        w.ManagerForm = _manager
+        w.Show()
+        Application.DoEvents()
+        _windows.Add(w)
+        Return w
+    End Function
+
+    ''' <summary>A new project with tabular input, as the new-project dialog makes it.</summary>
+    Private Function NewTabularProject() As MainWindow
+        Dim w = ShowWindow()
+        Answer(Of FrmNuovoProgetto)(Sub(f)
+                                        Find(Of RadioButton)(f, "rdbInputTabellare").Checked = True
+                                        Find(Of Button)(f, "btnOK").PerformClick()
+                                    End Sub)
+        Assert.True(w.NewProjectCommand())
+        Return w
+    End Function
+
+    ''' <summary>The configurator (command bar 400) on its copy of the project database.</summary>
+    Private Shared Function OpenConfigurator(w As MainWindow) As frmConfiguratoreTabellare
+        w.ShowChildForm(400, True)
+        Application.DoEvents()
+        Return w.ECChilds.OfType(Of frmConfiguratoreTabellare).Last()
+    End Function
+
+    ''' <summary>Answers the first shown modal form of type T (and not excluded) with act; returns its texts.</summary>
+    Private Shared Function Answer(Of T As Form)(act As Action(Of T), Optional except As Form = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                     If TypeOf f Is T AndAlso f IsNot except AndAlso f.Visible AndAlso f.Modal Then
+                                         tmr.Stop()
+                                         seen.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                         act(DirectCast(f, T))
+                                         Return
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Return seen
+    End Function
+
+    Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub SetText(f As Control, name As String, value As String)
+        Find(Of Valvano.uecText)(f, name).TextS = value
+    End Sub
+
+    Private Shared Function Zones(db As SqlDatabaseProvider) As List(Of Zona)
+        Dim bs As BindingSource = Nothing
+        Assert.True(New PlantInput().LoadAllZone(db, bs))
+        Return bs.Cast(Of Zona).ToList()
+    End Function
+
+    <Fact>
+    Public Sub GeneralDataAreStoredAndShownAgainWithATooLowSupplyTemperatureRefused()
+        Dim file = Path.Combine(_folder, "dati.TERMO")
+        Dim w = NewTabularProject()
+        Dim tab = w.ECChilds.OfType(Of frmDatiGenerali).Single().frmDatiGeneraliTab
+        SetText(tab, "txtIndirizzo", "Via Roma 1")
+        SetText(tab, "txtNote", "prova")
+        Find(Of DateTimePicker)(tab, "dtpData").Value = New Date(2026, 3, 5)
+        Find(Of ComboBox)(tab, "cmbSaltoTermico").Text = "15"
+        Find(Of RadioButton)(tab, "rbTipoSpeciale").Checked = True
+        Find(Of ComboBox)(tab, "cmbTempMand").Text = "25"
+        Dim messages = Answer(Of Form)(Sub(f) f.Close(), w)
+        tab.ValidateChildren()
+        Assert.Single(messages)
+        Assert.True(w.SaveCommand(file))
+        Assert.True(w.CloseCommand())
+
+        Dim again = ShowWindow()
+        Assert.True(again.OpenProject(file))
+        Dim shown = again.ECChilds.OfType(Of frmDatiGenerali).Single().frmDatiGeneraliTab
+        shown.LoadData()
+        Assert.Equal("Via Roma 1", Find(Of Valvano.uecText)(shown, "txtIndirizzo").Text)
+        Assert.Equal("prova", Find(Of Valvano.uecText)(shown, "txtNote").Text)
+        Assert.Equal(New Date(2026, 3, 5), Find(Of DateTimePicker)(shown, "dtpData").Value.Date)
+        Assert.Equal("30", Find(Of ComboBox)(shown, "cmbTempMand").Text)
+        Assert.Equal("15", Find(Of ComboBox)(shown, "cmbSaltoTermico").Text)
+        Assert.True(Find(Of RadioButton)(shown, "rbTipoSpeciale").Checked)
+        Assert.True(Find(Of CheckBox)(shown, "chkTubi28").Checked)
+        Assert.False(Find(Of CheckBox)(shown, "chkTubi18").Checked)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneGetsItsAreaAndVolumeAndIsRefusedWithNoArea()
+        Dim conf = OpenConfigurator(NewTabularProject())
+        Dim messages As List(Of String) = Nothing
+        Answer(Of frmZona)(Sub(z)
+                               messages = Answer(Of Form)(Sub(f) f.Close(), z)
+                               Find(Of Button)(z, "btnOK").PerformClick()
+                               SetText(z, "txtDesc", "Officina")
+                               SetText(z, "txtLung", "20")
+                               SetText(z, "txtLarg", "10")
+                               SetText(z, "txtFabZona", "12000")
+                               z.ValidateChildren()
+                               Find(Of Button)(z, "btnOK").PerformClick()
+                           End Sub)
+        conf.newZona()
+        Assert.Single(messages)
+        Dim zona = Assert.Single(Zones(conf.SqLiteDbManagerTmp))
+        Assert.Equal("Officina", zona.Descrizione)
+        Assert.Equal(200, zona.SupPianta)
+        Assert.Equal(200 * zona.Altezza, zona.Volume)
+
+        ' Next moves the dialog on to the following zone of the list.
+        Assert.True(New PlantInput().SaveZona(New Zona With {.pz = 2, .Descrizione = "Magazzino", .Lunghezza = 10, .Larghezza = 10, .SupPianta = 100, .Altezza = 3, .Volume = 300, .Temperatura = 15, .Fabbisogno = 5000}, conf.SqLiteDbManagerTmp))
+        conf.LoadGridsData(0)
+        Dim following As String = Nothing
+        Answer(Of frmZona)(Sub(z)
+                               Find(Of Button)(z, "btnSuc").PerformClick()
+                               following = Find(Of Valvano.uecText)(z, "txtDesc").Text
+                               z.Close()
+                           End Sub)
+        conf.editZona()
+        Assert.Equal("Magazzino", following)
+    End Sub
+
+    <Fact>
+    Public Sub ZoneDemandIsSharedByVolumeAndByPercentage()
+        Dim conf = OpenConfigurator(NewTabularProject())
+        Dim impianto As New PlantInput
+        impianto.SaveZona(New Zona With {.pz = 1, .Descrizione = "Officina", .Volume = 600, .Percentuale = 25, .Fabbisogno = 1}, conf.SqLiteDbManagerTmp)
+        impianto.SaveZona(New Zona With {.pz = 2, .Descrizione = "Magazzino", .Volume = 300, .Percentuale = 75, .Fabbisogno = 1}, conf.SqLiteDbManagerTmp)
+        conf.LoadGridsData(-1)
+
+        For Each modo In {"rbInsertVol", "rbInsertPerc"}
+            Answer(Of FrmCalcoloFabbisognoZona)(Sub(f)
+                                                    Find(Of RadioButton)(f, modo).Checked = True
+                                                    SetText(f, "txtFabTot", "10000")
+                                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                                End Sub)
+            conf.CalcoloFabbisognoZone()
+            Dim attesi = If(modo = "rbInsertVol", {6667, 3333}, {2500, 7500})
+            Assert.Equal(attesi, Zones(conf.SqLiteDbManagerTmp).Select(Function(z) z.Fabbisogno))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub UnitHeaterChosenInItsDialogIsStoredWithItsOutput()
+        Dim conf = OpenConfigurator(NewTabularProject())
+        Assert.True(New PlantInput().SaveZona(New Zona With {.pz = 1, .Descrizione = "Officina", .Temperatura = 15, .Fabbisogno = 20000}, conf.SqLiteDbManagerTmp))
+        conf.LoadGridsData(-1)
+        Answer(Of FrmAerotermi)(Sub(f)
+                                    Find(Of RadioButton)(f, "rb8Poli").Checked = True
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        conf.newAerot()
+
+        Dim aero = conf.getCurrAerotSelected()
+        Assert.Equal("AE 25", aero.Model)
+        Assert.Equal(CALDATO.Termostrisce.UI.Modules.SbConstants.eNumeroPoliMotoreUSP.e8Poli, aero.NumeroPoli)
+        Assert.True(aero.Resa > 0 AndAlso aero.Portata > 0 AndAlso aero.DP > 0)
+    End Sub
+
+    <Fact>
+    Public Sub AccessoriesAreTickedAndStoredPerZone()
+        Dim w = NewTabularProject()
+        Dim impianto As New PlantInput
+        For n = 1 To 2
+            Dim zona As New Zona With {.pz = n, .Descrizione = "Zona " & n, .Fabbisogno = 1000}
+            Assert.True(impianto.SaveZona(zona, w.SqLiteDbManager))
+            Assert.True(impianto.SaveCalcoloDuckStrip(New CalcoloDuckStrip With {.IDZona = zona.ID, .Model = "DS 600", .GruppoDatiTecnici = 1}, w.SqLiteDbManager))
+        Next
+        Dim riepilogo = w.ECChilds.OfType(Of frmConfiguratoreTabellare).Single()
+        riepilogo.LoadGridsData(-1)
+
+        ' Zone 1: suspension brackets, 8 of them; zone 2: end caps, 2 of them.
+        Answer(Of dlgDettagliZona)(Sub(d)
+                                       Dim grid = Find(Of DataGridView)(d, "grdDatiAccessori")
+                                       For Each scelta In {Tuple.Create(0, "8"), Tuple.Create(2, "2")}
+                                           GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(0, scelta.Item1)})
+                                           grid.Rows(scelta.Item1).Cells("QuantityCol").Value = scelta.Item2
+                                           Find(Of Button)(d, If(scelta.Item1 = 0, "btnAvanti", "btnOK")).PerformClick()
+                                       Next
+                                   End Sub)
+        riepilogo.ShowAccessoriZona()
+
+        Dim righe = w.SqLiteDbManager.GetDataTable("SELECT z.Zona, a.IDCategory, a.Quantity FROM DatiAccessori a INNER JOIN DatiZone z ON z.ID = a.IDZona ORDER BY z.Zona").Rows
+        Assert.Equal({"1 1 8", "2 3 2"}, righe.Cast(Of DataRow).Select(Function(r) $"{r(0)} {r(1)} {CDbl(r(2))}"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim until = Date.Now.AddMilliseconds(700)
+        Do While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        For Each w In _windows
+            w.Dispose()
+        Next
+        _manager.Dispose()
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _settings)
+        Data.SQLite.SQLiteConnection.ClearAllPools()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Directory.Delete(_folder, True)
+    End Sub
+End Class

@@ -335,8 +335,9 @@ Public Class FrmAerotermi
             Dim result As DialogResult = MessageBox.Show(My.Resources.strQuest_Text_SalvareDatiConfiguraoteModificati, My.Resources.strQuestWar_Titolo_Attenzione, MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             Select Case result
                 Case Windows.Forms.DialogResult.Yes
-                    ' After saving, the table in the parent form is reloaded before stepping, so
-                    ' it shows the saved heater.
+                    ' As OK does, the chosen row is taken before saving; the table in the parent
+                    ' form is then reloaded before stepping, so it shows the saved heater.
+                    GetAerotSelected()
                     Call HandleData()
                     FrmConfiTab.LoadGridsData(-1)
                     MoveToAerot(direction)

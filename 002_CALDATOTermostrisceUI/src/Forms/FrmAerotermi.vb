@@ -251,7 +251,8 @@ Public Class FrmAerotermi
         Dim rowIndx As Int32 = -1
         Dim count As Int32 = 0
         Dim currIdArch As Int32 = -1
-        If grdAerot.Rows.Count > 0 Then
+        ' While the grid is rebound its rows are still there but it has no current cell.
+        If grdAerot.Rows.Count > 0 AndAlso grdAerot.CurrentCell IsNot Nothing Then
             rowIndx = grdAerot.CurrentCell.RowIndex
             For Each e As DatiTecniciAerotermo In _bsAerotArc
                 If count = rowIndx Then
@@ -334,8 +335,9 @@ Public Class FrmAerotermi
             Dim result As DialogResult = MessageBox.Show(My.Resources.strQuest_Text_SalvareDatiConfiguraoteModificati, My.Resources.strQuestWar_Titolo_Attenzione, MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             Select Case result
                 Case Windows.Forms.DialogResult.Yes
-                    ' After saving, the table in the parent form is reloaded before stepping, so
-                    ' it shows the saved heater.
+                    ' As OK does, the chosen row is taken before saving; the table in the parent
+                    ' form is then reloaded before stepping, so it shows the saved heater.
+                    GetAerotSelected()
                     Call HandleData()
                     FrmConfiTab.LoadGridsData(-1)
                     MoveToAerot(direction)
@@ -354,8 +356,9 @@ Public Class FrmAerotermi
     Private Sub MoveToAerot(ByVal direction As Int32)
         If HandleData() Then
             CurrAerot = FrmConfiTab.moveToAerot(CurrAerot.IDAero, direction, CurrIndexAerot)
-            ' Load is run again to rebind the grid and the buttons to the heater just returned.
-            ' _isInitialized is already True at this point.
+            ' Load is run again, as at the first load, to set the radios, the grid and the buttons
+            ' to the heater just returned.
+            _isInitialized = False
             Me.frmAerotermi_Load(Nothing, Nothing)
         End If
     End Sub

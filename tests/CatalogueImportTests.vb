@@ -32,6 +32,7 @@ Public Class CatalogueImportTests
     Public Sub LinksAddedOnlyBetweenKnownProductsAndAccessories()
         ' Unit heater 2 with bracket 1 is new; strip 1 with bracket 1 is there already; accessory 9
         ' is not in the catalogue.
+        Dim before = CInt(db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd"))
         Dim n = New ArchivioLinkAccProdManager().updateLinkAccProd(db, Csv(
             "item_id;accessory_id",
             "2;1",
@@ -40,7 +41,7 @@ Public Class CatalogueImportTests
 
         Assert.Equal(1, n)
         Assert.Equal("1", db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd WHERE item_id = 2 AND accessory_id = 1"))
-        Assert.Equal("2", db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd"))
+        Assert.Equal(before + 1, CInt(db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd")))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

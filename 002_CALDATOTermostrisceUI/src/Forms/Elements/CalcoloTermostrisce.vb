@@ -194,8 +194,8 @@ Namespace Forms.Elements
                 lneS.DpStriscia = mCurrCalcoloDS.DpLineaAlM * sz1.LunghTermo
                 lneS.ResaStriscia = mCurrCalcoloDS.ResaLin * sz1.LunghTermo + mCurrCalcoloDS.ResaColl
                 ' The collector water is split over every record written, Sottozone.Count ×
-                ' NLinee. ContH2O_Coll 6 with 3 subzones and 2 lines adds 1 to each record.
-                lneS.ContH2OStriscia = mCurrCalcoloDS.ContH2OAlM * sz1.LunghTermo + mCurrCalcoloDS.ContH2O_Coll / (Sottozone.Count * mCurrCalcoloDS.NLinee)
+                ' NLinee. ContH2OColl 6 with 3 subzones and 2 lines adds 1 to each record.
+                lneS.ContH2OStriscia = mCurrCalcoloDS.ContH2OAlM * sz1.LunghTermo + mCurrCalcoloDS.ContH2OColl / (Sottozone.Count * mCurrCalcoloDS.NLinee)
                 mCurrCalcoloDS.AddLineaDuckStrip(lneS)
               Next
             End If
@@ -238,7 +238,7 @@ Namespace Forms.Elements
         ' ResaStriscia comes back per metre, so it is scaled by the length here. ResaColl comes
         ' back as 0.
         Lline.ResaStriscia = ResaStriscia * Lline.Lunghezza + ResaColl
-        Lline.ContH2OStriscia = mCurrCalcoloDS.ContH2OAlM * Lline.Lunghezza + mCurrCalcoloDS.ContH2O_Coll
+        Lline.ContH2OStriscia = mCurrCalcoloDS.ContH2OAlM * Lline.Lunghezza + mCurrCalcoloDS.ContH2OColl / bsLinee.Count
         Lline.PortStriscia = PortStriscia / mCurrCalcoloDS.NLinee
         ' This tests the stored type, not the local one remapped above.
         If mCurrCalcoloDS.TipoAndataRitorno = SbConstants.eTipoPosAttTermostriscia.eBSerire Then

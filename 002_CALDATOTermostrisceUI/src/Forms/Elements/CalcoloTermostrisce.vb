@@ -1078,8 +1078,8 @@ Namespace Forms.Elements
     End Function
 
     ''' <summary>
-    ''' Computes the per-metre output for one line of length Lungh. Unlike the other paths, RLLin
-    ''' here is not multiplied by kcal. DpStriscia and ContH2OStriscia cover the whole length, and
+    ''' Computes the per-metre output for one line of length Lungh, times kcal as in the other
+    ''' paths. DpStriscia and ContH2OStriscia cover the whole length, and
     ''' PortStriscia is the single-line flow. If the model cannot be loaded, the ByRef outputs keep
     ''' the values passed in.
     ''' </summary>
@@ -1101,7 +1101,7 @@ Namespace Forms.Elements
         Return
       End If
       DTrattaTermo = TempMand - dTemp / 2.0 - TempZona
-      RLLin = d.C1 * DTrattaTermo ^ Val(d.N1)
+      RLLin = kcal * d.C1 * DTrattaTermo ^ Val(d.N1)
 
       ' KDPunTerm keeps the single-line flow for PortStriscia and the drop formula, even after
       ' eBSerire multiplies DPunTerm by NLinee.

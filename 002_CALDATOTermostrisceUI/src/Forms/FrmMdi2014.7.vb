@@ -198,6 +198,7 @@ Partial Public Class FrmMdi2014
 
     Private Sub selectedReteChanged(sender As Object, e As EventArgs)
         mfrmRisultati.selectedReteChanged()
+        EnableNavImpianti_Calc_Ctrl()
     End Sub
 
     Private Sub btnDatiImpianto_Click(sender As Object, e As EventArgs) Handles btnDatiImpianto.Click

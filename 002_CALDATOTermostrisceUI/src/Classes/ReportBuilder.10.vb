@@ -95,10 +95,10 @@ Namespace Classes
             End Try
         End Sub
 
-        ''' <summary>The number of lines of a strip: its line rows, or the count the calculation stored.</summary>
+        ''' <summary>The number of lines of a strip: the Progressivo of its line rows, or the count stored.</summary>
         Private Function ComputeNumLineeByTermostriscia(id As Integer, idZona As Integer) As Integer
             With _termostrisceProvider.db
-                Dim n = .LunghezzaTermostrisce.Count(Function(l) l.IDCalc = id)
+                Dim n = .LunghezzaTermostrisce.Where(Function(l) l.IDCalc = id).Select(Function(l) l.Progressivo).Distinct().Count()
                 If n > 0 Then Return n
                 Return .DatiTermostrisce.Where(Function(t) t.ID = id AndAlso t.IdZona = idZona).Select(Function(t) t.NLinee).FirstOrDefault()
             End With
@@ -115,12 +115,12 @@ Namespace Classes
         End Function
 
         ''' <summary>
-        ''' Pressure drop of the strip's most unfavourable line; cnt becomes the number of different
-        ''' drops among its lines. Without line rows, the drop the calculation stored.
+        ''' Pressure drop of the strip's most unfavourable line, its subzone rows summed; cnt becomes the
+        ''' number of different drops among its lines. Without line rows, the drop the calculation stored.
         ''' </summary>
         Private Function ComputeDpLineaZona(id As Integer, idZona As Integer, ByRef cnt As Integer) As Double
             With _termostrisceProvider.db
-                Dim dps = .LunghezzaTermostrisce.Where(Function(l) l.IDCalc = id).Select(Function(l) l.DPStriscia).ToList()
+                Dim dps = .LunghezzaTermostrisce.Where(Function(l) l.IDCalc = id).GroupBy(Function(l) l.Progressivo).Select(Function(g) g.Sum(Function(l) l.DPStriscia)).ToList()
                 If dps.Count = 0 Then Return .DatiTermostrisce.Where(Function(t) t.ID = id AndAlso t.IdZona = idZona).Select(Function(t) t.DpLinea).FirstOrDefault()
                 cnt = dps.Select(Function(d) Math.Round(d)).Distinct().Count()
                 Return dps.Max()

@@ -75,9 +75,9 @@ Namespace Classes
                 .AddTab()
                 WriteText(CStr(ComputeNumLineeByTermostriscia(item.ID, itemZona.ID)), 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 .EndBold()
-                ' A TipoAndataRitorno of 2 appends the _StrisceDoppie label after the line count.
+                ' A TipoAndataRitorno of 3 appends the _StrisceDoppie label after the line count.
                 ' Any other value appends nothing.
-                WriteText(CStr(IIf(Not (item.TipoAndataRitorno = 2), "", " (" & ReportLabels._StrisceDoppie & ")")), 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+                WriteText(CStr(IIf(Not (item.TipoAndataRitorno = 3), "", " (" & ReportLabels._StrisceDoppie & ")")), 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 .NewLine(True)
 
                 .AddSpaceAfter(60)

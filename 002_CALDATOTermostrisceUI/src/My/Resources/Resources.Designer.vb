@@ -1224,7 +1224,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Altezza porta.
+        '''  Looks up a localized string similar to H max porta.
         '''</summary>
         Friend ReadOnly Property strLab_HPortaAerot() As String
             Get
@@ -1251,7 +1251,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Larghezza porta.
+        '''  Looks up a localized string similar to L max porta.
         '''</summary>
         Friend ReadOnly Property strLab_LPortaAerot() As String
             Get

@@ -89,11 +89,13 @@ Public Class frmConfiguratoreTabellare
                             CancelResetTimer.Start()
                             Exit Sub
                         Case DialogResult.Yes
-                            ' The project folder copy happens only if Update succeeds; on failure
+                            ' The project folder copy happens only if the input is saved; on failure
                             ' the close is cancelled and CanCloseChecked stays False, so the next
                             ' close asks again.
-                            If _frmMdiParent.ProjectDataGenerali.PlantInput.InputManager.Update(_SqLiteDbManagerTmp) Then
+                            If _frmMdiParent.ProjectDataGenerali.PlantInput.InputManager.Save(_SqLiteDbManagerTmp) Then
                                 UpdatePrjDb()
+                                ' The project's database now holds the changes: the project asks to be saved.
+                                Modified = True
                                 ' Marks the question as answered, so another FormClosing in the
                                 ' same close does not prompt twice.
                                 CanCloseChecked = True

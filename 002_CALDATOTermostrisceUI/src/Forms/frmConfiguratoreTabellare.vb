@@ -94,6 +94,8 @@ Public Class frmConfiguratoreTabellare
                             ' close asks again.
                             If _frmMdiParent.ProjectDataGenerali.PlantInput.InputManager.Save(_SqLiteDbManagerTmp) Then
                                 UpdatePrjDb()
+                                ' The project's database now holds the changes: the project asks to be saved.
+                                Modified = True
                                 ' Marks the question as answered, so another FormClosing in the
                                 ' same close does not prompt twice.
                                 CanCloseChecked = True

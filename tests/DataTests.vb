@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 Imports CALDATO.Termostrisce.UI.Classes
 Imports CALDATO.Termostrisce.UI.Managers
 Imports CALDATO.Termostrisce.UI.Modules.SbConstants

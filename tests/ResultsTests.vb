@@ -1,41 +1,14 @@
-Imports System.IO.Compression
-Imports System.Windows.Forms
 Imports Termostrisce_net
-Imports CALDATO.Termostrisce.UI.Forms
 
 ''' <summary>
 ''' A drawn plant opened in the main window: the results window sizes and verifies its networks as
 ''' the Calcola and Ricalcola buttons have it do, a pipe size is changed in the sections grid, and
 ''' the graphic input runs a command on the drawing.
 ''' </summary>
-<Collection("Main window")>
 Public Class ResultsTests
-    Implements IDisposable
+    Inherits MainWindowTest
 
-    ''' <summary>The main window with the close command of its ribbon.</summary>
-    Private Class MainWindow
-        Inherits FrmMdi2014
-
-        Public Function CloseCommand() As Boolean
-            Modified = False
-            Return CloseProject()
-        End Function
-    End Class
-
-    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "termo_results_" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _settings As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-    Private ReadOnly _manager As frmMain
-    Private ReadOnly _window As New MainWindow()
-
-    Public Sub New()
-        Directory.CreateDirectory(_folder)
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(_folder, "config"))
-        _manager = New frmMain()
-        _window.CreateProject()
-        _window.ManagerForm = _manager
-        _window.Show()
-        Application.DoEvents()
-    End Sub
+    Private ReadOnly _window As MainWindow = ShowWindow()
 
     ''' <summary>
     ''' A project file with one zone, its two strip lines (900 and 300 kg/h) and a unit heater
@@ -44,9 +17,7 @@ Public Class ResultsTests
     ''' return network, with the pipes given (0 = none yet). The project is opened.
     ''' </summary>
     Private Sub ApriProgetto(ParamArray tubi() As Integer)
-        Dim file = Path.Combine(_folder, "capannone.TERMO")
-        Using db As New ProjectDb()
-            db.Execute(
+        Dim file = ProjectFile("capannone.TERMO",
                 "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('', 'Capannone', '', '', '', 80, 10, 1, 1, 1, 'm', '%.3f', '0.5', 20);" &
                 "INSERT INTO DatiPiani VALUES (0, 'Piano terra', 0);" &
                 "INSERT INTO DatiZone (Zona, NumeroPiano, IDUnivoco, Descrizione, SupPianta, Altezza, Volume, Temperatura, Fabbisogno, TipoDiCalcolo, Lunghezza, Larghezza) VALUES (1, 0, 'Z1', 'Magazzino', 800, 6, 4800, 18, 14000, 0, 40, 20);" &
@@ -62,10 +33,6 @@ Public Class ResultsTests
                 "SELECT 'R' || DBCID, Piano, 4, TipoTratto, TipoTrattoDSerie, Gruppo, IDArchTubo, NI, PianoI, NF, PianoF, Lunghezza FROM Tratti;",
                 CInt(enumWhichTERMONTT.NTT_PIniRete), CInt(enumWhichTERMONTT.NTT_Undefined), CInt(enumWhichTERMONTT.NTT_Termostriscia),
                 CInt(enumWhichTERMONTT.NTT_UnitaSbarramento), tubi(0), tubi(1), tubi(2), tubi(3))
-            Using zip = ZipFile.Open(file, ZipArchiveMode.Create)
-                zip.CreateEntryFromFile(db.File, "DbSbTermostrisce.sqlite")
-            End Using
-        End Using
         Assert.True(_window.OpenProject(file))
     End Sub
 
@@ -77,7 +44,7 @@ Public Class ResultsTests
     End Function
 
     Private Shared Function Sezioni(ris As frmRisultati) As DataGridView
-        Return DirectCast(ris.TrattiTab.Controls.Find("gridTratti", True)(0), DataGridView)
+        Return Find(Of DataGridView)(ris.TrattiTab, "gridTratti")
     End Function
 
     Private Shared Function Cella(ris As frmRisultati, riga As Integer, colonna As String) As String
@@ -146,20 +113,10 @@ Public Class ResultsTests
         Assert.True(_window.CmdBar.Visible)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ' The window's focus timer (500 ms from its load) ticks once before it goes.
-        Dim until = Date.Now.AddMilliseconds(700)
-        Do While Date.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+    Public Overrides Sub Dispose()
+        ' The project is let go unsaved before its window goes.
+        _window.Modified = False
         _window.CloseCommand()
-        _window.Dispose()
-        _manager.Dispose()
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _settings)
-        Data.SQLite.SQLiteConnection.ClearAllPools()
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        Directory.Delete(_folder, True)
+        MyBase.Dispose()
     End Sub
 End Class

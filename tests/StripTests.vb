@@ -1,12 +1,7 @@
-Imports System.Windows.Forms
 Imports CALDATO.Termostrisce.UI.Classes
-Imports CALDATO.Termostrisce.UI.Forms
 Imports CALDATO.Termostrisce.UI.Forms.Elements
 Imports CALDATO.Termostrisce.UI.Modules.SbConstants
 Imports CALDATO.Termostrisce.UI.Services
-
-' Tests that answer the program's dialogs look for them among all open forms: they run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' The strip calculation of a zone and its line editor on the shipped catalogue, joined as the strip
@@ -14,7 +9,7 @@ Imports CALDATO.Termostrisce.UI.Services
 ''' execution, 18 mm tubes), the zone, the strip and the catalogue.
 ''' </summary>
 Public Class StripTests
-    Implements IDisposable
+    Inherits MainWindowTest
 
     Private ReadOnly lavoro As New ProjectDb()
     Private ReadOnly archivio As New ProjectDb("DbSbCatalogo")
@@ -39,25 +34,6 @@ Public Class StripTests
 
     Private Function Calcolatore(s As CalcoloDuckStrip, Optional sottozone As BindingSource = Nothing) As CalcoloTermostrisce
         Return New CalcoloTermostrisce(mdi) With {.SqLiteDbManagerArchivio = dbArch, .SqLiteDbManagerTmp = dbLav, .CurrZona = zona, .CurrTermostriscia = s, .Sottozone = sottozone}
-    End Function
-
-    ''' <summary>Closes the next message box the program shows and returns its text.</summary>
-    Private Shared Function Messaggio() As List(Of String)
-        Dim testi As New List(Of String)
-        Dim tmr As New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
-                                         tmr.Stop()
-                                         Dim campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                         testi.Add(CStr(campo?.GetValue(f)))
-                                         f.Close()
-                                         Return
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return testi
     End Function
 
     ''' <summary>
@@ -126,7 +102,7 @@ Public Class StripTests
         s.Model = "DS 600"
         Assert.True(Calcolatore(s).Calcolo())
         Dim dialogo As New frmTermostriscia With {.FrmMdiParent = mdi, .CurrentZona = zona}
-        Dim testi = Messaggio()
+        Dim testi = Answer(Of Form)(Sub(box) box.Close())
         Dim eccessiva As Boolean
         Assert.False(dialogo.controllaPortataPerTuboTS(s, True, eccessiva))
         Assert.True(eccessiva)
@@ -137,7 +113,7 @@ Public Class StripTests
     Private Function LineeModificate(riga As Integer, lunghezza As String) As frmEditLineeTermostrisce
         Dim dialogo As New frmEditLineeTermostrisce With {.FrmMdiParent = mdi, .SqLiteDbManagerTmp = dbLav, .SqLiteDbManagerArchivio = dbArch, .CurrZona = zona}
         dialogo.Show()
-        Dim griglia = DirectCast(dialogo.Controls.Find("grdLinee", True)(0), DataGridView)
+        Dim griglia = Find(Of DataGridView)(dialogo, "grdLinee")
         griglia.CurrentCell = griglia.Rows(riga).Cells("colLung")
         griglia.BeginEdit(True)
         griglia.EditingControl.Text = lunghezza
@@ -155,8 +131,8 @@ Public Class StripTests
         Assert.True(mdi.ProjectDataGenerali.PlantInput.SaveCalcoloDuckStrip(s, dbLav))
         Assert.True(calcolo.salvaLineeStrisce(Nothing))
         Using dialogo = LineeModificate(0, "36")
-            Assert.Equal(51382.0, DirectCast(dialogo.Controls.Find("txtResaTot", True)(0), Valvano.uecText).TextD, 0)
-            DirectCast(dialogo.Controls.Find("btnOK", True)(0), Button).PerformClick()
+            Assert.Equal(51382.0, Find(Of Valvano.uecText)(dialogo, "txtResaTot").TextD, 0)
+            Find(Of Button)(dialogo, "btnOK").PerformClick()
             Assert.Equal(DialogResult.OK, dialogo.DialogResult)
         End Using
         Dim letto As CalcoloDuckStrip = Nothing
@@ -171,9 +147,9 @@ Public Class StripTests
     Public Sub LineUnderTwoMetresIsRefused()
         ' The second subzone leaves room for a strip of 1 m only.
         StrisciaInSerie(19, 1)
-        Dim testi = Messaggio()
+        Dim testi = Answer(Of Form)(Sub(box) box.Close())
         Using dialogo = LineeModificate(0, "15")
-            DirectCast(dialogo.Controls.Find("btnOK", True)(0), Button).PerformClick()
+            Find(Of Button)(dialogo, "btnOK").PerformClick()
             Assert.Equal(DialogResult.None, dialogo.DialogResult)
         End Using
         Assert.Single(testi)
@@ -181,9 +157,10 @@ Public Class StripTests
         Assert.Equal("0", dbLav.ExecuteScalar("SELECT COUNT(*) FROM LunghezzaStriscie WHERE Lunghezza = 15"))
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         mdi.Dispose()
         lavoro.Dispose()
         archivio.Dispose()
+        MyBase.Dispose()
     End Sub
 End Class

@@ -1,7 +1,5 @@
 Imports System.Reflection
-Imports System.Windows.Forms
 Imports CALDATO.Termostrisce.UI.Classes
-Imports CALDATO.Termostrisce.UI.Forms
 Imports CALDATO.Termostrisce.UI.Services
 
 ''' <summary>
@@ -9,46 +7,7 @@ Imports CALDATO.Termostrisce.UI.Services
 ''' configurator with its zone, demand and unit-heater dialogs, and the zone accessories of the summary.
 ''' </summary>
 Public Class TabularInputTests
-    Implements IDisposable
-
-    Private Class MainWindow
-        Inherits FrmMdi2014
-
-        Public Function NewProjectCommand() As Boolean
-            Return NewProject()
-        End Function
-
-        Public Function SaveCommand(file As String) As Boolean
-            _PrjManager.OriginalDocFile = file
-            Dim cancelled As Boolean
-            Return SaveProject(False, False, cancelled)
-        End Function
-
-        Public Function CloseCommand() As Boolean
-            Return CloseProject()
-        End Function
-    End Class
-
-    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "termo_tab_" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _settings As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-    Private ReadOnly _manager As frmMain
-    Private ReadOnly _windows As New List(Of MainWindow)
-
-    Public Sub New()
-        Directory.CreateDirectory(_folder)
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(_folder, "config"))
-        _manager = New frmMain()
-    End Sub
-
-    Private Function ShowWindow() As MainWindow
-        Dim w As New MainWindow()
-        w.CreateProject()
-        w.ManagerForm = _manager
-        w.Show()
-        Application.DoEvents()
-        _windows.Add(w)
-        Return w
-    End Function
+    Inherits MainWindowTest
 
     ''' <summary>A new project with tabular input, as the new-project dialog makes it.</summary>
     Private Function NewTabularProject() As MainWindow
@@ -68,32 +27,6 @@ Public Class TabularInputTests
         Return w.ECChilds.OfType(Of frmConfiguratoreTabellare).Last()
     End Function
 
-    ''' <summary>Answers the first shown modal form of type T (and not excluded) with act; returns its texts.</summary>
-    Private Shared Function Answer(Of T As Form)(act As Action(Of T), Optional except As Form = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim tmr As New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                     If TypeOf f Is T AndAlso f IsNot except AndAlso f.Visible AndAlso f.Modal Then
-                                         tmr.Stop()
-                                         seen.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                         act(DirectCast(f, T))
-                                         Return
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return seen
-    End Function
-
-    Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
-    Private Shared Sub SetText(f As Control, name As String, value As String)
-        Find(Of Valvano.uecText)(f, name).TextS = value
-    End Sub
-
     Private Shared Function Zones(db As SqlDatabaseProvider) As List(Of Zona)
         Dim bs As BindingSource = Nothing
         Assert.True(New PlantInput().LoadAllZone(db, bs))
@@ -102,7 +35,7 @@ Public Class TabularInputTests
 
     <Fact>
     Public Sub GeneralDataAreStoredAndShownAgainWithATooLowSupplyTemperatureRefused()
-        Dim file = Path.Combine(_folder, "dati.TERMO")
+        Dim file = Path.Combine(Folder, "dati.TERMO")
         Dim w = NewTabularProject()
         Dim tab = w.ECChilds.OfType(Of frmDatiGenerali).Single().frmDatiGeneraliTab
         SetText(tab, "txtIndirizzo", "Via Roma 1")
@@ -227,22 +160,5 @@ Public Class TabularInputTests
 
         Dim righe = w.SqLiteDbManager.GetDataTable("SELECT z.Zona, a.IDCategory, a.Quantity FROM DatiAccessori a INNER JOIN DatiZone z ON z.ID = a.IDZona ORDER BY z.Zona").Rows
         Assert.Equal({"1 1 8", "2 3 2"}, righe.Cast(Of DataRow).Select(Function(r) $"{r(0)} {r(1)} {CDbl(r(2))}"))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Dim until = Date.Now.AddMilliseconds(700)
-        Do While Date.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        For Each w In _windows
-            w.Dispose()
-        Next
-        _manager.Dispose()
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _settings)
-        Data.SQLite.SQLiteConnection.ClearAllPools()
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        Directory.Delete(_folder, True)
     End Sub
 End Class

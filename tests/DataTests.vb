@@ -3,7 +3,7 @@ Imports CALDATO.Termostrisce.UI.Managers
 Imports CALDATO.Termostrisce.UI.Modules.SbConstants
 Imports CALDATO.Termostrisce.UI.Services
 
-''' <summary>Unit heaters and zones as the input forms calculate, save and read them.</summary>
+''' <summary>Unit heaters as the input forms calculate, save and update them.</summary>
 Public Class DataTests
 
     <Fact>
@@ -32,34 +32,6 @@ Public Class DataTests
             Dim righe = dbLav.GetDataTable("SELECT Resa FROM DatiUSP").Rows
             Assert.Equal(1, righe.Count)
             Assert.Equal(20000.0, CDbl(righe(0)(0)))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ZonaWithItsStripAndLinesIsSavedAndReadBack()
-        Using lavoro As New ProjectDb()
-            Dim db = SqlDatabaseProvider.GetInstance(lavoro.File, "")
-            Dim impianto As New PlantInput
-            Dim zona As New Zona With {.pz = 1, .Descrizione = "Officina", .Lunghezza = 40, .Larghezza = 20, .Altezza = 6, .Temperatura = 15, .Fabbisogno = 26000}
-            Assert.True(impianto.SaveZona(zona, db))
-            Dim calcolo As New CalcoloDuckStrip With {.IDZona = zona.ID, .Model = "DS 600", .NLinee = 2, .LunghezzaLinee = 40, .ResaTot = 26160}
-            calcolo.TipoAndataRitorno = eTipoPosAttTermostriscia.eBLatiOpposti
-            Assert.True(impianto.SaveCalcoloDuckStrip(calcolo, db))
-            For n = 1 To 2
-                calcolo.AddLineaDuckStrip(New LineaDuckStrip With {.IDCalc = calcolo.IDCalc, .Progressivo = n, .NumeroLinea = n, .Numero = "1-" & n, .Lunghezza = 40, .ResaStriscia = 13080})
-            Next
-            Assert.True(calcolo.SaveLineeDuckStrip(db))
-
-            Dim zone As BindingSource = Nothing
-            Assert.True(impianto.LoadAllZone(db, zone))
-            Assert.Equal("Officina", DirectCast(zone(0), Zona).Descrizione)
-            Dim letto As CalcoloDuckStrip = Nothing
-            Assert.True(impianto.LoadCalcoloDuckStripInZona(zona.ID, db, letto))
-            Assert.Equal("DS 600", letto.Model)
-            Assert.Equal(eTipoPosAttTermostriscia.eBLatiOpposti, letto.TipoAndataRitorno)
-            Assert.Equal(26160.0, letto.ResaTot)
-            Assert.Equal({"1-1", "1-2"}, letto.LineeDuckStrip.Select(Function(l) l.Numero))
-            Assert.Equal(13080.0, letto.LineeDuckStrip(1).ResaStriscia)
         End Using
     End Sub
 End Class

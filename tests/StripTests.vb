@@ -137,6 +137,7 @@ Public Class StripTests
         End Using
         Dim letto As CalcoloDuckStrip = Nothing
         Assert.True(mdi.ProjectDataGenerali.PlantInput.LoadCalcoloDuckStripInZona(zona.ID, dbLav, letto))
+        Assert.Equal(eTipoPosAttTermostriscia.eBLatiOpposti, letto.TipoAndataRitorno)
         Assert.Equal({36, 30, 30}, letto.LineeDuckStrip.Select(Function(l) l.Lunghezza))
         Assert.Equal(19268.2, letto.LineeDuckStrip(0).ResaStriscia, 1)
         Assert.Equal(51382.0, letto.ResaTot, 0)

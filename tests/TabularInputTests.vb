@@ -65,8 +65,9 @@ Public Class TabularInputTests
     End Sub
 
     <Fact>
-    Public Sub ZoneGetsItsAreaAndVolumeAndIsRefusedWithNoArea()
-        Dim conf = OpenConfigurator(NewTabularProject())
+    Public Sub ZoneGetsItsAreaAndVolumeIsRefusedWithNoAreaAndIsSavedWithTheProject()
+        Dim w = NewTabularProject()
+        Dim conf = OpenConfigurator(w)
         Dim messages As List(Of String) = Nothing
         Answer(Of frmZona)(Sub(z)
                                messages = Answer(Of Form)(Sub(f) f.Close(), z)
@@ -96,6 +97,15 @@ Public Class TabularInputTests
                            End Sub)
         conf.editZona()
         Assert.Equal("Magazzino", following)
+
+        ' Closed with Yes (Mono's message box buttons give no DialogResult: found by their text).
+        Dim question = Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+        conf.Close()
+        Application.DoEvents()
+        Assert.Single(question)
+        Assert.DoesNotContain(conf, w.ECChilds)
+        Assert.True(w.Modified)
+        Assert.Equal({"Officina", "Magazzino"}, Zones(w.SqLiteDbManager).Select(Function(z) z.Descrizione))
     End Sub
 
     <Fact>

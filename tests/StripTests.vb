@@ -145,6 +145,17 @@ Public Class StripTests
     End Sub
 
     <Fact>
+    Public Sub SeriesStripWaterAddsUpToItsTotalOnTheLinesAndInTheLineEditor()
+        ' The collector water is shared over the 3 x 2 line rows, and kept when a length is typed again.
+        Dim s = StrisciaInSerie(19, 12)
+        Dim righe = dbLav.GetDataTable("SELECT ContH2OStriscia FROM LunghezzaStriscie").Rows.Cast(Of DataRow)
+        Assert.Equal(s.ContH2OTot, righe.Sum(Function(r) CDbl(r(0))), 3)
+        Using dialogo = LineeModificate(0, "19")
+            Assert.Equal(s.ContH2OTot, Find(Of Valvano.uecText)(dialogo, "txtContH2O").TextD, 1)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LineUnderTwoMetresIsRefused()
         ' The second subzone leaves room for a strip of 1 m only.
         StrisciaInSerie(19, 1)

@@ -98,6 +98,17 @@ Public Class ResultsTests
     End Sub
 
     <Fact>
+    Public Sub NavigatorButtonsFollowTheNetworkChosenInTheList()
+        ApriProgetto(0, 0, 0, 0)
+        Risultati()
+        Dim navigatore = DirectCast(GetType(FrmMdi2014).GetProperty("pnlImpiantiCalcoli", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_window), Control)
+        ' The second of the two networks (return) picked in the list: the last one.
+        Find(Of ComboBox)(navigatore, "cmbImpiantiTabCalcoli").SelectedIndex = 1
+        Assert.True(Find(Of Button)(navigatore, "btnImpiantiPrev_Calc").Enabled)
+        Assert.False(Find(Of Button)(navigatore, "btnImpiantiNext_Calc").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub GraphicInputZoomsItsDrawingAndClosesBackToTheProject()
         ApriProgetto(0, 0, 0, 0)
         _window.ShowChildForm(300, False)

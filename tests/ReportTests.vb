@@ -20,9 +20,9 @@ Public Class ReportTests
         "INSERT INTO Tratti (DBCID, Piano, TipoRete, TipoTratto, TipoTrattoDSerie, Gruppo, IDArchTubo, NI, PianoI, NF, PianoF, Lunghezza, Portata, Velocita, DPTubo, DPAccid, DPBil, DPTermo, DPValle) VALUES ('', 0, 2, 2, 0, 1, 4, 1, 0, 2, 0, 12.5, 4820, 0.95, 350, 40, 0, 900, 0), ('', 0, 2, 2, 0, 1, 3, 2, 0, 3, 0, 8, 1720, 0.62, 120, 15, 180, 700, 0), ('', 0, 4, 3, 0, 1, 4, 3, 0, 1, 0, 20.5, 4820, 0.95, 520, 60, 0, 0, 0);" &
         "INSERT INTO DatiAccessori (IDZona, IDCategory, Quantity) VALUES (1, 1, 8), (2, 1, 6);"
 
-    Private Shared Function Report(moltiplicatorePrezziNetti As Double, dettaglioRete As Boolean) As String
+    Private Shared Function Report(moltiplicatorePrezziNetti As Double, dettaglioRete As Boolean, Optional modifiche As String = "") As String
         Using work As New ProjectDb(), catalogo As New ProjectDb("DbSbCatalogo")
-            work.Execute(Progetto)
+            work.Execute(Progetto & modifiche)
             Dim target = Path.Combine(work.Folder, "report.rtf")
             Dim rb = ReportBuilder.GetInstance(target, SqlDatabaseProvider.GetInstance(work.File, ""), SqlDatabaseProvider.GetInstance(catalogo.File, ""))
             rb.Create("Capannone", New ProjectDataGenerali(), moltiplicatorePrezziNetti, True, True, dettaglioRete, True)
@@ -63,5 +63,18 @@ Public Class ReportTests
         Assert.Equal(0, GroupDepth(rtf))
         Assert.Contains("36500", rtf)
         Assert.DoesNotContain("5432", rtf)
+    End Sub
+
+    <Fact>
+    Public Sub SeriesStripLinesCountedOnceAndPairedStripsNoted()
+        ' Zone 1's two lines paired; zone 2's strip 3 lines in series over two subzones, a row each.
+        Dim rtf = Report(1, False,
+            "UPDATE DatiTermostrisce SET TipoAndataRitorno = 3 WHERE IDZona = 1;" &
+            "UPDATE DatiTermostrisce SET TipoAndataRitorno = 1, NLinee = 3 WHERE IDZona = 2; DELETE FROM LunghezzaStriscie WHERE IDCalc = 2;" &
+            "INSERT INTO LunghezzaStriscie (IDCalc, IDSZona, ProgrDSerie, DBCID, NumeroLinea, Piano, Orientamento, TipoAndataRitorno, Lunghezza, Verso, Progressivo, Numero, DPStriscia, ResaStriscia, PortataStriscia, ContH2OStriscia) " &
+            "SELECT 2, s, s, '', p, 0, 0, 1, 15, 0, p, '2-' || p, 350, 3333, 573, 6.7 FROM (SELECT 1 AS p UNION SELECT 2 UNION SELECT 3), (SELECT 1 AS s UNION SELECT 2);")
+        Dim linee = Text.RegularExpressions.Regex.Matches(rtf, "Numero di linee\\tab (.*?)\\par").Cast(Of Text.RegularExpressions.Match).
+            Select(Function(m) Text.RegularExpressions.Regex.Replace(m.Groups(1).Value, "\\[a-z]+\d* ?", "").Trim())
+        Assert.Equal({"2 (doppie)", "3"}, linee)
     End Sub
 End Class

@@ -104,9 +104,9 @@ Namespace Classes
             End With
         End Function
 
-        ''' <summary>Water flow of the whole strip [kg/h], as the calculation stored it.</summary>
+        ''' <summary>Water flow of the whole strip [kg/h], as the calculation stored it, to two decimals as the grids show it.</summary>
         Private Function ComputePortataTotale(id As Integer) As Double
-            Return _termostrisceProvider.db.DatiTermostrisce.Where(Function(t) t.ID = id).Select(Function(t) t.PortataTot).FirstOrDefault()
+            Return Math.Round(_termostrisceProvider.db.DatiTermostrisce.Where(Function(t) t.ID = id).Select(Function(t) t.PortataTot).FirstOrDefault(), 2)
         End Function
 
         ''' <summary>Water content of the whole strip [dm³], as the calculation stored it.</summary>

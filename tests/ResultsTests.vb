@@ -113,6 +113,16 @@ Public Class ResultsTests
         Assert.True(_window.CmdBar.Visible)
     End Sub
 
+    <Fact>
+    Public Sub LegendsTabShowsWithTheResultsDrawingOnly()
+        Dim legende = DirectCast(GetType(FrmMdi2014).GetProperty("RibbbonTabLegende", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(_window), RibbonTab)
+        Assert.False(legende.Visible)
+
+        ApriProgetto(0, 0, 0, 0)
+        Risultati()
+        Assert.True(legende.Visible)
+    End Sub
+
     Public Overrides Sub Dispose()
         ' The project is let go unsaved before its window goes.
         _window.Modified = False

@@ -1021,7 +1021,7 @@ Partial Class FrmMdi2014
         'RibbbonTabLegende
         '
         Me.RibbbonTabLegende.Panels.Add(Me.TabStripPageLegende)
-        Me.RibbbonTabLegende.Tag = "0"
+        Me.RibbbonTabLegende.Tag = "64"
         resources.ApplyResources(Me.RibbbonTabLegende, "RibbbonTabLegende")
         '
         'TabStripPageLegende

@@ -1367,10 +1367,10 @@ Public Class frmRisultati
         Return Me.IGAView.IGAPrintDrawing() = 0
     End Function
     ''' <summary>
-    ''' Modified is assigned on every call: True when the dialog returns 0, False otherwise.
+    ''' A floor distance chosen in the dialog (0) marks the project modified.
     ''' </summary>
     Public Sub CambiaDistPiani()
-        _frmMdiParent.Modified = (Me.IGAView.IGAChooseViewCoordZMultiplier() = 0)
+        If Me.IGAView.IGAChooseViewCoordZMultiplier() = 0 Then _frmMdiParent.Modified = True
     End Sub
 
 #Region "Menu di zoom presente sul tasto destro del mouse"

@@ -279,6 +279,11 @@ Public Class frmInputGrafico
         ReportWorkStatus()
     End Sub
 
+    ''' <summary>A zoom that ends also ends the zoom-window mode its button shows.</summary>
+    Private Sub IGARete_IGAEndZoom(sender As Object, e As EventArgs) Handles IGARete.IGAEndZoom
+        _ParentFrm.btnZoomWINDOW.Checked = False
+    End Sub
+
     ''' <summary>Every action is reported to the main window; the 3D orbit also switches the orbiter state.</summary>
     Private Sub IGARete_IGAAction(sender As Object, e As AxObriMex._DEcIGAEvents_IGAActionEvent) Handles IGARete.IGAAction
         _ParentFrm.IGAActionInProgress(e.actionType, e.actionStatus)

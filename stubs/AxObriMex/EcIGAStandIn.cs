@@ -1,6 +1,6 @@
 // Stand-in for the CAD control's drawing area (EcIGA, hosted by AxEcIGA): it keeps the work, view, zoom,
 // floor (those of the work's IGA.ini), selection and colour state its callers read back and raises the
-// matching events; it draws no plant.
+// matching events; it draws no plant, so it prints a plain surface and exports empty DXF drawings.
 namespace AxObriMex
 {
     using System;
@@ -347,25 +347,68 @@ namespace AxObriMex
             return enumIGARetVal.IGA_SUCCESS;
         }
 
-        // Nothing is drawn, so there is nothing to export or print, and no dialog to confirm.
+        // The exports write what is drawn, which is nothing here: a DXF with an empty entities
+        // section, one per floor of the work (PIANO<id>.DXF) in the plants folder. 0 when written.
         public int IGAExportDXFPlants(string plantsFolder, string showDBSToAdd)
         {
-            return 1;
+            if (!workOpen)
+            {
+                return 1;
+            }
+            int result = 0;
+            foreach (int floor in floors)
+            {
+                result |= WriteDXF(Path.Combine(plantsFolder, "PIANO" + floor + ".DXF"));
+            }
+            return result;
         }
 
         public int IGAExportDXFAsson(string assonFileName, string showDBSToAdd)
         {
-            return 1;
+            return workOpen ? WriteDXF(assonFileName) : 1;
         }
 
+        // Prints the draw area's surface on the printer the user picks. 0 when printed or cancelled.
         public int IGAPrintDrawing()
         {
-            return 1;
+            using (var document = new System.Drawing.Printing.PrintDocument())
+            using (var dialog = new System.Windows.Forms.PrintDialog())
+            {
+                dialog.Document = document;
+                if (dialog.ShowDialog(Host) != System.Windows.Forms.DialogResult.OK)
+                {
+                    return 0;
+                }
+                document.PrintPage += (sender, e) => Paint(e.Graphics, e.MarginBounds);
+                try
+                {
+                    document.Print();
+                    return 0;
+                }
+                catch (Exception)
+                {
+                    return 1;
+                }
+            }
         }
 
+        // The control's floor distance dialog is not rebuilt: nothing is chosen (1).
         public int IGAChooseViewCoordZMultiplier()
         {
             return 1;
+        }
+
+        private static int WriteDXF(string fileName)
+        {
+            try
+            {
+                File.WriteAllText(fileName, "0\nSECTION\n2\nENTITIES\n0\nENDSEC\n0\nEOF\n");
+                return 0;
+            }
+            catch (Exception)
+            {
+                return 1;
+            }
         }
 
         // The floors of an opened work are those its IGA.ini lists: [IMPOSTAZIONI] PIANI, [PIANOn] ID.

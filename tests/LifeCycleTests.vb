@@ -27,6 +27,21 @@ Public Class LifeCycleTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheWindowAsksToSaveAChangedProjectOnly()
+        Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
+        For Each cambiato In {True, False}
+            Dim w = ShowWindow()
+            Assert.True(w.OpenProject(file))
+            If cambiato Then SetText(w.ECChilds.OfType(Of frmDatiGenerali).Single().frmDatiGeneraliTab, "txtNote", "prova")
+            Pause(700)
+            Dim question = Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "No").PerformClick())
+            w.Close()
+            Assert.Equal(If(cambiato, 1, 0), question.Count)
+            Assert.True(w.IsDisposed)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub OlderProjectFileIsUpgradedOnOpen()
         ' A 5.0 project: the general data before the pump and water-content columns.
         Dim file = ProjectFile("vecchio.TERMO", "DROP TABLE DatiGenerali; UPDATE _Info SET Versione = 5.0;" &

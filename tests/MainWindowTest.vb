@@ -107,16 +107,21 @@ Public MustInherit Class MainWindowTest
         Find(Of Valvano.uecText)(f, name).TextS = value
     End Sub
 
+    ''' <summary>Lets the window's events run for a while (its focus timer ticks 500 ms after its load).</summary>
+    Protected Shared Sub Pause(ms As Integer)
+        Dim until = Date.Now.AddMilliseconds(ms)
+        Do While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         For Each t In _timers
             t.Dispose()
         Next
         ' The windows' focus timer (500 ms from their load) ticks once before they go.
-        Dim until = Date.Now.AddMilliseconds(If(_windows.Count = 0, 0, 700))
-        Do While Date.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        Pause(If(_windows.Count = 0, 0, 700))
         For Each w In _windows
             w.Dispose()
         Next

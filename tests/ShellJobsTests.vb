@@ -24,15 +24,6 @@ Public Class ShellJobsTests
         Return DirectCast(GetType(FrmMdi2014).GetProperty(nome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(w), RibbonButton)
     End Function
 
-    ''' <summary>Lets the window's events run for a while (its focus timer ticks 500 ms after its load).</summary>
-    Private Shared Sub Pause(ms As Integer)
-        Dim until = Date.Now.AddMilliseconds(ms)
-        Do While Date.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     Private Shared Function Inside(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Inside(x)))
     End Function
@@ -59,9 +50,7 @@ Public Class ShellJobsTests
         Assert.True(w.CmdBar.Visible)
         Assert.Equal(ECDocking.DockState.DockLeft, w.CmdBar.DockState)
 
-        ' Closing asks about the project's changes: left unsaved.
         Pause(700)
-        Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "No").PerformClick())
         Manager.Close()
         Assert.True(w.IsDisposed)
         Assert.True(Manager.IsDisposed)

@@ -618,6 +618,12 @@ Namespace ECTemplate
             If _ManagerForm IsNot Nothing Then _ManagerForm.RefreshWindowLists()
         End Sub
 
+        ''' <summary>Mono runs this as the window closes, validating every control of every page (where
+        ''' Windows validates the focused one); the closing steps below look after the project.</summary>
+        Public Overrides Function ValidateChildren() As Boolean
+            Return True
+        End Function
+
         ''' <summary>BeforeOnClosing first, then the open project is closed; either may keep the window
         ''' open.</summary>
         Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)

@@ -145,6 +145,21 @@ Public Class StripTests
     End Sub
 
     <Fact>
+    Public Sub LineEditorRecalculatesWithTheStripsExecutionAndTubes()
+        ' Special execution, 28 mm tubes: a length typed again leaves the strip's output as calculated.
+        mdi.ProjectDataGenerali.TipoEsecuzione = eTipoEsecuzione.eSpeciale
+        mdi.ProjectDataGenerali.TipoDiamTermo = eTipoDiamTermo.eDN28
+        Dim s = Striscia(eTipoPosAttTermostriscia.eBLatiOpposti, ETipoCalcoloTermostriscia.eAuto)
+        Dim calcolo = Calcolatore(s)
+        Assert.True(calcolo.Calcolo())
+        Assert.True(mdi.ProjectDataGenerali.PlantInput.SaveCalcoloDuckStrip(s, dbLav))
+        Assert.True(calcolo.salvaLineeStrisce(Nothing))
+        Using dialogo = LineeModificate(0, "38")
+            Assert.Equal(s.ResaTot, Find(Of Valvano.uecText)(dialogo, "txtResaTot").TextD, 0)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SeriesStripWaterAddsUpToItsTotalOnTheLinesAndInTheLineEditor()
         ' The collector water is shared over the 3 x 2 line rows, and kept when a length is typed again.
         Dim s = StrisciaInSerie(19, 12)

@@ -1097,6 +1097,7 @@ Namespace Forms.Elements
       Dim KDPunTerm As Double, DPunTerm As Double, GLinTubo As Double
       Dim espDP As Double
       d.Model = modello
+      d.IDDatiArch = mCurrCalcoloDS.IDDatiArch
       If Not cfr.LoadModelloDuckStrip(d, _sqLiteDbManagerArchivio) Then
         Return
       End If

@@ -256,6 +256,12 @@ Namespace Valvano
             MyBase.OnLeave(e)
         End Sub
 
+        ' As on Windows, a field reached with Tab has its text selected, so typing replaces it.
+        Protected Overrides Sub [Select](ByVal directed As Boolean, ByVal forward As Boolean)
+            MyBase.Select(directed, forward)
+            If directed Then SelectAll()
+        End Sub
+
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             If IsNumber AndAlso Not IsKeyAllowed(_controlType, MyBase.Text, SelectionStart, SelectionLength, e.KeyChar) Then e.Handled = True
             MyBase.OnKeyPress(e)

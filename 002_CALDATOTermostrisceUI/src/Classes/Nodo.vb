@@ -309,43 +309,35 @@ Namespace Classes
             End If
         End Sub
 
-        Public Function AzzeraCalcoli(ByVal bAlsoDiametri As Boolean) As Boolean
-            Dim res As Boolean = True
+        ''' <summary>
+        ''' Runs passo on each child node in turn (passo goes on into the child's subtree); False at
+        ''' the first that fails.
+        ''' </summary>
+        Private Function PerFigli(ByVal passo As Func(Of Nodo, Boolean)) As Boolean
             If mNodiFigli IsNot Nothing Then
                 For Each nd As Nodo In mNodiFigli
-                    res = nd.mTrattoMonte.AzzeraCalcoli(bAlsoDiametri) AndAlso nd.AzzeraCalcoli(bAlsoDiametri)
-                    If Not res Then Exit For
+                    If Not passo(nd) Then Return False
                 Next
             End If
-            Return res
+            Return True
+        End Function
+
+        Public Function AzzeraCalcoli(ByVal bAlsoDiametri As Boolean) As Boolean
+            Return PerFigli(Function(nd) nd.mTrattoMonte.AzzeraCalcoli(bAlsoDiametri) AndAlso nd.AzzeraCalcoli(bAlsoDiametri))
         End Function
 
         ''' <summary>
         ''' Chooses the pipe of every section of the subtree for the flow it carries.
         ''' </summary>
         Public Function DimensionaTubi(ByVal DpLineare As Double, ByVal tubazioniManager As Managers.ArchivioTubazioniManager) As Boolean
-            Dim res As Boolean = True
-            If mNodiFigli IsNot Nothing Then
-                For Each nd As Nodo In mNodiFigli
-                    res = nd.mTrattoMonte.DimensionaTubo(nd.GetPortataNodo(), DpLineare, tubazioniManager) AndAlso nd.DimensionaTubi(DpLineare, tubazioniManager)
-                    If Not res Then Exit For
-                Next
-            End If
-            Return res
+            Return PerFigli(Function(nd) nd.mTrattoMonte.DimensionaTubo(nd.GetPortataNodo(), DpLineare, tubazioniManager) AndAlso nd.DimensionaTubi(DpLineare, tubazioniManager))
         End Function
 
         ''' <summary>
         ''' Velocity and pipe drop of every section of the subtree with the pipes it has.
         ''' </summary>
         Public Function CalcolaTubi() As Boolean
-            Dim res As Boolean = True
-            If mNodiFigli IsNot Nothing Then
-                For Each nd As Nodo In mNodiFigli
-                    res = nd.mTrattoMonte.CalcolaTubo(nd.GetPortataNodo()) AndAlso nd.CalcolaTubi()
-                    If Not res Then Exit For
-                Next
-            End If
-            Return res
+            Return PerFigli(Function(nd) nd.mTrattoMonte.CalcolaTubo(nd.GetPortataNodo()) AndAlso nd.CalcolaTubi())
         End Function
 
         ''' <summary>
@@ -372,14 +364,7 @@ Namespace Classes
         End Sub
 
         Public Function SalvaCalcoliTubazioni(ByVal SQLiteDBLav As SqlDatabaseProvider) As Boolean
-            Dim res As Boolean = True
-            If mNodiFigli IsNot Nothing Then
-                For Each nd As Nodo In mNodiFigli
-                    res = nd.mTrattoMonte.SalvaDatiCalcolo(SQLiteDBLav) AndAlso nd.SalvaCalcoliTubazioni(SQLiteDBLav)
-                    If Not res Then Exit For
-                Next
-            End If
-            Return res
+            Return PerFigli(Function(nd) nd.mTrattoMonte.SalvaDatiCalcolo(SQLiteDBLav) AndAlso nd.SalvaCalcoliTubazioni(SQLiteDBLav))
         End Function
 
 #End Region

@@ -328,21 +328,13 @@ Namespace Classes
             End With
         End Sub
 
+        ' The unit heaters' discounted total row is laid out as the strips' one.
         Private Sub CellDataPrezziTotaleScontatoUspDett(ByVal nCell As Integer)
-            With _rtfBuilder
-                .AddSpaceBefore(40 * 2)
-
-                Select Case nCell
-                    Case 1
-                        WriteCell(_elencoComputo.Item(_elencoCursor).Dato1 + "      ", 8, ERtfAlignment.RtfARight, True)
-                    Case 2
-                        WriteCell(_elencoComputo.Item(_elencoCursor).Dato2 + " [" + SimboloValuta + "]", 8, ERtfAlignment.RtfARight, True)
-                End Select
-            End With
+            CellDataPrezziTotaleScontatoTermoDett(nCell)
         End Sub
 
         Private Sub CellHeaderPrezziTotaleScontatoUspDett(ByVal nCell As Integer)
-
+            CellHeaderPrezziTotaleScontatoTermoDett(nCell)
         End Sub
 
 #End Region

@@ -182,13 +182,7 @@ Namespace Classes
                 rowDefinition.Append("\cellx" & CInt(TextWidth * percent / 100))
             Next
             If withHeader Then
-                Emit(rowDefinition.ToString() & Environment.NewLine)
-                For nCell = 1 To widths.Length
-                    Emit("\pard\intbl\plain\f0\fs20 ")
-                    RaiseEvent OnCellHeader(nCell)
-                    Emit("\cell" & Environment.NewLine)
-                Next
-                Emit("\row" & Environment.NewLine)
+                EmitRow(rowDefinition.ToString(), widths.Length, Sub(nCell) RaiseEvent OnCellHeader(nCell))
                 rowDefinition.Replace("\trhdr", "")
             End If
             Dim valid As Boolean
@@ -196,15 +190,20 @@ Namespace Classes
                 valid = False
                 RaiseEvent OnCellMoveNext(valid)
                 If Not valid Then Exit Do
-                Emit(rowDefinition.ToString() & Environment.NewLine)
-                For nCell = 1 To widths.Length
-                    Emit("\pard\intbl\plain\f0\fs20 ")
-                    RaiseEvent OnCellData(nCell)
-                    Emit("\cell" & Environment.NewLine)
-                Next
-                Emit("\row" & Environment.NewLine)
+                EmitRow(rowDefinition.ToString(), widths.Length, Sub(nCell) RaiseEvent OnCellData(nCell))
             Loop
             Emit("\pard\plain\f0\fs20 ")
+        End Sub
+
+        ''' <summary>One table row of the given definition, its cells written in turn by fill (1-based).</summary>
+        Private Sub EmitRow(rowDefinition As String, cells As Integer, fill As Action(Of Integer))
+            Emit(rowDefinition & Environment.NewLine)
+            For nCell = 1 To cells
+                Emit("\pard\intbl\plain\f0\fs20 ")
+                fill(nCell)
+                Emit("\cell" & Environment.NewLine)
+            Next
+            Emit("\row" & Environment.NewLine)
         End Sub
 
         ''' <summary>

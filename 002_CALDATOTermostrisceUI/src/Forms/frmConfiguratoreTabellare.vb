@@ -358,15 +358,22 @@ Public Class frmConfiguratoreTabellare
         If Not _frmMdiParent.ProjectDataGenerali.PlantInput.LoadAllZone(_SqLiteDbManagerTmp, bindingZone) OrElse bindingZone.Count = 0 Then
             Return Nothing
         End If
-        Dim index As Integer = currIndexInList
-        For i As Integer = 0 To bindingZone.Count - 1
-            If CType(bindingZone(i), Zona).ID = currIDZona Then
+        currIndexInList = IndexTowards(bindingZone, Function(z) CType(z, Zona).ID = currIDZona, towards, currIndexInList)
+        Return CType(bindingZone(currIndexInList), Zona)
+    End Function
+    ''' <summary>
+    ''' The index next to the item isCurrent finds (or to currIndex when none is), towards -1 or +1,
+    ''' kept within the list.
+    ''' </summary>
+    Private Shared Function IndexTowards(list As BindingSource, isCurrent As Func(Of Object, Boolean), towards As Integer, currIndex As Integer) As Integer
+        Dim index As Integer = currIndex
+        For i As Integer = 0 To list.Count - 1
+            If isCurrent(list(i)) Then
                 index = i
                 Exit For
             End If
         Next
-        currIndexInList = Math.Min(Math.Max(index + towards, 0), bindingZone.Count - 1)
-        Return CType(bindingZone(currIndexInList), Zona)
+        Return Math.Min(Math.Max(index + towards, 0), list.Count - 1)
     End Function
     Public Sub ShowAccessoriZona()
         ' A project with no zones has no grid source and no zone to show.
@@ -541,14 +548,7 @@ Public Class frmConfiguratoreTabellare
         If Not _frmMdiParent.ProjectDataGenerali.PlantInput.LoadAerotermiInZona(idZona, _SqLiteDbManagerTmp, bindingList) OrElse bindingList Is Nothing Then
             Return Nothing
         End If
-        Dim index As Integer = currIndexInList
-        For i As Integer = 0 To bindingList.Count - 1
-            If CType(bindingList(i), Aerotermo).IDAero = currIDArt Then
-                index = i
-                Exit For
-            End If
-        Next
-        currIndexInList = Math.Min(Math.Max(index + towards, 0), bindingList.Count - 1)
+        currIndexInList = IndexTowards(bindingList, Function(a) CType(a, Aerotermo).IDAero = currIDArt, towards, currIndexInList)
         Dim found As Aerotermo = CType(bindingList(currIndexInList), Aerotermo)
         Dim archivioManager As New ArchivioProdottiManager
         archivioManager.LoadDatiTecniciAerotermo(found, _mSqLiteDbManagerArchivio)

@@ -328,13 +328,9 @@ Namespace ECTemplate
             If Not CloseChildren() Then Return False
             _PrjManager.UnlockPrjFile()
             If MustUnlockTempProject() Then _tmp.Delete()
-            _tmp = Nothing
-            _PrjManager.OriginalDocFile = ""
-            _PrjManager.ProjectOpened = False
             Modified = False
             _homeRequested = False
-            If _baseTitle IsNot Nothing Then Text = _baseTitle
-            UpdateHome()
+            NoProject()
             Return True
         End Function
 
@@ -394,13 +390,18 @@ Namespace ECTemplate
             CloseChildren()
             ECChilds.Clear()
             If deleteFolder AndAlso _tmp IsNot Nothing Then _tmp.Delete()
+            NoProject()
+            Return False
+        End Function
+
+        ''' <summary>The window without a project: no work folder, its plain title, the home page.</summary>
+        Private Sub NoProject()
             _tmp = Nothing
             _PrjManager.OriginalDocFile = ""
             _PrjManager.ProjectOpened = False
             If _baseTitle IsNot Nothing Then Text = _baseTitle
             UpdateHome()
-            Return False
-        End Function
+        End Sub
 
         Private Function ProjectShown(modifiedNow As Boolean) As Boolean
             _PrjManager.ProjectOpened = True

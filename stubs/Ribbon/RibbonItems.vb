@@ -383,8 +383,51 @@ Namespace System.Windows.Forms
         End Sub
     End Class
 
+    ''' <summary>A collection whose members know what holds them; each change lays the ribbon out again.</summary>
+    Public MustInherit Class RibbonOwnedCollection(Of T)
+        Inherits Collections.ObjectModel.Collection(Of T)
+
+        ''' <summary>Hands the item to the collection's holder (holding) or takes it back.</summary>
+        Protected MustOverride Sub Hold(item As T, holding As Boolean)
+
+        ''' <summary>The ribbon the holder is on, or Nothing.</summary>
+        Protected MustOverride Function OwnerRibbon() As Ribbon
+
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            MyBase.InsertItem(index, item)
+            Hold(item, True)
+            Changed()
+        End Sub
+
+        Protected Overrides Sub SetItem(index As Integer, item As T)
+            Hold(Me(index), False)
+            MyBase.SetItem(index, item)
+            Hold(item, True)
+            Changed()
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            Hold(Me(index), False)
+            MyBase.RemoveItem(index)
+            Changed()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            For Each item As T In Me
+                Hold(item, False)
+            Next
+            MyBase.ClearItems()
+            Changed()
+        End Sub
+
+        Private Sub Changed()
+            Dim r = OwnerRibbon()
+            If r IsNot Nothing Then r.UpdateRegions()
+        End Sub
+    End Class
+
     Public Class RibbonItemCollection
-        Inherits Collections.ObjectModel.Collection(Of RibbonItem)
+        Inherits RibbonOwnedCollection(Of RibbonItem)
 
         Private ReadOnly _owner As Object
 
@@ -392,46 +435,22 @@ Namespace System.Windows.Forms
             _owner = owner
         End Sub
 
-        Protected Overrides Sub InsertItem(index As Integer, item As RibbonItem)
-            MyBase.InsertItem(index, item)
-            item.Holder = _owner
-            Changed()
+        Protected Overrides Sub Hold(item As RibbonItem, holding As Boolean)
+            If holding Then
+                item.Holder = _owner
+            Else
+                If item.Holder Is _owner Then item.Holder = Nothing
+                item.Bounds = Rectangle.Empty
+            End If
         End Sub
 
-        Protected Overrides Sub SetItem(index As Integer, item As RibbonItem)
-            Release(Me(index))
-            MyBase.SetItem(index, item)
-            item.Holder = _owner
-            Changed()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            Release(Me(index))
-            MyBase.RemoveItem(index)
-            Changed()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            For Each item As RibbonItem In Me
-                Release(item)
-            Next
-            MyBase.ClearItems()
-            Changed()
-        End Sub
-
-        Private Sub Release(item As RibbonItem)
-            If item.Holder Is _owner Then item.Holder = Nothing
-            item.Bounds = Rectangle.Empty
-        End Sub
-
-        Private Sub Changed()
-            Dim r = Ribbon.OwnerOf(_owner)
-            If r IsNot Nothing Then r.UpdateRegions()
-        End Sub
+        Protected Overrides Function OwnerRibbon() As Ribbon
+            Return Ribbon.OwnerOf(_owner)
+        End Function
     End Class
 
     Public Class RibbonPanelCollection
-        Inherits Collections.ObjectModel.Collection(Of RibbonPanel)
+        Inherits RibbonOwnedCollection(Of RibbonPanel)
 
         Private ReadOnly _tab As RibbonTab
 
@@ -439,40 +458,17 @@ Namespace System.Windows.Forms
             _tab = tab
         End Sub
 
-        Protected Overrides Sub InsertItem(index As Integer, item As RibbonPanel)
-            MyBase.InsertItem(index, item)
-            item.Tab = _tab
-            Changed()
+        Protected Overrides Sub Hold(item As RibbonPanel, holding As Boolean)
+            item.Tab = If(holding, _tab, Nothing)
         End Sub
 
-        Protected Overrides Sub SetItem(index As Integer, item As RibbonPanel)
-            Me(index).Tab = Nothing
-            MyBase.SetItem(index, item)
-            item.Tab = _tab
-            Changed()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            Me(index).Tab = Nothing
-            MyBase.RemoveItem(index)
-            Changed()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            For Each panel As RibbonPanel In Me
-                panel.Tab = Nothing
-            Next
-            MyBase.ClearItems()
-            Changed()
-        End Sub
-
-        Private Sub Changed()
-            If _tab.Owner IsNot Nothing Then _tab.Owner.UpdateRegions()
-        End Sub
+        Protected Overrides Function OwnerRibbon() As Ribbon
+            Return _tab.Owner
+        End Function
     End Class
 
     Public Class RibbonTabCollection
-        Inherits Collections.ObjectModel.Collection(Of RibbonTab)
+        Inherits RibbonOwnedCollection(Of RibbonTab)
 
         Private ReadOnly _ribbon As Ribbon
 
@@ -483,31 +479,16 @@ Namespace System.Windows.Forms
         ''' <summary>The first tab added becomes the active one.</summary>
         Protected Overrides Sub InsertItem(index As Integer, item As RibbonTab)
             MyBase.InsertItem(index, item)
-            item.Owner = _ribbon
-            _ribbon.UpdateRegions()
             If _ribbon.ActiveTab Is Nothing Then _ribbon.ActiveTab = item
         End Sub
 
-        Protected Overrides Sub SetItem(index As Integer, item As RibbonTab)
-            Me(index).Owner = Nothing
-            MyBase.SetItem(index, item)
-            item.Owner = _ribbon
-            _ribbon.UpdateRegions()
+        Protected Overrides Sub Hold(item As RibbonTab, holding As Boolean)
+            item.Owner = If(holding, _ribbon, Nothing)
         End Sub
 
-        Protected Overrides Sub RemoveItem(index As Integer)
-            Me(index).Owner = Nothing
-            MyBase.RemoveItem(index)
-            _ribbon.UpdateRegions()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            For Each tab As RibbonTab In Me
-                tab.Owner = Nothing
-            Next
-            MyBase.ClearItems()
-            _ribbon.UpdateRegions()
-        End Sub
+        Protected Overrides Function OwnerRibbon() As Ribbon
+            Return _ribbon
+        End Function
     End Class
 
 End Namespace

@@ -109,6 +109,34 @@ Public Class TabularInputTests
     End Sub
 
     <Fact>
+    Public Sub QuickCommandsAreOffWhileTheConfiguratorIsOpen()
+        Dim file = Path.Combine(Folder, "rapido.TERMO")
+        Dim w = NewTabularProject()
+        Assert.True(w.SaveCommand(file))
+        Dim quick = w.Controls.OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).Where(Function(b) {"Nuovo", "Apri", "Salva"}.Contains(b.Text)).ToList()
+        ' Clicked with the mouse (Mono's PerformClick clicks a disabled item too).
+        Dim click = Sub(b As ToolStripItem)
+                        For Each name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+                            GetType(ToolStrip).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b.Owner, {New MouseEventArgs(MouseButtons.Left, 1, b.Bounds.X + 4, b.Bounds.Y + 4, 0)})
+                        Next
+                    End Sub
+        IO.File.Delete(file)
+        click(quick(2))
+        Assert.True(IO.File.Exists(file))
+        Dim conf = OpenConfigurator(w)
+        Assert.All(quick, Sub(b) Assert.False(b.Enabled))
+        IO.File.Delete(file)
+        click(quick(2))
+        Assert.False(IO.File.Exists(file))
+
+        Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "No").PerformClick())
+        conf.Close()
+        Application.DoEvents()
+        Assert.DoesNotContain(conf, w.ECChilds)
+        Assert.All(quick, Sub(b) Assert.True(b.Enabled))
+    End Sub
+
+    <Fact>
     Public Sub ZoneDemandIsSharedByVolumeAndByPercentage()
         Dim conf = OpenConfigurator(NewTabularProject())
         Dim impianto As New PlantInput

@@ -21,9 +21,12 @@ Namespace ECTemplate
         Inherits EventArgs
     End Class
 
-    ''' <summary>A button of the window's quick strip (0 New, 1 Open, 2 Save).</summary>
+    ''' <summary>A button of the window's quick strip (0 New, 1 Open, 2 Save); joined to a ribbon's
+    ''' quick-access item, it is enabled only while that item is too.</summary>
     Public Class QuickButton
         Friend ReadOnly Button As ToolStripButton
+        Private _enabled As Boolean = True
+        Private _ribbonItem As RibbonItem
 
         Friend Sub New(text As String)
             Button = New ToolStripButton(text)
@@ -31,12 +34,25 @@ Namespace ECTemplate
 
         Public Property QBEnabled As Boolean
             Get
-                Return Button.Enabled
+                Return _enabled
             End Get
             Set(value As Boolean)
-                Button.Enabled = value
+                _enabled = value
+                ShowEnabled()
             End Set
         End Property
+
+        Friend WriteOnly Property RibbonItem As RibbonItem
+            Set(value As RibbonItem)
+                _ribbonItem = value
+                AddHandler value.EnabledChanged, AddressOf ShowEnabled
+                ShowEnabled()
+            End Set
+        End Property
+
+        Private Sub ShowEnabled()
+            Button.Enabled = _enabled AndAlso (_ribbonItem Is Nothing OrElse _ribbonItem.Enabled)
+        End Sub
     End Class
 
     ''' <summary>A list whose items are placed on the home page as they are added.</summary>

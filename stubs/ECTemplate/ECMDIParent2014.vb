@@ -49,6 +49,18 @@ Namespace ECTemplate
             End Set
         End Property
 
+        ''' <summary>The quick strip's New, Open and Save follow the ribbon's quick-access items at
+        ''' their places, which the program switches off while an editor holds the window.</summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            Dim ribbon = Controls.OfType(Of Ribbon)().FirstOrDefault()
+            If ribbon IsNot Nothing Then
+                For i = 0 To Math.Min(QuickButtons.Count, ribbon.QuickAcessToolbar.Items.Count) - 1
+                    QuickButtons(i).RibbonItem = ribbon.QuickAcessToolbar.Items(i)
+                Next
+            End If
+            MyBase.OnLoad(e)
+        End Sub
+
         Protected Friend Overrides Sub WindowsChanged()
             If _switchWinBtn Is Nothing Then Return
             _switchWinBtn.DropDownItems.Clear()

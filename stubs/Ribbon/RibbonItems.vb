@@ -54,6 +54,9 @@ Namespace System.Windows.Forms
         Public Property ToolTipImage As Image
         Public Property Tag As Object
 
+        ''' <summary>Raised when Enabled is set; the main-window template's quick strip follows it.</summary>
+        Friend Event EnabledChanged As EventHandler
+
         ''' <summary>A disabled item is drawn greyed and ignores clicks.</summary>
         Public Property Enabled As Boolean
             Get
@@ -62,6 +65,7 @@ Namespace System.Windows.Forms
             Set(value As Boolean)
                 _enabled = value
                 NotifyChanged()
+                RaiseEvent EnabledChanged(Me, EventArgs.Empty)
             End Set
         End Property
 

@@ -27,6 +27,25 @@ Public Class LifeCycleTests
     End Sub
 
     <Fact>
+    Public Sub NewProjectInANewWindowGetsTheDefaultLinearPressureDrop()
+        Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
+        GetType(frmMain).GetField("mstrCommandLineProjectPath", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Manager, "")
+        Dim w = ShowWindow()
+        Assert.True(w.OpenProject(file))
+        Answer(Of FrmNuovoProgetto)(Sub(f) Find(Of Button)(f, "btnOK").PerformClick())
+        Assert.True(w.NewProjectCommand())
+        Dim nuova = DirectCast(Manager.Windows.Last(), FrmMdi2014)
+        Try
+            Assert.NotSame(w, nuova)
+            Assert.Equal("30", nuova.SqLiteDbManager.ExecuteScalar("SELECT DPLineare FROM DatiGenerali"))
+            Assert.Equal(1, nuova.ProjectDataGenerali.IgaBackgroundColor)
+        Finally
+            Pause(700)
+            nuova.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClosingTheWindowAsksToSaveAChangedProjectOnly()
         Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
         For Each cambiato In {True, False}

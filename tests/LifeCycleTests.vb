@@ -77,6 +77,29 @@ Public Class LifeCycleTests
     End Sub
 
     <Fact>
+    Public Sub ZipWithoutAProjectLeavesTheOtherWindowWithItsProject()
+        Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
+        Dim finto = Path.Combine(Folder, "finto.TERMO")
+        Using zip = IO.Compression.ZipFile.Open(finto, IO.Compression.ZipArchiveMode.Create)
+            zip.CreateEntry("leggimi.txt")
+        End Using
+        GetType(frmMain).GetField("mstrCommandLineProjectPath", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Manager, "")
+        Dim w = ShowWindow()
+        Assert.True(w.OpenProject(file))
+        Dim work = w.WorkDocFolder
+        Dim failures = Answer(Of ThreadExceptionDialog)(Sub(d) d.DialogResult = DialogResult.Ignore)
+        w.OpenProject(finto)
+        Pause(700)
+        For Each other In Manager.Windows.ToArray()
+            other.Dispose()
+        Next
+        Assert.False(w.IsDisposed)
+        Assert.Equal("Rossi", w.ProjectDataGenerali.Progettista)
+        Assert.True(Directory.Exists(work))
+        Assert.Single(failures)
+    End Sub
+
+    <Fact>
     Public Sub FileThatIsNotAProjectIsRefused()
         Dim file = Path.Combine(Folder, "appunti.TERMO")
         IO.File.WriteAllText(file, "non è un progetto")

@@ -99,6 +99,16 @@ Namespace ECTemplate
         Public Sub New()
             INIClass = New ECIniClass(Me)
             ShowInTaskbar = False
+            ' A failure in a window's forms is shown and the program goes on, as Windows' default
+            ' handling lets it; Mono's would end the program, closing every window.
+            RemoveHandler Application.ThreadException, AddressOf ReportFailure
+            AddHandler Application.ThreadException, AddressOf ReportFailure
+        End Sub
+
+        Private Shared Sub ReportFailure(sender As Object, e As Threading.ThreadExceptionEventArgs)
+            Using dlg As New ThreadExceptionDialog(e.Exception)
+                If dlg.ShowDialog() = DialogResult.Abort Then Application.Exit()
+            End Using
         End Sub
 
         Public ReadOnly Property INIClass As ECIniClass

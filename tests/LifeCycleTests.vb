@@ -2,6 +2,11 @@
 Public Class LifeCycleTests
     Inherits MainWindowTest
 
+    ''' <summary>A tabular project of designer Rossi.</summary>
+    Private Function Capannone() As String
+        Return ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
+    End Function
+
     <Fact>
     Public Sub NewProjectSavedClosedAndOpenedAgainFromTheRecentList()
         Dim file = Path.Combine(Folder, "capannone.TERMO")
@@ -28,8 +33,7 @@ Public Class LifeCycleTests
 
     <Fact>
     Public Sub NewProjectInANewWindowGetsTheDefaultLinearPressureDrop()
-        Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
-        GetType(frmMain).GetField("mstrCommandLineProjectPath", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Manager, "")
+        Dim file = Capannone()
         Dim w = ShowWindow()
         Assert.True(w.OpenProject(file))
         Answer(Of FrmNuovoProgetto)(Sub(f) Find(Of Button)(f, "btnOK").PerformClick())
@@ -47,7 +51,7 @@ Public Class LifeCycleTests
 
     <Fact>
     Public Sub ClosingTheWindowAsksToSaveAChangedProjectOnly()
-        Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
+        Dim file = Capannone()
         For Each cambiato In {True, False}
             Dim w = ShowWindow()
             Assert.True(w.OpenProject(file))
@@ -78,12 +82,11 @@ Public Class LifeCycleTests
 
     <Fact>
     Public Sub ZipWithoutAProjectLeavesTheOtherWindowWithItsProject()
-        Dim file = ProjectFile("capannone.TERMO", "INSERT INTO DatiGenerali (Progettista, Edificio, Indirizzo, Note, Data, TemperaturaMandata, SaltoTermico, TipoEsecuzione, TipoDiamTermo, TipoProgetto, IGA_Unit, IGA_NumberFormat, IGA_GridStep, DPLineare) VALUES ('Rossi', 'Capannone', '', '', '15/12/2026', 80, 10, 1, 1, 2, 'm', '%.3f', '0.5', 20)")
+        Dim file = Capannone()
         Dim finto = Path.Combine(Folder, "finto.TERMO")
         Using zip = IO.Compression.ZipFile.Open(finto, IO.Compression.ZipArchiveMode.Create)
             zip.CreateEntry("leggimi.txt")
         End Using
-        GetType(frmMain).GetField("mstrCommandLineProjectPath", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Manager, "")
         Dim w = ShowWindow()
         Assert.True(w.OpenProject(file))
         Dim work = w.WorkDocFolder

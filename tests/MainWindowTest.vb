@@ -55,6 +55,8 @@ Public MustInherit Class MainWindowTest
         Directory.CreateDirectory(Folder)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Folder, "config"))
         Manager = New frmMain()
+        ' The test runner's own arguments are no project to open.
+        GetType(frmMain).GetField("mstrCommandLineProjectPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Manager, "")
     End Sub
 
     Protected Function ShowWindow() As MainWindow

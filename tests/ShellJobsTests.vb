@@ -31,8 +31,6 @@ Public Class ShellJobsTests
     <Fact>
     Public Sub StartShowsTheMainWindowWithTheRecentProjectsAndOpensOne()
         Valvano.EcSystem.IniSet(Manager.INIClass.ININame, "MRU", "File1", _file)
-        ' The test runner's own arguments are no project to open.
-        GetType(frmMain).GetField("mstrCommandLineProjectPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Manager, "")
         Answer(Of Splash)(Sub(s) s.Close())
         Manager.Show()
         For i = 1 To 100

@@ -57,7 +57,7 @@ Public Class LifeCycleTests
             Assert.True(w.OpenProject(file))
             If cambiato Then SetText(w.ECChilds.OfType(Of frmDatiGenerali).Single().frmDatiGeneraliTab, "txtNote", "prova")
             Pause(700)
-            Dim question = Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "No").PerformClick())
+            Dim question = AnswerWith("No")
             w.Close()
             Assert.Equal(If(cambiato, 1, 0), question.Count)
             Assert.True(w.IsDisposed)

@@ -101,6 +101,11 @@ Public MustInherit Class MainWindowTest
         Return texts
     End Function
 
+    ''' <summary>Answers the next message box with its button of that text (Mono's message box buttons give no DialogResult).</summary>
+    Protected Function AnswerWith(button As String) As List(Of String)
+        Return Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+    End Function
+
     Protected Shared Function Find(Of T As Control)(f As Control, name As String) As T
         Return DirectCast(f.Controls.Find(name, True)(0), T)
     End Function

@@ -98,8 +98,8 @@ Public Class TabularInputTests
         conf.editZona()
         Assert.Equal("Magazzino", following)
 
-        ' Closed with Yes (Mono's message box buttons give no DialogResult: found by their text).
-        Dim question = Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+        ' Closed with Yes.
+        Dim question = AnswerWith("Yes")
         conf.Close()
         Application.DoEvents()
         Assert.Single(question)
@@ -129,7 +129,7 @@ Public Class TabularInputTests
         click(quick(2))
         Assert.False(IO.File.Exists(file))
 
-        Answer(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "No").PerformClick())
+        AnswerWith("No")
         conf.Close()
         Application.DoEvents()
         Assert.DoesNotContain(conf, w.ECChilds)

@@ -3241,13 +3241,33 @@ namespace ObriMex
         }
 
         /// <summary>
-        /// Calls Finalize directly and then SuppressFinalize, so the runtime does not also run this
-        /// object's finalizer later.
+        /// Unadvises every sink and releases the connection point, then calls SuppressFinalize, so
+        /// the runtime does not also run this object's finalizer later.
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            ReleaseAllSinks();
             System.GC.SuppressFinalize(this);
+        }
+
+        private void ReleaseAllSinks()
+        {
+            lock (this)
+            {
+                if ((this.m_ConnectionPoint != null))
+                {
+                    if ((this.m_aEventSinkHelpers != null))
+                    {
+                        foreach (ObriMex._DEcIGAEvents_SinkHelper eventSink_Helper in this.m_aEventSinkHelpers)
+                        {
+                            this.m_ConnectionPoint.Unadvise(eventSink_Helper.m_dwCookie);
+                        }
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
         }
     }
 }

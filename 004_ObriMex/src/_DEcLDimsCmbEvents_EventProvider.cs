@@ -325,10 +325,38 @@ namespace ObriMex
 
         public void Dispose()
         {
-            // The finalizer's cleanup runs here, and SuppressFinalize then keeps the GC from
-            // running it a second time.
-            this.Finalize();
+            // The sinks are disconnected here, and SuppressFinalize then keeps the GC from
+            // running the finalizer as well.
+            this.ReleaseSinks();
             GC.SuppressFinalize(this);
+        }
+
+        private void ReleaseSinks()
+        {
+            bool lockTaken = false;
+            try
+            {
+                Monitor.Enter(this, ref lockTaken);
+                if (this.m_ConnectionPoint != null)
+                {
+                    int count = this.m_aEventSinkHelpers.Count;
+                    for (int num = 0; num < count; num++)
+                    {
+                        _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        this.m_ConnectionPoint.Unadvise(_DEcLDimsCmbEvents_SinkHelper.m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                if (lockTaken)
+                {
+                    Monitor.Exit(this);
+                }
+            }
         }
     }
 }

@@ -450,12 +450,24 @@ namespace ObriMex
         }
         
         /// <summary>
-        /// SuppressFinalize keeps the runtime from calling Finalize a second time during
-        /// collection.
+        /// Unadvises every sink still attached and releases the connection point. SuppressFinalize
+        /// keeps the runtime from also calling the finalizer during collection.
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
+            lock (this)
+            {
+                if ((m_ConnectionPoint != null))
+                {
+                    foreach (_DEcFloorsCmbEvents_SinkHelper sinkHelper in m_aEventSinkHelpers)
+                    {
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
             System.GC.SuppressFinalize(this);
         }
     }

@@ -166,10 +166,20 @@ namespace ObriMex {
     private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
 
     /// <summary>
-    /// Suppressing finalization after Finalize keeps the garbage collector from repeating it.
+    /// Unadvises every sink still attached and releases the connection point; suppressing
+    /// finalization then keeps the garbage collector from running the finalizer as well.
     /// </summary>
     public void Dispose() {
-      Finalize();
+      lock(this) {
+        if (m_ConnectionPoint != null) {
+          foreach (_DEcColorsCmbEvents_SinkHelper eventSinkHelper in m_aEventSinkHelpers) {
+            m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+          }
+          Marshal.ReleaseComObject(m_ConnectionPoint);
+          m_ConnectionPoint = null;
+          m_aEventSinkHelpers = null;
+        }
+      }
       GC.SuppressFinalize(this);
     }
 

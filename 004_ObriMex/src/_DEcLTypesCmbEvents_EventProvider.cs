@@ -324,9 +324,21 @@ namespace ObriMex
 
         public void Dispose()
         {
-            // The finalizer's cleanup runs now, and SuppressFinalize keeps the GC from running it
-            // again.
-            this.Finalize();
+            // The sinks are disconnected now, and SuppressFinalize keeps the GC from running the
+            // finalizer as well.
+            lock (this)
+            {
+                if (this.m_ConnectionPoint != null)
+                {
+                    foreach (_DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper in this.m_aEventSinkHelpers)
+                    {
+                        this.m_ConnectionPoint.Unadvise(_DEcLTypesCmbEvents_SinkHelper.m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
             GC.SuppressFinalize(this);
         }
     }

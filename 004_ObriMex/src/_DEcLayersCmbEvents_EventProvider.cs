@@ -259,11 +259,20 @@ namespace ObriMex {
     private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
 
     /// <summary>
-    /// Finalization is suppressed after Finalize has run, so the garbage collector does not run the
-    /// same cleanup a second time.
+    /// Unadvises every sink still attached and releases the connection point; finalization is
+    /// then suppressed, so the garbage collector does not run the finalizer as well.
     /// </summary>
     public void Dispose() {
-      Finalize();
+      lock(this) {
+        if (m_ConnectionPoint != null) {
+          foreach (_DEcLayersCmbEvents_SinkHelper eventSinkHelper in m_aEventSinkHelpers) {
+            m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+          }
+          Marshal.ReleaseComObject(m_ConnectionPoint);
+          m_ConnectionPoint = null;
+          m_aEventSinkHelpers = null;
+        }
+      }
       GC.SuppressFinalize(this);
     }
 

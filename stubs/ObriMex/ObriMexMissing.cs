@@ -69,12 +69,4 @@ namespace ObriMex
         IGA_Obj_Link_Zone_Component = 2,
         IGA_Obj_Link_USP_Component = 3,
     }
-
-    // Dispose of each event provider calls Finalize() directly.
-    internal sealed partial class _DEcIGAEvents_EventProvider { public void Finalize() { } }
-    internal sealed partial class _DEcFloorsCmbEvents_EventProvider { public void Finalize() { } }
-    internal sealed partial class _DEcColorsCmbEvents_EventProvider { public void Finalize() { } }
-    internal sealed partial class _DEcLayersCmbEvents_EventProvider { public void Finalize() { } }
-    internal sealed partial class _DEcLTypesCmbEvents_EventProvider { public void Finalize() { } }
-    internal sealed partial class _DEcLDimsCmbEvents_EventProvider { public void Finalize() { } }
 }

@@ -2617,7 +2617,7 @@ namespace AxObriMex
         }
 
         /// <summary>
-        /// The argument is typed object and is marshalled as a COM variant. Its expected type is
+        /// The argument is typed object and is marshalled as IDispatch. Its expected type is
         /// decided by the control.
         /// </summary>
         public virtual int IGAAddSelectedNTT(object selectedNTTClass)

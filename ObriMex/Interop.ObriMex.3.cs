@@ -3241,8 +3241,7 @@ namespace ObriMex
         }
 
         /// <summary>
-        /// Unadvises every sink and releases the connection point, then calls SuppressFinalize, so
-        /// the runtime does not also run this object's finalizer later.
+        /// Unadvises every sink still attached and releases the connection point.
         /// </summary>
         public void Dispose()
         {

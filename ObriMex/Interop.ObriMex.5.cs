@@ -450,8 +450,7 @@ namespace ObriMex
         }
         
         /// <summary>
-        /// Unadvises every sink still attached and releases the connection point. SuppressFinalize
-        /// keeps the runtime from also calling the finalizer during collection.
+        /// Unadvises every sink still attached and releases the connection point.
         /// </summary>
         public void Dispose()
         {

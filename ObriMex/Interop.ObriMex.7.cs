@@ -279,7 +279,7 @@ namespace ObriMex
 		public extern virtual void devgrcmdcircle([MarshalAs(UnmanagedType.BStr)] [In] string Id, [In] double RX1, [In] double RY1, [In] double Radius);
 
 		/// <summary>
-		/// The trailing three doubles after the radius are StartAngle and EndAngle. The units are
+		/// The two doubles after the radius are StartAngle and EndAngle. The units are
 		/// set by the engine, not by this declaration.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
@@ -744,7 +744,7 @@ namespace ObriMex
 
 		/// <summary>
 		/// devreadentity returns an int, and devfreeentity, devwriteentity and devsetclippolygon
-		/// all take an int named MemNTT. The shown code ties them only through this shared type.
+		/// all take an int named MemNTT. Only this shared type ties them together.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(155)]

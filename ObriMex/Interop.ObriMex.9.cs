@@ -22,7 +22,7 @@ namespace ObriMex{
         /// <summary>
         /// Ref parameter: the handler can write a nonzero value to Cancel before returning, and the
         /// native side reads it back to decide whether the folder switch goes ahead. The signature
-        /// must match the delegate at line 126, or the call through DispId 3 fails.
+        /// must match _DEcCmdBarEvents_CmdBarFolderChangingEventHandler, or the call through DispId 3 fails.
         /// </summary>
         [DispId(3)]
         void CmdBarFolderChanging(int CurFolderItemID, int NewFolderItemID, ref short Cancel);
@@ -208,7 +208,7 @@ namespace ObriMex{
         int GetCurSel();
         
         /// <summary>
-        /// SetCurSel returns void here but int on the floor combo (DispId 3 at line 240). Each
+        /// SetCurSel returns void here but int on the floor combo (_DEcFloorsCmb.SetCurSel, DispId 3). Each
         /// signature follows its own interface and must not be unified.
         /// </summary>
         [DispId(3)]
@@ -275,7 +275,7 @@ namespace ObriMex{
         
         /// <summary>
         /// Parameter order is FloorID, FloorName, FloorActive, FloorVisible, then Cancel. It must
-        /// match the delegate at line 283 exactly.
+        /// match _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler exactly.
         /// </summary>
         [DispId(4)]
         void FloorPropertiesChanging(int FloorID, [MarshalAs(UnmanagedType.BStr)] string FloorName, short FloorActive, short FloorVisible, ref short Cancel);

@@ -166,8 +166,7 @@ namespace ObriMex {
     private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
 
     /// <summary>
-    /// Unadvises every sink still attached and releases the connection point; suppressing
-    /// finalization then keeps the garbage collector from running the finalizer as well.
+    /// Unadvises every sink still attached and releases the connection point.
     /// </summary>
     public void Dispose() {
       lock(this) {

@@ -325,8 +325,7 @@ namespace ObriMex
 
         public void Dispose()
         {
-            // The sinks are disconnected here, and SuppressFinalize then keeps the GC from
-            // running the finalizer as well.
+            // Unadvises every sink still attached and releases the connection point.
             this.ReleaseSinks();
             GC.SuppressFinalize(this);
         }

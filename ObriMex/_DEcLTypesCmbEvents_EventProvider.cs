@@ -21,7 +21,7 @@ namespace ObriMex
         private ArrayList m_aEventSinkHelpers;
 
         /// <summary>
-        /// When null, the next add calls Init. Only the last successful remove sets it back to
+        /// When null, the next add calls Init. The last remove, or Dispose, sets it back to
         /// null.
         /// </summary>
         private IConnectionPoint m_ConnectionPoint;
@@ -324,8 +324,7 @@ namespace ObriMex
 
         public void Dispose()
         {
-            // The sinks are disconnected now, and SuppressFinalize keeps the GC from running the
-            // finalizer as well.
+            // Unadvises every sink still attached and releases the connection point.
             lock (this)
             {
                 if (this.m_ConnectionPoint != null)

@@ -259,8 +259,7 @@ namespace ObriMex {
     private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
 
     /// <summary>
-    /// Unadvises every sink still attached and releases the connection point; finalization is
-    /// then suppressed, so the garbage collector does not run the finalizer as well.
+    /// Unadvises every sink still attached and releases the connection point.
     /// </summary>
     public void Dispose() {
       lock(this) {

@@ -2,7 +2,6 @@ namespace ObriMex
 {
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
-    using stdole;
 
     /// <summary>
     /// Interface ObriMex._DEcIGAEvents

@@ -1,10 +1,6 @@
 // Stand-in for the part of the CAD control's type library (ObriMex) that the interop files use and
 // do not hold: the coclass interfaces, the event interfaces, the object interfaces and the enums the
 // program names. The control itself is not available here (no COM), see AxHost.cs in stubs/AxObriMex.
-namespace stdole
-{
-}
-
 namespace ObriMex
 {
     using System.Runtime.InteropServices;

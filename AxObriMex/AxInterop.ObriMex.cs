@@ -332,10 +332,10 @@ namespace AxObriMex
                     tmp = ev;
                     // Delegate.Combine returns a new delegate and never mutates tmp. If either
                     // operand is null, it returns the other one.
-                    _DEcIGAEvents_IGAActionEventHandler red = ((_DEcIGAEvents_IGAActionEventHandler)(System.Delegate.Combine(tmp, value)));
+                    _DEcIGAEvents_IGAActionEventHandler combined = ((_DEcIGAEvents_IGAActionEventHandler)(System.Delegate.Combine(tmp, value)));
                     // CompareExchange returns the value it found. If that differs from tmp,
                     // another thread changed the list in between and the loop recombines.
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaAction, red, tmp);
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaAction, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -350,10 +350,10 @@ namespace AxObriMex
                     // Delegate.Remove returns tmp unchanged when value is not in the list.
                     // Removing the last handler yields null, so the Raise method then skips the
                     // call.
-                    _DEcIGAEvents_IGAActionEventHandler red = ((_DEcIGAEvents_IGAActionEventHandler)(System.Delegate.Remove(tmp, value)));
+                    _DEcIGAEvents_IGAActionEventHandler remaining = ((_DEcIGAEvents_IGAActionEventHandler)(System.Delegate.Remove(tmp, value)));
                     // When the handler is absent, the exchange writes back the same list and the
                     // loop ends after one pass.
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaAction, red, tmp);
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaAction, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -371,8 +371,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAMouseMoveEventHandler red = ((_DEcIGAEvents_IGAMouseMoveEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaMouseMove, red, tmp);
+                    _DEcIGAEvents_IGAMouseMoveEventHandler combined = ((_DEcIGAEvents_IGAMouseMoveEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaMouseMove, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -383,8 +383,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAMouseMoveEventHandler red = ((_DEcIGAEvents_IGAMouseMoveEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaMouseMove, red, tmp);
+                    _DEcIGAEvents_IGAMouseMoveEventHandler remaining = ((_DEcIGAEvents_IGAMouseMoveEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaMouseMove, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -402,8 +402,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGALayerModifiedEventHandler red = ((_DEcIGAEvents_IGALayerModifiedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerModified, red, tmp);
+                    _DEcIGAEvents_IGALayerModifiedEventHandler combined = ((_DEcIGAEvents_IGALayerModifiedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerModified, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -414,8 +414,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGALayerModifiedEventHandler red = ((_DEcIGAEvents_IGALayerModifiedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerModified, red, tmp);
+                    _DEcIGAEvents_IGALayerModifiedEventHandler remaining = ((_DEcIGAEvents_IGALayerModifiedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerModified, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -433,8 +433,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActionMessageEventHandler red = ((_DEcIGAEvents_IGAActionMessageEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessage, red, tmp);
+                    _DEcIGAEvents_IGAActionMessageEventHandler combined = ((_DEcIGAEvents_IGAActionMessageEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessage, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -445,8 +445,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActionMessageEventHandler red = ((_DEcIGAEvents_IGAActionMessageEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessage, red, tmp);
+                    _DEcIGAEvents_IGAActionMessageEventHandler remaining = ((_DEcIGAEvents_IGAActionMessageEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessage, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -464,8 +464,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGADlgActionEventHandler red = ((_DEcIGAEvents_IGADlgActionEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaDlgAction, red, tmp);
+                    _DEcIGAEvents_IGADlgActionEventHandler combined = ((_DEcIGAEvents_IGADlgActionEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaDlgAction, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -476,8 +476,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGADlgActionEventHandler red = ((_DEcIGAEvents_IGADlgActionEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaDlgAction, red, tmp);
+                    _DEcIGAEvents_IGADlgActionEventHandler remaining = ((_DEcIGAEvents_IGADlgActionEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaDlgAction, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -495,8 +495,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAUndoNumChangedEventHandler red = ((_DEcIGAEvents_IGAUndoNumChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaUndoNumChanged, red, tmp);
+                    _DEcIGAEvents_IGAUndoNumChangedEventHandler combined = ((_DEcIGAEvents_IGAUndoNumChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaUndoNumChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -507,8 +507,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAUndoNumChangedEventHandler red = ((_DEcIGAEvents_IGAUndoNumChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaUndoNumChanged, red, tmp);
+                    _DEcIGAEvents_IGAUndoNumChangedEventHandler remaining = ((_DEcIGAEvents_IGAUndoNumChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaUndoNumChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -526,8 +526,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGASelectedNTTChangedEventHandler red = ((_DEcIGAEvents_IGASelectedNTTChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTChanged, red, tmp);
+                    _DEcIGAEvents_IGASelectedNTTChangedEventHandler combined = ((_DEcIGAEvents_IGASelectedNTTChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -538,8 +538,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGASelectedNTTChangedEventHandler red = ((_DEcIGAEvents_IGASelectedNTTChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTChanged, red, tmp);
+                    _DEcIGAEvents_IGASelectedNTTChangedEventHandler remaining = ((_DEcIGAEvents_IGASelectedNTTChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -557,8 +557,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACopiedNTTChangedEventHandler red = ((_DEcIGAEvents_IGACopiedNTTChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCopiedNTTChanged, red, tmp);
+                    _DEcIGAEvents_IGACopiedNTTChangedEventHandler combined = ((_DEcIGAEvents_IGACopiedNTTChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCopiedNTTChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -569,8 +569,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACopiedNTTChangedEventHandler red = ((_DEcIGAEvents_IGACopiedNTTChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCopiedNTTChanged, red, tmp);
+                    _DEcIGAEvents_IGACopiedNTTChangedEventHandler remaining = ((_DEcIGAEvents_IGACopiedNTTChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCopiedNTTChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -588,8 +588,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActive3DViewEventHandler red = ((_DEcIGAEvents_IGAActive3DViewEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActive3DView, red, tmp);
+                    _DEcIGAEvents_IGAActive3DViewEventHandler combined = ((_DEcIGAEvents_IGAActive3DViewEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActive3DView, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -600,8 +600,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActive3DViewEventHandler red = ((_DEcIGAEvents_IGAActive3DViewEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActive3DView, red, tmp);
+                    _DEcIGAEvents_IGAActive3DViewEventHandler remaining = ((_DEcIGAEvents_IGAActive3DViewEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActive3DView, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -619,8 +619,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndZoom, red, tmp);
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndZoom, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -631,8 +631,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndZoom, red, tmp);
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndZoom, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -650,8 +650,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAWorkStatusChangedEventHandler red = ((_DEcIGAEvents_IGAWorkStatusChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaWorkStatusChanged, red, tmp);
+                    _DEcIGAEvents_IGAWorkStatusChangedEventHandler combined = ((_DEcIGAEvents_IGAWorkStatusChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaWorkStatusChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -662,8 +662,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAWorkStatusChangedEventHandler red = ((_DEcIGAEvents_IGAWorkStatusChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaWorkStatusChanged, red, tmp);
+                    _DEcIGAEvents_IGAWorkStatusChangedEventHandler remaining = ((_DEcIGAEvents_IGAWorkStatusChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaWorkStatusChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -681,8 +681,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAEndMeasureEventHandler red = ((_DEcIGAEvents_IGAEndMeasureEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndMeasure, red, tmp);
+                    _DEcIGAEvents_IGAEndMeasureEventHandler combined = ((_DEcIGAEvents_IGAEndMeasureEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndMeasure, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -693,8 +693,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAEndMeasureEventHandler red = ((_DEcIGAEvents_IGAEndMeasureEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndMeasure, red, tmp);
+                    _DEcIGAEvents_IGAEndMeasureEventHandler remaining = ((_DEcIGAEvents_IGAEndMeasureEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaEndMeasure, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -712,8 +712,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAFillDefGridValuesEventHandler red = ((_DEcIGAEvents_IGAFillDefGridValuesEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefGridValues, red, tmp);
+                    _DEcIGAEvents_IGAFillDefGridValuesEventHandler combined = ((_DEcIGAEvents_IGAFillDefGridValuesEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefGridValues, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -724,8 +724,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAFillDefGridValuesEventHandler red = ((_DEcIGAEvents_IGAFillDefGridValuesEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefGridValues, red, tmp);
+                    _DEcIGAEvents_IGAFillDefGridValuesEventHandler remaining = ((_DEcIGAEvents_IGAFillDefGridValuesEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefGridValues, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -743,8 +743,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAFillDefOSnapValuesEventHandler red = ((_DEcIGAEvents_IGAFillDefOSnapValuesEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefOSnapValues, red, tmp);
+                    _DEcIGAEvents_IGAFillDefOSnapValuesEventHandler combined = ((_DEcIGAEvents_IGAFillDefOSnapValuesEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefOSnapValues, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -755,8 +755,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAFillDefOSnapValuesEventHandler red = ((_DEcIGAEvents_IGAFillDefOSnapValuesEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefOSnapValues, red, tmp);
+                    _DEcIGAEvents_IGAFillDefOSnapValuesEventHandler remaining = ((_DEcIGAEvents_IGAFillDefOSnapValuesEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaFillDefOSnapValues, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -774,8 +774,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAAskOpenProjectEventHandler red = ((_DEcIGAEvents_IGAAskOpenProjectEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaAskOpenProject, red, tmp);
+                    _DEcIGAEvents_IGAAskOpenProjectEventHandler combined = ((_DEcIGAEvents_IGAAskOpenProjectEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaAskOpenProject, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -786,8 +786,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAAskOpenProjectEventHandler red = ((_DEcIGAEvents_IGAAskOpenProjectEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaAskOpenProject, red, tmp);
+                    _DEcIGAEvents_IGAAskOpenProjectEventHandler remaining = ((_DEcIGAEvents_IGAAskOpenProjectEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaAskOpenProject, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -805,8 +805,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGADeleteTempProjectEventHandler red = ((_DEcIGAEvents_IGADeleteTempProjectEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaDeleteTempProject, red, tmp);
+                    _DEcIGAEvents_IGADeleteTempProjectEventHandler combined = ((_DEcIGAEvents_IGADeleteTempProjectEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaDeleteTempProject, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -817,8 +817,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGADeleteTempProjectEventHandler red = ((_DEcIGAEvents_IGADeleteTempProjectEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaDeleteTempProject, red, tmp);
+                    _DEcIGAEvents_IGADeleteTempProjectEventHandler remaining = ((_DEcIGAEvents_IGADeleteTempProjectEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaDeleteTempProject, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -836,8 +836,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActiveFloorChangedEventHandler red = ((_DEcIGAEvents_IGAActiveFloorChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActiveFloorChanged, red, tmp);
+                    _DEcIGAEvents_IGAActiveFloorChangedEventHandler combined = ((_DEcIGAEvents_IGAActiveFloorChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActiveFloorChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -848,8 +848,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActiveFloorChangedEventHandler red = ((_DEcIGAEvents_IGAActiveFloorChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActiveFloorChanged, red, tmp);
+                    _DEcIGAEvents_IGAActiveFloorChangedEventHandler remaining = ((_DEcIGAEvents_IGAActiveFloorChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActiveFloorChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -867,8 +867,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTDeleted, red, tmp);
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTDeleted, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -879,8 +879,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTDeleted, red, tmp);
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaSelectedNTTDeleted, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -898,8 +898,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaNumNTTFloorChanged, red, tmp);
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaNumNTTFloorChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -910,8 +910,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaNumNTTFloorChanged, red, tmp);
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaNumNTTFloorChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -929,8 +929,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAPluginEventEventHandler red = ((_DEcIGAEvents_IGAPluginEventEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaPluginEvent, red, tmp);
+                    _DEcIGAEvents_IGAPluginEventEventHandler combined = ((_DEcIGAEvents_IGAPluginEventEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaPluginEvent, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -941,8 +941,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAPluginEventEventHandler red = ((_DEcIGAEvents_IGAPluginEventEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaPluginEvent, red, tmp);
+                    _DEcIGAEvents_IGAPluginEventEventHandler remaining = ((_DEcIGAEvents_IGAPluginEventEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaPluginEvent, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -960,8 +960,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewClickOverNTTEventHandler red = ((_DEcIGAEvents_IGAViewClickOverNTTEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClickOverNTT, red, tmp);
+                    _DEcIGAEvents_IGAViewClickOverNTTEventHandler combined = ((_DEcIGAEvents_IGAViewClickOverNTTEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClickOverNTT, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -972,8 +972,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewClickOverNTTEventHandler red = ((_DEcIGAEvents_IGAViewClickOverNTTEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClickOverNTT, red, tmp);
+                    _DEcIGAEvents_IGAViewClickOverNTTEventHandler remaining = ((_DEcIGAEvents_IGAViewClickOverNTTEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClickOverNTT, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -991,8 +991,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetNextUnitEventHandler red = ((_DEcIGAEvents_IGAGetNextUnitEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetNextUnit, red, tmp);
+                    _DEcIGAEvents_IGAGetNextUnitEventHandler combined = ((_DEcIGAEvents_IGAGetNextUnitEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetNextUnit, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1003,8 +1003,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetNextUnitEventHandler red = ((_DEcIGAEvents_IGAGetNextUnitEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetNextUnit, red, tmp);
+                    _DEcIGAEvents_IGAGetNextUnitEventHandler remaining = ((_DEcIGAEvents_IGAGetNextUnitEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetNextUnit, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1022,8 +1022,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetUnitFormatEventHandler red = ((_DEcIGAEvents_IGAGetUnitFormatEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetUnitFormat, red, tmp);
+                    _DEcIGAEvents_IGAGetUnitFormatEventHandler combined = ((_DEcIGAEvents_IGAGetUnitFormatEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetUnitFormat, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1034,8 +1034,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetUnitFormatEventHandler red = ((_DEcIGAEvents_IGAGetUnitFormatEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetUnitFormat, red, tmp);
+                    _DEcIGAEvents_IGAGetUnitFormatEventHandler remaining = ((_DEcIGAEvents_IGAGetUnitFormatEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetUnitFormat, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1053,8 +1053,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAUnitsChangedEventHandler red = ((_DEcIGAEvents_IGAUnitsChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaUnitsChanged, red, tmp);
+                    _DEcIGAEvents_IGAUnitsChangedEventHandler combined = ((_DEcIGAEvents_IGAUnitsChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaUnitsChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1065,8 +1065,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAUnitsChangedEventHandler red = ((_DEcIGAEvents_IGAUnitsChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaUnitsChanged, red, tmp);
+                    _DEcIGAEvents_IGAUnitsChangedEventHandler remaining = ((_DEcIGAEvents_IGAUnitsChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaUnitsChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1084,8 +1084,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewCanSelectNTTEventHandler red = ((_DEcIGAEvents_IGAViewCanSelectNTTEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewCanSelectNTT, red, tmp);
+                    _DEcIGAEvents_IGAViewCanSelectNTTEventHandler combined = ((_DEcIGAEvents_IGAViewCanSelectNTTEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewCanSelectNTT, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1096,8 +1096,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewCanSelectNTTEventHandler red = ((_DEcIGAEvents_IGAViewCanSelectNTTEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewCanSelectNTT, red, tmp);
+                    _DEcIGAEvents_IGAViewCanSelectNTTEventHandler remaining = ((_DEcIGAEvents_IGAViewCanSelectNTTEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewCanSelectNTT, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1115,8 +1115,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewEndSelectNTTEventHandler red = ((_DEcIGAEvents_IGAViewEndSelectNTTEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewEndSelectNTT, red, tmp);
+                    _DEcIGAEvents_IGAViewEndSelectNTTEventHandler combined = ((_DEcIGAEvents_IGAViewEndSelectNTTEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewEndSelectNTT, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1127,8 +1127,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewEndSelectNTTEventHandler red = ((_DEcIGAEvents_IGAViewEndSelectNTTEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewEndSelectNTT, red, tmp);
+                    _DEcIGAEvents_IGAViewEndSelectNTTEventHandler remaining = ((_DEcIGAEvents_IGAViewEndSelectNTTEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewEndSelectNTT, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1146,8 +1146,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClearSelectedNTT, red, tmp);
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClearSelectedNTT, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1158,8 +1158,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClearSelectedNTT, red, tmp);
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewClearSelectedNTT, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1177,8 +1177,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewStartSelectNTT, red, tmp);
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewStartSelectNTT, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1189,8 +1189,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    System.EventHandler red = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewStartSelectNTT, red, tmp);
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewStartSelectNTT, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1208,8 +1208,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanStartMultipleSelEventHandler red = ((_DEcIGAEvents_IGACanStartMultipleSelEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanStartMultipleSel, red, tmp);
+                    _DEcIGAEvents_IGACanStartMultipleSelEventHandler combined = ((_DEcIGAEvents_IGACanStartMultipleSelEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanStartMultipleSel, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1220,8 +1220,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanStartMultipleSelEventHandler red = ((_DEcIGAEvents_IGACanStartMultipleSelEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanStartMultipleSel, red, tmp);
+                    _DEcIGAEvents_IGACanStartMultipleSelEventHandler remaining = ((_DEcIGAEvents_IGACanStartMultipleSelEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanStartMultipleSel, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1240,8 +1240,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetAppPathEventHandler red = ((_DEcIGAEvents_IGAGetAppPathEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetAppPathEvent, red, tmp);
+                    _DEcIGAEvents_IGAGetAppPathEventHandler combined = ((_DEcIGAEvents_IGAGetAppPathEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetAppPathEvent, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1252,8 +1252,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetAppPathEventHandler red = ((_DEcIGAEvents_IGAGetAppPathEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetAppPathEvent, red, tmp);
+                    _DEcIGAEvents_IGAGetAppPathEventHandler remaining = ((_DEcIGAEvents_IGAGetAppPathEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetAppPathEvent, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1271,8 +1271,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGASaveUserConfigEventHandler red = ((_DEcIGAEvents_IGASaveUserConfigEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaSaveUserConfigEvent, red, tmp);
+                    _DEcIGAEvents_IGASaveUserConfigEventHandler combined = ((_DEcIGAEvents_IGASaveUserConfigEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaSaveUserConfigEvent, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1283,8 +1283,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGASaveUserConfigEventHandler red = ((_DEcIGAEvents_IGASaveUserConfigEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaSaveUserConfigEvent, red, tmp);
+                    _DEcIGAEvents_IGASaveUserConfigEventHandler remaining = ((_DEcIGAEvents_IGASaveUserConfigEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaSaveUserConfigEvent, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1302,8 +1302,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAReadUserConfigEventHandler red = ((_DEcIGAEvents_IGAReadUserConfigEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaReadUserConfigEvent, red, tmp);
+                    _DEcIGAEvents_IGAReadUserConfigEventHandler combined = ((_DEcIGAEvents_IGAReadUserConfigEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaReadUserConfigEvent, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1314,8 +1314,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAReadUserConfigEventHandler red = ((_DEcIGAEvents_IGAReadUserConfigEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaReadUserConfigEvent, red, tmp);
+                    _DEcIGAEvents_IGAReadUserConfigEventHandler remaining = ((_DEcIGAEvents_IGAReadUserConfigEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaReadUserConfigEvent, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1333,8 +1333,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActionMessageExEventHandler red = ((_DEcIGAEvents_IGAActionMessageExEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessageEx, red, tmp);
+                    _DEcIGAEvents_IGAActionMessageExEventHandler combined = ((_DEcIGAEvents_IGAActionMessageExEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessageEx, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1345,8 +1345,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAActionMessageExEventHandler red = ((_DEcIGAEvents_IGAActionMessageExEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessageEx, red, tmp);
+                    _DEcIGAEvents_IGAActionMessageExEventHandler remaining = ((_DEcIGAEvents_IGAActionMessageExEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaActionMessageEx, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1364,8 +1364,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetLastCmdDataEventHandler red = ((_DEcIGAEvents_IGAGetLastCmdDataEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLastCmdData, red, tmp);
+                    _DEcIGAEvents_IGAGetLastCmdDataEventHandler combined = ((_DEcIGAEvents_IGAGetLastCmdDataEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLastCmdData, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1376,8 +1376,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetLastCmdDataEventHandler red = ((_DEcIGAEvents_IGAGetLastCmdDataEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLastCmdData, red, tmp);
+                    _DEcIGAEvents_IGAGetLastCmdDataEventHandler remaining = ((_DEcIGAEvents_IGAGetLastCmdDataEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLastCmdData, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1395,8 +1395,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAExecLastCmdDataEventHandler red = ((_DEcIGAEvents_IGAExecLastCmdDataEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaExecLastCmdData, red, tmp);
+                    _DEcIGAEvents_IGAExecLastCmdDataEventHandler combined = ((_DEcIGAEvents_IGAExecLastCmdDataEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaExecLastCmdData, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1407,8 +1407,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAExecLastCmdDataEventHandler red = ((_DEcIGAEvents_IGAExecLastCmdDataEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaExecLastCmdData, red, tmp);
+                    _DEcIGAEvents_IGAExecLastCmdDataEventHandler remaining = ((_DEcIGAEvents_IGAExecLastCmdDataEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaExecLastCmdData, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1426,8 +1426,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler red = ((_DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLayerGroupTypeIDEvent, red, tmp);
+                    _DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler combined = ((_DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLayerGroupTypeIDEvent, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1438,8 +1438,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler red = ((_DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLayerGroupTypeIDEvent, red, tmp);
+                    _DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler remaining = ((_DEcIGAEvents_IGAGetLayerGroupTypeIDEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaGetLayerGroupTypeIDEvent, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1457,8 +1457,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanShowLayerEventHandler red = ((_DEcIGAEvents_IGACanShowLayerEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowLayer, red, tmp);
+                    _DEcIGAEvents_IGACanShowLayerEventHandler combined = ((_DEcIGAEvents_IGACanShowLayerEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowLayer, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1469,8 +1469,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanShowLayerEventHandler red = ((_DEcIGAEvents_IGACanShowLayerEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowLayer, red, tmp);
+                    _DEcIGAEvents_IGACanShowLayerEventHandler remaining = ((_DEcIGAEvents_IGACanShowLayerEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowLayer, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1488,8 +1488,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanShowObjGroupEventHandler red = ((_DEcIGAEvents_IGACanShowObjGroupEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowObjGroup, red, tmp);
+                    _DEcIGAEvents_IGACanShowObjGroupEventHandler combined = ((_DEcIGAEvents_IGACanShowObjGroupEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowObjGroup, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1500,8 +1500,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanShowObjGroupEventHandler red = ((_DEcIGAEvents_IGACanShowObjGroupEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowObjGroup, red, tmp);
+                    _DEcIGAEvents_IGACanShowObjGroupEventHandler remaining = ((_DEcIGAEvents_IGACanShowObjGroupEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanShowObjGroup, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1519,8 +1519,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGADBCViewerActivatedEventHandler red = ((_DEcIGAEvents_IGADBCViewerActivatedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaDBCViewerActivated, red, tmp);
+                    _DEcIGAEvents_IGADBCViewerActivatedEventHandler combined = ((_DEcIGAEvents_IGADBCViewerActivatedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaDBCViewerActivated, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1531,8 +1531,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGADBCViewerActivatedEventHandler red = ((_DEcIGAEvents_IGADBCViewerActivatedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaDBCViewerActivated, red, tmp);
+                    _DEcIGAEvents_IGADBCViewerActivatedEventHandler remaining = ((_DEcIGAEvents_IGADBCViewerActivatedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaDBCViewerActivated, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1550,8 +1550,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAOpenHelpMessageEventHandler red = ((_DEcIGAEvents_IGAOpenHelpMessageEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaOpenHelpMessage, red, tmp);
+                    _DEcIGAEvents_IGAOpenHelpMessageEventHandler combined = ((_DEcIGAEvents_IGAOpenHelpMessageEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaOpenHelpMessage, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1562,8 +1562,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAOpenHelpMessageEventHandler red = ((_DEcIGAEvents_IGAOpenHelpMessageEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaOpenHelpMessage, red, tmp);
+                    _DEcIGAEvents_IGAOpenHelpMessageEventHandler remaining = ((_DEcIGAEvents_IGAOpenHelpMessageEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaOpenHelpMessage, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1581,8 +1581,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanSelectModifyBarEventHandler red = ((_DEcIGAEvents_IGACanSelectModifyBarEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanSelectModifyBar, red, tmp);
+                    _DEcIGAEvents_IGACanSelectModifyBarEventHandler combined = ((_DEcIGAEvents_IGACanSelectModifyBarEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanSelectModifyBar, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1593,8 +1593,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGACanSelectModifyBarEventHandler red = ((_DEcIGAEvents_IGACanSelectModifyBarEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanSelectModifyBar, red, tmp);
+                    _DEcIGAEvents_IGACanSelectModifyBarEventHandler remaining = ((_DEcIGAEvents_IGACanSelectModifyBarEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaCanSelectModifyBar, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1612,8 +1612,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler red = ((_DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewZCoordsMultiplierChanged, red, tmp);
+                    _DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler combined = ((_DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewZCoordsMultiplierChanged, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1624,8 +1624,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler red = ((_DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewZCoordsMultiplierChanged, red, tmp);
+                    _DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler remaining = ((_DEcIGAEvents_IGAViewZCoordsMultiplierChangedEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaViewZCoordsMultiplierChanged, remaining, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1643,8 +1643,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGALayerActionEventHandler red = ((_DEcIGAEvents_IGALayerActionEventHandler)(System.Delegate.Combine(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerAction, red, tmp);
+                    _DEcIGAEvents_IGALayerActionEventHandler combined = ((_DEcIGAEvents_IGALayerActionEventHandler)(System.Delegate.Combine(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerAction, combined, tmp);
                 }
                 while ((ev != tmp));
             }
@@ -1655,8 +1655,8 @@ namespace AxObriMex
                 do
                 {
                     tmp = ev;
-                    _DEcIGAEvents_IGALayerActionEventHandler red = ((_DEcIGAEvents_IGALayerActionEventHandler)(System.Delegate.Remove(tmp, value)));
-                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerAction, red, tmp);
+                    _DEcIGAEvents_IGALayerActionEventHandler remaining = ((_DEcIGAEvents_IGALayerActionEventHandler)(System.Delegate.Remove(tmp, value)));
+                    ev = System.Threading.Interlocked.CompareExchange(ref igaLayerAction, remaining, tmp);
                 }
                 while ((ev != tmp));
             }

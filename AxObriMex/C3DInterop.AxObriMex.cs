@@ -50,122 +50,122 @@ namespace AxObriMex {
         /// </summary>
         public event _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler SelectedFloorChanged {
             add {
-                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler test0 = this.SelectedFloorChangedEvent;
-                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler test1;
+                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler eventHandler = this.SelectedFloorChangedEvent;
+                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler test2 = ((_DEcFloorsCmbEvents_SelectedFloorChangedEventHandler)(System.Delegate.Combine(test1, value)));
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler combined = ((_DEcFloorsCmbEvents_SelectedFloorChangedEventHandler)(System.Delegate.Combine(previous, value)));
                     // CompareExchange returns the value the field held. If another thread replaced
-                    // the delegate in the meantime, that value differs from test1 and the loop
+                    // the delegate in the meantime, that value differs from previous and the loop
                     // retries with the newer delegate, so no concurrent subscription is lost.
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangedEvent, test2, test1);
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangedEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler test0 = this.SelectedFloorChangedEvent;
-                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler test1;
+                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler eventHandler = this.SelectedFloorChangedEvent;
+                _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler previous;
                 do  {
-                    test1 = test0;
+                    previous = eventHandler;
                     // Delegate.Remove returns the list unchanged when value was never added, and
                     // it returns null when the last handler goes. Removing an unknown handler
                     // therefore has no effect.
-                    _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler test2 = ((_DEcFloorsCmbEvents_SelectedFloorChangedEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangedEvent, test2, test1);
+                    _DEcFloorsCmbEvents_SelectedFloorChangedEventHandler remaining = ((_DEcFloorsCmbEvents_SelectedFloorChangedEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangedEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler FloorPropertiesChanged {
             add {
-                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler test0 = this.FloorPropertiesChangedEvent;
-                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler test1;
+                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler eventHandler = this.FloorPropertiesChangedEvent;
+                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler test2 = ((_DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangedEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler combined = ((_DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangedEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler test0 = this.FloorPropertiesChangedEvent;
-                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler test1;
+                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler eventHandler = this.FloorPropertiesChangedEvent;
+                _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler test2 = ((_DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangedEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler remaining = ((_DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangedEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler SelectedFloorChanging {
             add {
-                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler test0 = this.SelectedFloorChangingEvent;
-                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler test1;
+                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler eventHandler = this.SelectedFloorChangingEvent;
+                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler test2 = ((_DEcFloorsCmbEvents_SelectedFloorChangingEventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler combined = ((_DEcFloorsCmbEvents_SelectedFloorChangingEventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangingEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler test0 = this.SelectedFloorChangingEvent;
-                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler test1;
+                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler eventHandler = this.SelectedFloorChangingEvent;
+                _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler test2 = ((_DEcFloorsCmbEvents_SelectedFloorChangingEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_SelectedFloorChangingEventHandler remaining = ((_DEcFloorsCmbEvents_SelectedFloorChangingEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedFloorChangingEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler FloorPropertiesChanging {
             add {
-                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler test0 = this.FloorPropertiesChangingEvent;
-                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler test1;
+                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler eventHandler = this.FloorPropertiesChangingEvent;
+                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler test2 = ((_DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler combined = ((_DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangingEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler test0 = this.FloorPropertiesChangingEvent;
-                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler test1;
+                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler eventHandler = this.FloorPropertiesChangingEvent;
+                _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler test2 = ((_DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler remaining = ((_DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.FloorPropertiesChangingEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event System.EventHandler FloorComboListClosed {
             add {
-                System.EventHandler test0 = this.FloorComboListClosedEvent;
-                System.EventHandler test1;
+                System.EventHandler eventHandler = this.FloorComboListClosedEvent;
+                System.EventHandler previous;
                 do  {
-                    test1 = test0;
-                    System.EventHandler test2 = ((System.EventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.FloorComboListClosedEvent, test2, test1);
+                    previous = eventHandler;
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.FloorComboListClosedEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                System.EventHandler test0 = this.FloorComboListClosedEvent;
-                System.EventHandler test1;
+                System.EventHandler eventHandler = this.FloorComboListClosedEvent;
+                System.EventHandler previous;
                 do  {
-                    test1 = test0;
-                    System.EventHandler test2 = ((System.EventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.FloorComboListClosedEvent, test2, test1);
+                    previous = eventHandler;
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.FloorComboListClosedEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
         
@@ -492,120 +492,120 @@ namespace AxObriMex {
         /// </summary>
         public event _DEcLayersCmbEvents_SelectedLayerChangedEventHandler SelectedLayerChanged {
             add {
-                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler test0 = this.SelectedLayerChangedEvent;
-                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler test1;
+                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler eventHandler = this.SelectedLayerChangedEvent;
+                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_SelectedLayerChangedEventHandler test2 = ((_DEcLayersCmbEvents_SelectedLayerChangedEventHandler)(System.Delegate.Combine(test1, value)));
-                    // A result that differs from test1 means another thread changed the list, so
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_SelectedLayerChangedEventHandler combined = ((_DEcLayersCmbEvents_SelectedLayerChangedEventHandler)(System.Delegate.Combine(previous, value)));
+                    // A result that differs from previous means another thread changed the list, so
                     // the combine is redone on the newer value.
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangedEvent, test2, test1);
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangedEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler test0 = this.SelectedLayerChangedEvent;
-                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler test1;
+                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler eventHandler = this.SelectedLayerChangedEvent;
+                _DEcLayersCmbEvents_SelectedLayerChangedEventHandler previous;
                 do  {
-                    test1 = test0;
+                    previous = eventHandler;
                     // Removing a handler that is not subscribed leaves the list unchanged.
                     // Removing the last handler sets the field to null.
-                    _DEcLayersCmbEvents_SelectedLayerChangedEventHandler test2 = ((_DEcLayersCmbEvents_SelectedLayerChangedEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangedEvent, test2, test1);
+                    _DEcLayersCmbEvents_SelectedLayerChangedEventHandler remaining = ((_DEcLayersCmbEvents_SelectedLayerChangedEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangedEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler LayerPropertiesChanged {
             add {
-                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler test0 = this.LayerPropertiesChangedEvent;
-                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler test1;
+                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler eventHandler = this.LayerPropertiesChangedEvent;
+                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler test2 = ((_DEcLayersCmbEvents_LayerPropertiesChangedEventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangedEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler combined = ((_DEcLayersCmbEvents_LayerPropertiesChangedEventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangedEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler test0 = this.LayerPropertiesChangedEvent;
-                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler test1;
+                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler eventHandler = this.LayerPropertiesChangedEvent;
+                _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler test2 = ((_DEcLayersCmbEvents_LayerPropertiesChangedEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangedEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_LayerPropertiesChangedEventHandler remaining = ((_DEcLayersCmbEvents_LayerPropertiesChangedEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangedEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event _DEcLayersCmbEvents_SelectedLayerChangingEventHandler SelectedLayerChanging {
             add {
-                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler test0 = this.SelectedLayerChangingEvent;
-                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler test1;
+                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler eventHandler = this.SelectedLayerChangingEvent;
+                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_SelectedLayerChangingEventHandler test2 = ((_DEcLayersCmbEvents_SelectedLayerChangingEventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_SelectedLayerChangingEventHandler combined = ((_DEcLayersCmbEvents_SelectedLayerChangingEventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangingEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler test0 = this.SelectedLayerChangingEvent;
-                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler test1;
+                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler eventHandler = this.SelectedLayerChangingEvent;
+                _DEcLayersCmbEvents_SelectedLayerChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_SelectedLayerChangingEventHandler test2 = ((_DEcLayersCmbEvents_SelectedLayerChangingEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_SelectedLayerChangingEventHandler remaining = ((_DEcLayersCmbEvents_SelectedLayerChangingEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.SelectedLayerChangingEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler LayerPropertiesChanging {
             add {
-                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler test0 = this.LayerPropertiesChangingEvent;
-                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler test1;
+                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler eventHandler = this.LayerPropertiesChangingEvent;
+                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler test2 = ((_DEcLayersCmbEvents_LayerPropertiesChangingEventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler combined = ((_DEcLayersCmbEvents_LayerPropertiesChangingEventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangingEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler test0 = this.LayerPropertiesChangingEvent;
-                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler test1;
+                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler eventHandler = this.LayerPropertiesChangingEvent;
+                _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler previous;
                 do  {
-                    test1 = test0;
-                    _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler test2 = ((_DEcLayersCmbEvents_LayerPropertiesChangingEventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangingEvent, test2, test1);
+                    previous = eventHandler;
+                    _DEcLayersCmbEvents_LayerPropertiesChangingEventHandler remaining = ((_DEcLayersCmbEvents_LayerPropertiesChangingEventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.LayerPropertiesChangingEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
 
         public event System.EventHandler LayersComboListClosed {
             add {
-                System.EventHandler test0 = this.LayersComboListClosedEvent;
-                System.EventHandler test1;
+                System.EventHandler eventHandler = this.LayersComboListClosedEvent;
+                System.EventHandler previous;
                 do  {
-                    test1 = test0;
-                    System.EventHandler test2 = ((System.EventHandler)(System.Delegate.Combine(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.LayersComboListClosedEvent, test2, test1);
+                    previous = eventHandler;
+                    System.EventHandler combined = ((System.EventHandler)(System.Delegate.Combine(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.LayersComboListClosedEvent, combined, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
             remove {
-                System.EventHandler test0 = this.LayersComboListClosedEvent;
-                System.EventHandler test1;
+                System.EventHandler eventHandler = this.LayersComboListClosedEvent;
+                System.EventHandler previous;
                 do  {
-                    test1 = test0;
-                    System.EventHandler test2 = ((System.EventHandler)(System.Delegate.Remove(test1, value)));
-                    test0 = System.Threading.Interlocked.CompareExchange(ref this.LayersComboListClosedEvent, test2, test1);
+                    previous = eventHandler;
+                    System.EventHandler remaining = ((System.EventHandler)(System.Delegate.Remove(previous, value)));
+                    eventHandler = System.Threading.Interlocked.CompareExchange(ref this.LayersComboListClosedEvent, remaining, previous);
                 }
-                while ((test0 != test1));
+                while ((eventHandler != previous));
             }
         }
         

@@ -69,7 +69,7 @@ namespace ObriMex
         /// </summary>
         public void add_SelectedLDimChanged(_DEcLDimsCmbEvents_SelectedLDimChangedEventHandler handler)
         {
-            _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = null;
+            _DEcLDimsCmbEvents_SinkHelper sinkHelper = null;
             int dwCookie = 0;
             bool lockTaken = false;
             try
@@ -81,17 +81,17 @@ namespace ObriMex
                 {
                     this.Init();
                 }
-                _DEcLDimsCmbEvents_SinkHelper = new _DEcLDimsCmbEvents_SinkHelper();
+                sinkHelper = new _DEcLDimsCmbEvents_SinkHelper();
                 // Advise comes before the list Add, so a failed Advise leaves no helper in the
                 // list without a cookie.
-                this.m_ConnectionPoint.Advise(_DEcLDimsCmbEvents_SinkHelper, out dwCookie);
+                this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 // Unadvise needs this cookie later; it is the only way to disconnect this
                 // particular sink.
-                _DEcLDimsCmbEvents_SinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_dwCookie = dwCookie;
                 // Only this event's delegate is set and the helper's other two stay null. The
                 // remove methods rely on that to tell which event a helper serves.
-                _DEcLDimsCmbEvents_SinkHelper.m_SelectedLDimChangedDelegate = handler;
-                this.m_aEventSinkHelpers.Add(_DEcLDimsCmbEvents_SinkHelper);
+                sinkHelper.m_SelectedLDimChangedDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -124,12 +124,12 @@ namespace ObriMex
                     int num = 0;
                     while (num < count)
                     {
-                        _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        _DEcLDimsCmbEvents_SinkHelper sinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
                         // The null check skips helpers created for the other two events.
-                        if (_DEcLDimsCmbEvents_SinkHelper.m_SelectedLDimChangedDelegate != null && object.Equals(_DEcLDimsCmbEvents_SinkHelper.m_SelectedLDimChangedDelegate, handler))
+                        if (sinkHelper.m_SelectedLDimChangedDelegate != null && object.Equals(sinkHelper.m_SelectedLDimChangedDelegate, handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(num);
-                            this.m_ConnectionPoint.Unadvise(_DEcLDimsCmbEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // Example: one Changing sink and one Changed sink give count 2, so
                             // removing either keeps the connection point. Removing the remaining
                             // one sees count 1 and tears it down.
@@ -167,7 +167,7 @@ namespace ObriMex
         /// </summary>
         public void add_SelectedLDimChanging(_DEcLDimsCmbEvents_SelectedLDimChangingEventHandler handler)
         {
-            _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = null;
+            _DEcLDimsCmbEvents_SinkHelper sinkHelper = null;
             int dwCookie = 0;
             bool lockTaken = false;
             try
@@ -177,11 +177,11 @@ namespace ObriMex
                 {
                     this.Init();
                 }
-                _DEcLDimsCmbEvents_SinkHelper = new _DEcLDimsCmbEvents_SinkHelper();
-                this.m_ConnectionPoint.Advise(_DEcLDimsCmbEvents_SinkHelper, out dwCookie);
-                _DEcLDimsCmbEvents_SinkHelper.m_dwCookie = dwCookie;
-                _DEcLDimsCmbEvents_SinkHelper.m_SelectedLDimChangingDelegate = handler;
-                this.m_aEventSinkHelpers.Add(_DEcLDimsCmbEvents_SinkHelper);
+                sinkHelper = new _DEcLDimsCmbEvents_SinkHelper();
+                this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_SelectedLDimChangingDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -208,11 +208,11 @@ namespace ObriMex
                     int num = 0;
                     while (num < count)
                     {
-                        _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
-                        if (_DEcLDimsCmbEvents_SinkHelper.m_SelectedLDimChangingDelegate != null && object.Equals(_DEcLDimsCmbEvents_SinkHelper.m_SelectedLDimChangingDelegate, handler))
+                        _DEcLDimsCmbEvents_SinkHelper sinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        if (sinkHelper.m_SelectedLDimChangingDelegate != null && object.Equals(sinkHelper.m_SelectedLDimChangingDelegate, handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(num);
-                            this.m_ConnectionPoint.Unadvise(_DEcLDimsCmbEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // count was taken before removal, so this is true only when this sink
                             // was the last one for all three events.
                             if (count <= 1)
@@ -245,7 +245,7 @@ namespace ObriMex
         /// </summary>
         public void add_LDimsComboListClosed(_DEcLDimsCmbEvents_LDimsComboListClosedEventHandler handler)
         {
-            _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = null;
+            _DEcLDimsCmbEvents_SinkHelper sinkHelper = null;
             int dwCookie = 0;
             bool lockTaken = false;
             try
@@ -255,11 +255,11 @@ namespace ObriMex
                 {
                     this.Init();
                 }
-                _DEcLDimsCmbEvents_SinkHelper = new _DEcLDimsCmbEvents_SinkHelper();
-                this.m_ConnectionPoint.Advise(_DEcLDimsCmbEvents_SinkHelper, out dwCookie);
-                _DEcLDimsCmbEvents_SinkHelper.m_dwCookie = dwCookie;
-                _DEcLDimsCmbEvents_SinkHelper.m_LDimsComboListClosedDelegate = handler;
-                this.m_aEventSinkHelpers.Add(_DEcLDimsCmbEvents_SinkHelper);
+                sinkHelper = new _DEcLDimsCmbEvents_SinkHelper();
+                this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_LDimsComboListClosedDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -282,11 +282,11 @@ namespace ObriMex
                     int num = 0;
                     while (num < count)
                     {
-                        _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
-                        if (_DEcLDimsCmbEvents_SinkHelper.m_LDimsComboListClosedDelegate != null && object.Equals(_DEcLDimsCmbEvents_SinkHelper.m_LDimsComboListClosedDelegate, handler))
+                        _DEcLDimsCmbEvents_SinkHelper sinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        if (sinkHelper.m_LDimsComboListClosedDelegate != null && object.Equals(sinkHelper.m_LDimsComboListClosedDelegate, handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(num);
-                            this.m_ConnectionPoint.Unadvise(_DEcLDimsCmbEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // Last sink of any event: release the connection point so the next add
                             // starts over.
                             if (count <= 1)
@@ -341,8 +341,8 @@ namespace ObriMex
                     int count = this.m_aEventSinkHelpers.Count;
                     for (int num = 0; num < count; num++)
                     {
-                        _DEcLDimsCmbEvents_SinkHelper _DEcLDimsCmbEvents_SinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
-                        this.m_ConnectionPoint.Unadvise(_DEcLDimsCmbEvents_SinkHelper.m_dwCookie);
+                        _DEcLDimsCmbEvents_SinkHelper sinkHelper = (_DEcLDimsCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                     }
                     Marshal.ReleaseComObject(this.m_ConnectionPoint);
                     this.m_ConnectionPoint = null;

@@ -69,7 +69,7 @@ namespace ObriMex
         /// </summary>
         public void add_SelectedLTypeChanged(_DEcLTypesCmbEvents_SelectedLTypeChangedEventHandler handler)
         {
-            _DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper = null;
+            _DEcLTypesCmbEvents_SinkHelper sinkHelper = null;
             int dwCookie = 0;
             bool lockTaken = false;
             try
@@ -81,16 +81,16 @@ namespace ObriMex
                 {
                     this.Init();
                 }
-                _DEcLTypesCmbEvents_SinkHelper = new _DEcLTypesCmbEvents_SinkHelper();
+                sinkHelper = new _DEcLTypesCmbEvents_SinkHelper();
                 // Advise runs before the helper joins the list, so a failed Advise adds nothing to
                 // it.
-                this.m_ConnectionPoint.Advise(_DEcLTypesCmbEvents_SinkHelper, out dwCookie);
+                this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 // The cookie is kept on the helper because Unadvise for this sink needs it.
-                _DEcLTypesCmbEvents_SinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_dwCookie = dwCookie;
                 // The helper's other two delegates stay null. Remove methods rely on that to skip
                 // sinks of other events.
-                _DEcLTypesCmbEvents_SinkHelper.m_SelectedLTypeChangedDelegate = handler;
-                this.m_aEventSinkHelpers.Add(_DEcLTypesCmbEvents_SinkHelper);
+                sinkHelper.m_SelectedLTypeChangedDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -122,13 +122,13 @@ namespace ObriMex
                     int num = 0;
                     while (num < count)
                     {
-                        _DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper = (_DEcLTypesCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        _DEcLTypesCmbEvents_SinkHelper sinkHelper = (_DEcLTypesCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
                         // Helpers created for Changing or ListClosed leave this delegate null and
                         // are skipped.
-                        if (_DEcLTypesCmbEvents_SinkHelper.m_SelectedLTypeChangedDelegate != null && object.Equals(_DEcLTypesCmbEvents_SinkHelper.m_SelectedLTypeChangedDelegate, handler))
+                        if (sinkHelper.m_SelectedLTypeChangedDelegate != null && object.Equals(sinkHelper.m_SelectedLTypeChangedDelegate, handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(num);
-                            this.m_ConnectionPoint.Unadvise(_DEcLTypesCmbEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // Example: three sinks, one per event, give count 3 here, so the
                             // connection point stays. It is released only when the final sink goes
                             // with count 1.
@@ -166,7 +166,7 @@ namespace ObriMex
         /// </summary>
         public void add_SelectedLTypeChanging(_DEcLTypesCmbEvents_SelectedLTypeChangingEventHandler handler)
         {
-            _DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper = null;
+            _DEcLTypesCmbEvents_SinkHelper sinkHelper = null;
             int dwCookie = 0;
             bool lockTaken = false;
             try
@@ -176,11 +176,11 @@ namespace ObriMex
                 {
                     this.Init();
                 }
-                _DEcLTypesCmbEvents_SinkHelper = new _DEcLTypesCmbEvents_SinkHelper();
-                this.m_ConnectionPoint.Advise(_DEcLTypesCmbEvents_SinkHelper, out dwCookie);
-                _DEcLTypesCmbEvents_SinkHelper.m_dwCookie = dwCookie;
-                _DEcLTypesCmbEvents_SinkHelper.m_SelectedLTypeChangingDelegate = handler;
-                this.m_aEventSinkHelpers.Add(_DEcLTypesCmbEvents_SinkHelper);
+                sinkHelper = new _DEcLTypesCmbEvents_SinkHelper();
+                this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_SelectedLTypeChangingDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -207,11 +207,11 @@ namespace ObriMex
                     int num = 0;
                     while (num < count)
                     {
-                        _DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper = (_DEcLTypesCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
-                        if (_DEcLTypesCmbEvents_SinkHelper.m_SelectedLTypeChangingDelegate != null && object.Equals(_DEcLTypesCmbEvents_SinkHelper.m_SelectedLTypeChangingDelegate, handler))
+                        _DEcLTypesCmbEvents_SinkHelper sinkHelper = (_DEcLTypesCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        if (sinkHelper.m_SelectedLTypeChangingDelegate != null && object.Equals(sinkHelper.m_SelectedLTypeChangingDelegate, handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(num);
-                            this.m_ConnectionPoint.Unadvise(_DEcLTypesCmbEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // count predates the removal, so this is true only when the removed
                             // sink was the last of all three events.
                             if (count <= 1)
@@ -244,7 +244,7 @@ namespace ObriMex
         /// </summary>
         public void add_LTypesComboListClosed(_DEcLTypesCmbEvents_LTypesComboListClosedEventHandler handler)
         {
-            _DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper = null;
+            _DEcLTypesCmbEvents_SinkHelper sinkHelper = null;
             int dwCookie = 0;
             bool lockTaken = false;
             try
@@ -254,11 +254,11 @@ namespace ObriMex
                 {
                     this.Init();
                 }
-                _DEcLTypesCmbEvents_SinkHelper = new _DEcLTypesCmbEvents_SinkHelper();
-                this.m_ConnectionPoint.Advise(_DEcLTypesCmbEvents_SinkHelper, out dwCookie);
-                _DEcLTypesCmbEvents_SinkHelper.m_dwCookie = dwCookie;
-                _DEcLTypesCmbEvents_SinkHelper.m_LTypesComboListClosedDelegate = handler;
-                this.m_aEventSinkHelpers.Add(_DEcLTypesCmbEvents_SinkHelper);
+                sinkHelper = new _DEcLTypesCmbEvents_SinkHelper();
+                this.m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_LTypesComboListClosedDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
             {
@@ -281,11 +281,11 @@ namespace ObriMex
                     int num = 0;
                     while (num < count)
                     {
-                        _DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper = (_DEcLTypesCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
-                        if (_DEcLTypesCmbEvents_SinkHelper.m_LTypesComboListClosedDelegate != null && object.Equals(_DEcLTypesCmbEvents_SinkHelper.m_LTypesComboListClosedDelegate, handler))
+                        _DEcLTypesCmbEvents_SinkHelper sinkHelper = (_DEcLTypesCmbEvents_SinkHelper)this.m_aEventSinkHelpers[num];
+                        if (sinkHelper.m_LTypesComboListClosedDelegate != null && object.Equals(sinkHelper.m_LTypesComboListClosedDelegate, handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(num);
-                            this.m_ConnectionPoint.Unadvise(_DEcLTypesCmbEvents_SinkHelper.m_dwCookie);
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // Last sink overall: release the connection point and drop the list so
                             // a later add re-runs Init.
                             if (count <= 1)
@@ -329,9 +329,9 @@ namespace ObriMex
             {
                 if (this.m_ConnectionPoint != null)
                 {
-                    foreach (_DEcLTypesCmbEvents_SinkHelper _DEcLTypesCmbEvents_SinkHelper in this.m_aEventSinkHelpers)
+                    foreach (_DEcLTypesCmbEvents_SinkHelper sinkHelper in this.m_aEventSinkHelpers)
                     {
-                        this.m_ConnectionPoint.Unadvise(_DEcLTypesCmbEvents_SinkHelper.m_dwCookie);
+                        this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                     }
                     Marshal.ReleaseComObject(this.m_ConnectionPoint);
                     this.m_ConnectionPoint = null;

@@ -68,8 +68,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("GetCurSel", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.GetCurSel();
-			return retVal;
+			return this.ocx.GetCurSel();
 		}
 
 		public virtual void SetCurSel(int selPos)
@@ -96,8 +95,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("GetDroppedState", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.GetDroppedState();
-			return retVal;
+			return this.ocx.GetDroppedState();
 		}
 
 		/// <summary>
@@ -131,8 +129,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("AddColor", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.AddColor(colorName, colorIdx, colorRGB);
-			return retVal;
+			return this.ocx.AddColor(colorName, colorIdx, colorRGB);
 		}
 
 		/// <summary>
@@ -145,8 +142,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("InsertColor", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.InsertColor(insertPos, colorName, colorIdx, colorRGB);
-			return retVal;
+			return this.ocx.InsertColor(insertPos, colorName, colorIdx, colorRGB);
 		}
 
 		public virtual int RemoveColor(int colorIdx)
@@ -155,8 +151,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("RemoveColor", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.RemoveColor(colorIdx);
-			return retVal;
+			return this.ocx.RemoveColor(colorIdx);
 		}
 
 		public virtual int ActivateColor(int colorIdx)
@@ -165,8 +160,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("ActivateColor", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.ActivateColor(colorIdx);
-			return retVal;
+			return this.ocx.ActivateColor(colorIdx);
 		}
 
 		public virtual int ModifyColorData(int colorIdx, string colorName, int colorRGB)
@@ -175,8 +169,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("ModifyColorData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.ModifyColorData(colorIdx, colorName, colorRGB);
-			return retVal;
+			return this.ocx.ModifyColorData(colorIdx, colorName, colorRGB);
 		}
 
 		public virtual int GetActiveColor()
@@ -185,8 +178,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("GetActiveColor", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.GetActiveColor();
-			return retVal;
+			return this.ocx.GetActiveColor();
 		}
 		#endregion
 

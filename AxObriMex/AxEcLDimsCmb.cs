@@ -50,7 +50,7 @@ namespace AxObriMex
 			// Calling before the control handle exists throws instead of failing silently.
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "ResetContent" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcLDimsCmb)(ocx)).ResetContent();
+			ocx.ResetContent();
 		}
 
 		/// <summary>
@@ -59,13 +59,10 @@ namespace AxObriMex
 		/// <returns>整型 当前选中索引值</returns>
 		public virtual int GetCurSel()
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "GetCurSel" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			// The cast of the control's return value is kept as an int with no range check; a
-			// negative result is passed through unchanged.
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).GetCurSel();
-			return _retval;
+			// A negative result is passed through unchanged.
+			return ocx.GetCurSel();
 		}
 
 		/// <summary>
@@ -76,7 +73,7 @@ namespace AxObriMex
 		{
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetCurSel" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcLDimsCmb)(ocx)).SetCurSel(selPos);
+			ocx.SetCurSel(selPos);
 		}
 
 		/// <summary>
@@ -87,7 +84,7 @@ namespace AxObriMex
 		{
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetIGACtrl" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcLDimsCmb)(ocx)).SetIGACtrl(iGAClass);
+			ocx.SetIGACtrl(iGAClass);
 		}
 
 		/// <summary>
@@ -96,12 +93,10 @@ namespace AxObriMex
 		/// <returns>WPARAM 非0是显示的</returns>
 		public virtual int GetDroppedState()
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "GetDroppedState" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// Non-zero means the drop-down list is shown, zero means hidden.
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).GetDroppedState();
-			return _retval;
+			return ocx.GetDroppedState();
 		}
 
 		/// <summary>
@@ -112,7 +107,7 @@ namespace AxObriMex
 		{
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "ShowDropDown" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcLDimsCmb)(ocx)).ShowDropDown(showHide, saveSelection);
+			ocx.ShowDropDown(showHide, saveSelection);
 		}
 
 		/// <summary>
@@ -123,7 +118,7 @@ namespace AxObriMex
 		{
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetEnabled" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcLDimsCmb)(ocx)).SetEnabled(enabled);
+			ocx.SetEnabled(enabled);
 		}
 
 		/// <summary>
@@ -134,13 +129,11 @@ namespace AxObriMex
 		/// <returns>整型 对象列表中的添加位置</returns>
 		public virtual int AddLDim(string lDimName, int lDimIdx)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "AddLDim" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// The returned value is the position in the list, which can differ from lDimIdx;
 			// callers must keep the two apart.
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).AddLDim(lDimName, lDimIdx);
-			return _retval;
+			return ocx.AddLDim(lDimName, lDimIdx);
 		}
 
 		/// <summary>
@@ -152,12 +145,10 @@ namespace AxObriMex
 		/// <returns>整型 对象列表中的添加位置</returns>
 		public virtual int InsertLDim(int insertPos, string lDimName, int lDimIdx)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "InsertLDim" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// The return is the position actually used, which may differ from insertPos.
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).InsertLDim(insertPos, lDimName, lDimIdx);
-			return _retval;
+			return ocx.InsertLDim(insertPos, lDimName, lDimIdx);
 		}
 
 		/// <summary>
@@ -167,13 +158,11 @@ namespace AxObriMex
 		/// <returns>整型 移除成功返回当前位置</returns>
 		public virtual int RemoveLDim(int lDimIdx)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "RemoveLDim" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// lDimIdx is the associated object index, not the list position returned by AddLDim or
 			// InsertLDim.
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).RemoveLDim(lDimIdx);
-			return _retval;
+			return ocx.RemoveLDim(lDimIdx);
 		}
 
 		/// <summary>
@@ -183,11 +172,9 @@ namespace AxObriMex
 		/// <returns>整型 执行结果</returns>
 		public virtual int ActivateLDim(int lDimIdx)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "ActivateLDim" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).ActivateLDim(lDimIdx);
-			return _retval;
+			return ocx.ActivateLDim(lDimIdx);
 		}
 
 		/// <summary>
@@ -198,11 +185,9 @@ namespace AxObriMex
 		/// <returns>整型 执行结果</returns>
 		public virtual int ModifyLDimData(int lDimIdx, string lDimName)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "ModifyLDimData" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).ModifyLDimData(lDimIdx, lDimName);
-			return _retval;
+			return ocx.ModifyLDimData(lDimIdx, lDimName);
 		}
 
 		/// <summary>
@@ -211,11 +196,9 @@ namespace AxObriMex
 		/// <returns>整型 当前激活 LDims 对象的索引值</returns>
 		public virtual int GetActiveLDim()
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "GetActiveLDim" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcLDimsCmb)(ocx)).GetActiveLDim();
-			return _retval;
+			return ocx.GetActiveLDim();
 		}
 
 		#endregion

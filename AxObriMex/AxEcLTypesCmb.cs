@@ -68,8 +68,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("GetCurSel", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.GetCurSel();
-			return retVal;
+			return this.ocx.GetCurSel();
 		}
 
 		public virtual void SetCurSel(int selPos)
@@ -96,8 +95,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("GetDroppedState", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.GetDroppedState();
-			return retVal;
+			return this.ocx.GetDroppedState();
 		}
 
 		/// <summary>
@@ -131,8 +129,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("AddLType", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.AddLType(lTypeName, lTypeIdx);
-			return retVal;
+			return this.ocx.AddLType(lTypeName, lTypeIdx);
 		}
 
 		/// <summary>
@@ -145,8 +142,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("InsertLType", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.InsertLType(insertPos, lTypeName, lTypeIdx);
-			return retVal;
+			return this.ocx.InsertLType(insertPos, lTypeName, lTypeIdx);
 		}
 
 		public virtual int RemoveLType(int lTypeIdx)
@@ -155,8 +151,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("RemoveLType", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.RemoveLType(lTypeIdx);
-			return retVal;
+			return this.ocx.RemoveLType(lTypeIdx);
 		}
 
 		public virtual int ActivateLType(int lTypeIdx)
@@ -165,8 +160,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("ActivateLType", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.ActivateLType(lTypeIdx);
-			return retVal;
+			return this.ocx.ActivateLType(lTypeIdx);
 		}
 
 		public virtual int ModifyLTypeData(int lTypeIdx, string lTypeName)
@@ -175,8 +169,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("ModifyLTypeData", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.ModifyLTypeData(lTypeIdx, lTypeName);
-			return retVal;
+			return this.ocx.ModifyLTypeData(lTypeIdx, lTypeName);
 		}
 
 		public virtual int GetActiveLType()
@@ -185,8 +178,7 @@ namespace AxObriMex
 			{
 				throw new AxHost.InvalidActiveXStateException("GetActiveLType", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int retVal = this.ocx.GetActiveLType();
-			return retVal;
+			return this.ocx.GetActiveLType();
 		}
 		#endregion
 

@@ -65,7 +65,7 @@ namespace AxObriMex
 		{
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetIGACtrl" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcStatusBar)(ocx)).SetIGACtrl(iGAClass);
+			ocx.SetIGACtrl(iGAClass);
 		}
 
 		/// <summary>
@@ -76,7 +76,7 @@ namespace AxObriMex
 		{
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetEnabled" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcStatusBar)(ocx)).SetEnabled(enabled);
+			ocx.SetEnabled(enabled);
 		}
 
 		/// <summary>
@@ -89,7 +89,7 @@ namespace AxObriMex
 			// sBItemID must name an item already added with AddSBItem.
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetItemEnabled" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			((ObriMex._DEcStatusBar)(ocx)).SetItemEnabled(sBItemID, enabled);
+			ocx.SetItemEnabled(sBItemID, enabled);
 		}
 
 		/// <summary>
@@ -103,13 +103,11 @@ namespace AxObriMex
 		/// <returns>WPARAM 添加操作结果</returns>
 		public virtual int AddSBItem(int sBItemID, short sBItemType, int sBItemFormat, short sBItemPos, int sBItemWidth)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "AddSBItem" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// sBItemPos -1 appends at the end and sBItemWidth -1 lets the control size the item;
 			// the short types must match the control's interface.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).AddSBItem(sBItemID, sBItemType, sBItemFormat, sBItemPos, sBItemWidth);
-			return _retval;
+			return ocx.AddSBItem(sBItemID, sBItemType, sBItemFormat, sBItemPos, sBItemWidth);
 		}
 
 		/// <summary>
@@ -119,11 +117,9 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果</returns>
 		public virtual int RemoveSBItem(int sBItemID)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "RemoveSBItem" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).RemoveSBItem(sBItemID);
-			return _retval;
+			return ocx.RemoveSBItem(sBItemID);
 		}
 
 		/// <summary>
@@ -135,13 +131,11 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果</returns>
 		public virtual int ConfigureSBItem(int sBItemID, int fGColor, int bKColor)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "ConfigureSBItem" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// Colours are passed as plain ints with no conversion from System.Drawing.Color, so
 			// callers must supply the control's colour format.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).ConfigureSBItem(sBItemID, fGColor, bKColor);
-			return _retval;
+			return ocx.ConfigureSBItem(sBItemID, fGColor, bKColor);
 		}
 
 		/// <summary>
@@ -152,12 +146,10 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果 0成功</returns>
 		public virtual int SetSBItemText(int sBItemID, string sBItemText)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetSBItemText" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// Zero means success; the result is not checked here, so callers must test it.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetSBItemText(sBItemID, sBItemText);
-			return _retval;
+			return ocx.SetSBItemText(sBItemID, sBItemText);
 		}
 
 		/// <summary>
@@ -168,13 +160,11 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果码  ==0是成功</returns>
 		public virtual int SetSBItemExtData(int sBItemID, int extData)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetSBItemExtData" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// The int value is stored per item and read back with GetSBItemExtData; a value of 0
 			// cannot be told apart from a failed read.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetSBItemExtData(sBItemID, extData);
-			return _retval;
+			return ocx.SetSBItemExtData(sBItemID, extData);
 		}
 
 		/// <summary>
@@ -184,11 +174,9 @@ namespace AxObriMex
 		/// <returns>WPARAM 获取的扩展信息数据</returns>
 		public virtual int GetSBItemExtData(int sBItemID)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "GetSBItemExtData" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).GetSBItemExtData(sBItemID);
-			return _retval;
+			return ocx.GetSBItemExtData(sBItemID);
 		}
 
 		/// <summary>
@@ -202,13 +190,11 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果</returns>
 		public virtual int SetProgressItem(int sBItemID, int minProgressValue, int maxProgressValue, int startProgressValue, string progressText)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetProgressItem" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// The item becomes a progress item here; SetProgressPos and GetProgressPos only apply
 			// after this or SetProgressItemBtn.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetProgressItem(sBItemID, minProgressValue, maxProgressValue, startProgressValue, progressText);
-			return _retval;
+			return ocx.SetProgressItem(sBItemID, minProgressValue, maxProgressValue, startProgressValue, progressText);
 		}
 
 		/// <summary>
@@ -219,13 +205,11 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果 操作值 0成功</returns>
 		public virtual int SetProgressPos(int sBItemID, int progressValue)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetProgressPos" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// Zero means success; the value is passed through without clamping to the range set in
 			// SetProgressItem.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetProgressPos(sBItemID, progressValue);
-			return _retval;
+			return ocx.SetProgressPos(sBItemID, progressValue);
 		}
 
 		/// <summary>
@@ -235,11 +219,9 @@ namespace AxObriMex
 		/// <returns>int</returns>
 		public virtual int ResetProgressState(int sBItemID)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "ResetProgressState" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).ResetProgressState(sBItemID);
-			return _retval;
+			return ocx.ResetProgressState(sBItemID);
 		}
 
 		/// <summary>
@@ -250,13 +232,11 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果</returns>
 		public virtual int GetProgressPos(int sBItemID, ref int pProgressValue)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "GetProgressPos" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// The progress value comes back through the ref parameter; the return value only
 			// reports success or failure.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).GetProgressPos(sBItemID, ref pProgressValue);
-			return _retval;
+			return ocx.GetProgressPos(sBItemID, ref pProgressValue);
 		}
 
 		/// <summary>
@@ -267,11 +247,9 @@ namespace AxObriMex
 		/// <returns>WPARAM 操作结果  操作值 0成功</returns>
 		public virtual int SetProgressItemSubInfo(int sBItemID, string progressSubInfo)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetProgressItemSubInfo" , AxHost.ActiveXInvokeKind.MethodInvoke );
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetProgressItemSubInfo(sBItemID, progressSubInfo);
-			return _retval;
+			return ocx.SetProgressItemSubInfo(sBItemID, progressSubInfo);
 		}
 
 		/// <summary>
@@ -284,13 +262,11 @@ namespace AxObriMex
 		/// <returns>整型 操作结果</returns>
 		public virtual int SetSBItemTextEx(int sBItemID, string sBItemText, int sBTextType, int sBTextElapse)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetSBItemTextEx" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// sBTextType and sBTextElapse take the constants named in the summary; the wrapper
 			// passes them through unchecked.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetSBItemTextEx(sBItemID, sBItemText, sBTextType, sBTextElapse);
-			return _retval;
+			return ocx.SetSBItemTextEx(sBItemID, sBItemText, sBTextType, sBTextElapse);
 		}
 
 		/// <summary>
@@ -305,13 +281,11 @@ namespace AxObriMex
 		/// <returns>整型 成功 返回0 失败 返回-1</returns>
 		public virtual int SetProgressItemBtn(int sBItemID, int minProgressValue, int maxProgressValue, int startProgressValue, string progressText, string buttonText)
 		{
-			int _retval;
 			if( ocx == null ) 
 				throw new AxHost.InvalidActiveXStateException( "SetProgressItemBtn" , AxHost.ActiveXInvokeKind.MethodInvoke );
 			// Returns 0 on success and -1 on failure; clicks on the button arrive through
 			// SBButtonClicked.
-			_retval = (int)((ObriMex._DEcStatusBar)(ocx)).SetProgressItemBtn(sBItemID, minProgressValue, maxProgressValue, startProgressValue, progressText, buttonText);
-			return _retval;
+			return ocx.SetProgressItemBtn(sBItemID, minProgressValue, maxProgressValue, startProgressValue, progressText, buttonText);
 		}
 
 		#endregion

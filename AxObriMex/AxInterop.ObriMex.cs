@@ -1685,8 +1685,7 @@ namespace AxObriMex
             }
             // The int result is the control's own status or identifier. This wrapper does not
             // interpret it.
-            int _retval = ocx.IGAAddAnalysisError(pluginID, nTTType, nTTDBCId, nTTDBCArea, errorDescr, importance);
-            return _retval;
+            return ocx.IGAAddAnalysisError(pluginID, nTTType, nTTDBCId, nTTDBCArea, errorDescr, importance);
         }
 
         public virtual int IGAExportPluginNTTData(int pluginID)
@@ -1695,8 +1694,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAExportPluginNTTData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAExportPluginNTTData(pluginID);
-            return _retval;
+            return ocx.IGAExportPluginNTTData(pluginID);
         }
 
         public virtual int IGAExportPluginsNTTData()
@@ -1705,8 +1703,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAExportPluginsNTTData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAExportPluginsNTTData();
-            return _retval;
+            return ocx.IGAExportPluginsNTTData();
         }
 
         /// <summary>
@@ -1719,8 +1716,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASet3DViewModeEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASet3DViewModeEx(enable, viewType, restoreEditor);
-            return _retval;
+            return ocx.IGASet3DViewModeEx(enable, viewType, restoreEditor);
         }
 
         /// <summary>
@@ -1742,8 +1738,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddFloorSearchArea", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddFloorSearchArea(area);
-            return _retval;
+            return ocx.IGAAddFloorSearchArea(area);
         }
 
         public virtual int IGARemoveFloorSearchArea(int area)
@@ -1752,8 +1747,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGARemoveFloorSearchArea", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGARemoveFloorSearchArea(area);
-            return _retval;
+            return ocx.IGARemoveFloorSearchArea(area);
         }
 
         public virtual int IGAResetFloorSearchAreas()
@@ -1762,8 +1756,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAResetFloorSearchAreas", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAResetFloorSearchAreas();
-            return _retval;
+            return ocx.IGAResetFloorSearchAreas();
         }
 
         public virtual void IGACancelSelection(int resetSelectedNTT)
@@ -1781,8 +1774,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetViewCoordZMultiplier", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetViewCoordZMultiplier(zCoordMultiplier);
-            return _retval;
+            return ocx.IGASetViewCoordZMultiplier(zCoordMultiplier);
         }
 
         public virtual double IGAGetViewCoordZMultiplier()
@@ -1791,10 +1783,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetViewCoordZMultiplier", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            // The cast to double does not change the value. The interface already returns a
-            // double.
-            double _retval = ((double)(ocx.IGAGetViewCoordZMultiplier()));
-            return _retval;
+            return ocx.IGAGetViewCoordZMultiplier();
         }
 
         public virtual int IGAChooseViewCoordZMultiplier()
@@ -1803,8 +1792,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAChooseViewCoordZMultiplier", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAChooseViewCoordZMultiplier();
-            return _retval;
+            return ocx.IGAChooseViewCoordZMultiplier();
         }
 
         /// <summary>
@@ -1817,8 +1805,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAOpenWorkEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGAOpenWorkEx(applyZFactor);
-            return _retval;
+            return ocx.IGAOpenWorkEx(applyZFactor);
         }
 
         public virtual int IGASetFloorsStatus(int status)
@@ -1827,8 +1814,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetFloorsStatus", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetFloorsStatus(status);
-            return _retval;
+            return ocx.IGASetFloorsStatus(status);
         }
 
         public virtual int IGASetActiveFloorEx(int floorID, int updateCombo, int showWaitDlg)
@@ -1837,8 +1823,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetActiveFloorEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetActiveFloorEx(floorID, updateCombo, showWaitDlg);
-            return _retval;
+            return ocx.IGASetActiveFloorEx(floorID, updateCombo, showWaitDlg);
         }
 
         public virtual int IGASaveStateForUNDO()
@@ -1847,8 +1832,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASaveStateForUNDO", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASaveStateForUNDO();
-            return _retval;
+            return ocx.IGASaveStateForUNDO();
         }
 
         public virtual int IGAAddShowDBNameEx(string showBDName, int showDBGroup, int updateZCoordsAlways)
@@ -1857,8 +1841,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddShowDBNameEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddShowDBNameEx(showBDName, showDBGroup, updateZCoordsAlways);
-            return _retval;
+            return ocx.IGAAddShowDBNameEx(showBDName, showDBGroup, updateZCoordsAlways);
         }
 
         public virtual ObriMex.IGALayer IGAGetNextLayer(int layerID)
@@ -1867,8 +1850,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNextLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGALayer _retval = ocx.IGAGetNextLayer(layerID);
-            return _retval;
+            return ocx.IGAGetNextLayer(layerID);
         }
 
         /// <summary>
@@ -1881,8 +1863,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAPointIsStrictlyInsideActiveFloorVolume", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAPointIsStrictlyInsideActiveFloorVolume(ref pointCoords);
-            return _retval;
+            return ocx.IGAPointIsStrictlyInsideActiveFloorVolume(ref pointCoords);
         }
 
         /// <summary>
@@ -1894,8 +1875,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAPointIsStrictlyInsideActiveFloorSurface", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAPointIsStrictlyInsideActiveFloorSurface(ref pointCoords);
-            return _retval;
+            return ocx.IGAPointIsStrictlyInsideActiveFloorSurface(ref pointCoords);
         }
 
         public virtual int IGASetHelpTopic(ObriMex.enumHelpTopic topicID, string topicValue)
@@ -1904,8 +1884,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetHelpTopic", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetHelpTopic(topicID, topicValue);
-            return _retval;
+            return ocx.IGASetHelpTopic(topicID, topicValue);
         }
 
         public virtual void IGASetWaitMode(int mode, string message)
@@ -1950,8 +1929,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetFloorVisibility", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetFloorVisibility(floorID, visibility, forceReload);
-            return _retval;
+            return ocx.IGASetFloorVisibility(floorID, visibility, forceReload);
         }
 
         public virtual ObriMex.enumIGAFloorVisibility IGAGetFloorVisibility(int floorID)
@@ -1960,8 +1938,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetFloorVisibility", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAFloorVisibility _retval = ocx.IGAGetFloorVisibility(floorID);
-            return _retval;
+            return ocx.IGAGetFloorVisibility(floorID);
         }
 
         public virtual void IGASetCanDuplicateFloorNTTs(int canDuplicate)
@@ -1997,8 +1974,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetAcadOrbiterVisibility", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAStatus _retval = ocx.IGAGetAcadOrbiterVisibility();
-            return _retval;
+            return ocx.IGAGetAcadOrbiterVisibility();
         }
 
         /// <summary>
@@ -2020,8 +1996,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetActiveIGAWnd", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetActiveIGAWnd();
-            return _retval;
+            return ocx.IGAGetActiveIGAWnd();
         }
 
         /// <summary>
@@ -2033,8 +2008,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetDbcocxEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGADbcad _retval = ocx.IGAGetDbcocxEx(dBC_IDX);
-            return _retval;
+            return ocx.IGAGetDbcocxEx(dBC_IDX);
         }
 
         public virtual void IGAShowPropertiesWnd(ObriMex.enumIGAStatus visibility, ObriMex.enumIGADockOption dockSide)
@@ -2073,8 +2047,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNumColors", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGANumColors _retval = ocx.IGAGetNumColors();
-            return _retval;
+            return ocx.IGAGetNumColors();
         }
 
         public virtual void IGASetNTTEditMode(ObriMex.enumIGANTTEditMode editMode)
@@ -2092,8 +2065,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNTTEditMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGANTTEditMode _retval = ocx.IGAGetNTTEditMode();
-            return _retval;
+            return ocx.IGAGetNTTEditMode();
         }
 
         public virtual void IGAPreModalDialog()
@@ -2142,8 +2114,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNumSelectedNTTs", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetNumSelectedNTTs();
-            return _retval;
+            return ocx.IGAGetNumSelectedNTTs();
         }
 
         public virtual string IGAGetIGADirPath()
@@ -2152,8 +2123,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetIGADirPath", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retval = ocx.IGAGetIGADirPath();
-            return _retval;
+            return ocx.IGAGetIGADirPath();
         }
 
         public virtual int IGASaveAllUndo(int bReopen)
@@ -2162,8 +2132,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASaveAllUndo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASaveAllUndo(bReopen);
-            return _retval;
+            return ocx.IGASaveAllUndo(bReopen);
         }
 
         public virtual int IGAAddUndoFolder(string subfolderName)
@@ -2172,8 +2141,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddUndoFolder", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddUndoFolder(subfolderName);
-            return _retval;
+            return ocx.IGAAddUndoFolder(subfolderName);
         }
 
         public virtual void IGAReloadDBCFloorOsnaps()
@@ -2200,8 +2168,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetIGAWorkingMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAWorkingMode _retval = ocx.IGAGetIGAWorkingMode();
-            return _retval;
+            return ocx.IGAGetIGAWorkingMode();
         }
 
         public virtual void IGASetLanguageCode(string langCode)
@@ -2281,8 +2248,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASaveStateForUNDOEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASaveStateForUNDOEx(silentMode);
-            return _retval;
+            return ocx.IGASaveStateForUNDOEx(silentMode);
         }
 
         public virtual void IGAForceStopWaitingAction(int withOk)
@@ -2370,8 +2336,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetDatabaseMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGADatabaseMode _retval = ocx.IGAGetDatabaseMode();
-            return _retval;
+            return ocx.IGAGetDatabaseMode();
         }
 
         public virtual void IGASetDBCFocus()
@@ -2389,8 +2354,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNumFloors", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetNumFloors();
-            return _retval;
+            return ocx.IGAGetNumFloors();
         }
 
         public virtual ObriMex.enumIGARetVal IGACopySelectedNTT()
@@ -2399,8 +2363,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGACopySelectedNTT", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGACopySelectedNTT();
-            return _retval;
+            return ocx.IGACopySelectedNTT();
         }
 
         public virtual ObriMex.enumIGARetVal IGAPasteCopiedNTT()
@@ -2409,8 +2372,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAPasteCopiedNTT", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAPasteCopiedNTT();
-            return _retval;
+            return ocx.IGAPasteCopiedNTT();
         }
 
         public virtual ObriMex.enumIGAView IGAGetActive3DView()
@@ -2419,8 +2381,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetActive3DView", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAView _retval = ocx.IGAGetActive3DView();
-            return _retval;
+            return ocx.IGAGetActive3DView();
         }
 
         public virtual int IGAGetNumZoomUndo()
@@ -2429,8 +2390,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNumZoomUndo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetNumZoomUndo();
-            return _retval;
+            return ocx.IGAGetNumZoomUndo();
         }
 
         public virtual ObriMex.enumIGARetVal IGACutSelectedNTT()
@@ -2439,8 +2399,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGACutSelectedNTT", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGACutSelectedNTT();
-            return _retval;
+            return ocx.IGACutSelectedNTT();
         }
 
         public virtual ObriMex.enumIGARetVal IGADeleteSelectedNTT()
@@ -2449,8 +2408,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGADeleteSelectedNTT", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGADeleteSelectedNTT();
-            return _retval;
+            return ocx.IGADeleteSelectedNTT();
         }
 
         public virtual ObriMex.enumIGARetVal IGAMeasureDist()
@@ -2459,8 +2417,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAMeasureDist", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAMeasureDist();
-            return _retval;
+            return ocx.IGAMeasureDist();
         }
 
         public virtual ObriMex.enumIGARetVal IGAMeasurePath()
@@ -2469,8 +2426,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAMeasurePath", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAMeasurePath();
-            return _retval;
+            return ocx.IGAMeasurePath();
         }
 
         public virtual ObriMex.enumIGARetVal IGAMeasureArea()
@@ -2479,8 +2435,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAMeasureArea", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAMeasureArea();
-            return _retval;
+            return ocx.IGAMeasureArea();
         }
 
         public virtual ObriMex.enumIGAStatus IGAIsSomethingSelected()
@@ -2489,8 +2444,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAIsSomethingSelected", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAStatus _retval = ocx.IGAIsSomethingSelected();
-            return _retval;
+            return ocx.IGAIsSomethingSelected();
         }
 
         public virtual ObriMex.enumIGAStatus IGAIsSomethingCopied()
@@ -2499,8 +2453,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAIsSomethingCopied", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAStatus _retval = ocx.IGAIsSomethingCopied();
-            return _retval;
+            return ocx.IGAIsSomethingCopied();
         }
 
         public virtual int IGAGetIGAAreaWnd()
@@ -2509,8 +2462,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetIGAAreaWnd", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetIGAAreaWnd();
-            return _retval;
+            return ocx.IGAGetIGAAreaWnd();
         }
 
         public virtual void IGAStopCurrentAction(int withOk, int lButtonDown)
@@ -2592,8 +2544,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAOpenFloorDB", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAOpenFloorDB(floorID);
-            return _retval;
+            return ocx.IGAOpenFloorDB(floorID);
         }
 
         public virtual int IGASetActiveFloorDBStatus(int active)
@@ -2602,8 +2553,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetActiveFloorDBStatus", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetActiveFloorDBStatus(active);
-            return _retval;
+            return ocx.IGASetActiveFloorDBStatus(active);
         }
 
         public virtual int IGAChangeFloorUCS_Z(System.Double newUCS_Z)
@@ -2612,8 +2562,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAChangeFloorUCS_Z", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAChangeFloorUCS_Z(newUCS_Z);
-            return _retval;
+            return ocx.IGAChangeFloorUCS_Z(newUCS_Z);
         }
 
         /// <summary>
@@ -2626,8 +2575,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddSelectedNTT", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddSelectedNTT(selectedNTTClass);
-            return _retval;
+            return ocx.IGAAddSelectedNTT(selectedNTTClass);
         }
 
         public virtual void IGARemoveSelectedNTT()
@@ -2676,8 +2624,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASaveUndo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASaveUndo(ref pFloorIDs, numFloors);
-            return _retval;
+            return ocx.IGASaveUndo(ref pFloorIDs, numFloors);
         }
 
         public virtual int IGAGetNextFontID(int precFontID)
@@ -2686,8 +2633,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNextFontID", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetNextFontID(precFontID);
-            return _retval;
+            return ocx.IGAGetNextFontID(precFontID);
         }
 
         public virtual void IGARecalcSelectedNTT()
@@ -2708,8 +2654,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAChangeFloorUCS_ZEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAChangeFloorUCS_ZEx(newUCS_Z, bGrigliaSegue, bSfondoSegue);
-            return _retval;
+            return ocx.IGAChangeFloorUCS_ZEx(newUCS_Z, bGrigliaSegue, bSfondoSegue);
         }
 
         /// <summary>
@@ -2730,8 +2675,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAPointIsInsideActiveFloorVolume", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAPointIsInsideActiveFloorVolume(ref pointCoords);
-            return _retval;
+            return ocx.IGAPointIsInsideActiveFloorVolume(ref pointCoords);
         }
 
         public virtual int IGAPointIsInsideActiveFloorSurface(ref double pointCoords)
@@ -2740,8 +2684,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAPointIsInsideActiveFloorSurface", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAPointIsInsideActiveFloorSurface(ref pointCoords);
-            return _retval;
+            return ocx.IGAPointIsInsideActiveFloorSurface(ref pointCoords);
         }
 
         public virtual void IGASetIGACursor(int cursorID)
@@ -2759,8 +2702,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetActiveFloorID", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetActiveFloorID();
-            return _retval;
+            return ocx.IGAGetActiveFloorID();
         }
 
         /// <summary>
@@ -2807,8 +2749,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetDbcad", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetDbcad();
-            return _retval;
+            return ocx.IGAGetDbcad();
         }
 
         public virtual int IGAEscapeSavesAction()
@@ -2817,8 +2758,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAEscapeSavesAction", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAEscapeSavesAction();
-            return _retval;
+            return ocx.IGAEscapeSavesAction();
         }
 
         public virtual int IGAIsWorkModified()
@@ -2827,8 +2767,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAIsWorkModified", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAIsWorkModified();
-            return _retval;
+            return ocx.IGAIsWorkModified();
         }
 
         public virtual void IGASetWorkModified(int bModified)
@@ -2849,8 +2788,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGestLayers", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGestLayers(hParentWnd);
-            return _retval;
+            return ocx.IGAGestLayers(hParentWnd);
         }
 
         public virtual int IGAGestGridSnap(int hParentWnd)
@@ -2859,8 +2797,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGestGridSnap", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGestGridSnap(hParentWnd);
-            return _retval;
+            return ocx.IGAGestGridSnap(hParentWnd);
         }
 
         public virtual int IGAGestOsnap(int hParentWnd)
@@ -2869,8 +2806,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGestOsnap", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGestOsnap(hParentWnd);
-            return _retval;
+            return ocx.IGAGestOsnap(hParentWnd);
         }
 
         public virtual int IGADiscardChanges()
@@ -2879,8 +2815,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGADiscardChanges", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGADiscardChanges();
-            return _retval;
+            return ocx.IGADiscardChanges();
         }
 
         public virtual void IGARefreshDrawArea()
@@ -2898,13 +2833,11 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetOrtho", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetOrtho();
-            return _retval;
+            return ocx.IGAGetOrtho();
         }
 
         /// <summary>
-        /// Both unit conversions return a factor from the control. The cast to double leaves the
-        /// value unchanged.
+        /// Both unit conversions return a factor from the control.
         /// </summary>
         public virtual double IGAUnitsToMeters()
         {
@@ -2912,8 +2845,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAUnitsToMeters", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double _retval = ((double)(ocx.IGAUnitsToMeters()));
-            return _retval;
+            return ocx.IGAUnitsToMeters();
         }
 
         public virtual double IGAMetersToUnits()
@@ -2922,8 +2854,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAMetersToUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double _retval = ((double)(ocx.IGAMetersToUnits()));
-            return _retval;
+            return ocx.IGAMetersToUnits();
         }
 
         /// <summary>
@@ -2981,8 +2912,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGACanDeleteSelection", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGAStatus _retval = ocx.IGACanDeleteSelection();
-            return _retval;
+            return ocx.IGACanDeleteSelection();
         }
 
         public virtual ObriMex.IGAFloor IGAGetNextFloor(int floorID)
@@ -2991,8 +2921,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNextFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGAFloor _retval = ocx.IGAGetNextFloor(floorID);
-            return _retval;
+            return ocx.IGAGetNextFloor(floorID);
         }
 
         public virtual bool IGACanEndWork()
@@ -3001,8 +2930,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGACanEndWork", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGACanEndWork();
-            return _retval;
+            return ocx.IGACanEndWork();
         }
 
         public virtual int IGAExportFloorData(string dBPath)
@@ -3011,8 +2939,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAExportFloorData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAExportFloorData(dBPath);
-            return _retval;
+            return ocx.IGAExportFloorData(dBPath);
         }
 
         /// <summary>
@@ -3079,8 +3006,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGACloseFloorDB", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGACloseFloorDB(floorID);
-            return _retval;
+            return ocx.IGACloseFloorDB(floorID);
         }
 
         public virtual void IGASetProgressItemSubInfo(int sBItemID, string progressSubInfo)
@@ -3098,8 +3024,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAReleasePlugins", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAReleasePlugins();
-            return _retval;
+            return ocx.IGAReleasePlugins();
         }
 
         public virtual bool IGAEndWorkEx(int discardChanges)
@@ -3108,8 +3033,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAEndWorkEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGAEndWorkEx(discardChanges);
-            return _retval;
+            return ocx.IGAEndWorkEx(discardChanges);
         }
 
         public virtual void IGASendActionMessage(string actionMessage)
@@ -3127,8 +3051,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAFloorExists", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAFloorExists(floorID);
-            return _retval;
+            return ocx.IGAFloorExists(floorID);
         }
 
         public virtual string IGAGetAppPath()
@@ -3137,8 +3060,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetAppPath", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retval = ocx.IGAGetAppPath();
-            return _retval;
+            return ocx.IGAGetAppPath();
         }
 
         public virtual int IGASaveUserConfig(string configGroup, string configKey, string configVal)
@@ -3147,8 +3069,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASaveUserConfig", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASaveUserConfig(configGroup, configKey, configVal);
-            return _retval;
+            return ocx.IGASaveUserConfig(configGroup, configKey, configVal);
         }
 
         public virtual string IGAReadUserConfig(string configGroup, string configKey)
@@ -3157,8 +3078,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAReadUserConfig", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _retval = ocx.IGAReadUserConfig(configGroup, configKey);
-            return _retval;
+            return ocx.IGAReadUserConfig(configGroup, configKey);
         }
 
         public virtual void IGASendActionMessageEx(string actionMessage, int messageType, int elapseMilliseconds)
@@ -3179,8 +3099,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetCurrentAction", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetCurrentAction(ref pModuleID, ref pNTTType);
-            return _retval;
+            return ocx.IGAGetCurrentAction(ref pModuleID, ref pNTTType);
         }
 
         public virtual void IGAStopCurrentActionEx(int withOk, int lButtonDown, int sendStopMsg)
@@ -3201,8 +3120,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetLayerDataFromGroupType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetLayerDataFromGroupType(objGroupType, ref pColor, ref pLineType);
-            return _retval;
+            return ocx.IGAGetLayerDataFromGroupType(objGroupType, ref pColor, ref pLineType);
         }
 
         public virtual int IGAGetLayerGroupTypeID(int pluginID, int nTTType)
@@ -3211,8 +3129,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetLayerGroupTypeID", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetLayerGroupTypeID(pluginID, nTTType);
-            return _retval;
+            return ocx.IGAGetLayerGroupTypeID(pluginID, nTTType);
         }
 
         public virtual int IGAPrintDrawing()
@@ -3221,8 +3138,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAPrintDrawing", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAPrintDrawing();
-            return _retval;
+            return ocx.IGAPrintDrawing();
         }
 
         public virtual int IGAExportDXFPlants(string plantsFolder, string showDBSToAdd)
@@ -3231,8 +3147,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAExportDXFPlants", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAExportDXFPlants(plantsFolder, showDBSToAdd);
-            return _retval;
+            return ocx.IGAExportDXFPlants(plantsFolder, showDBSToAdd);
         }
 
         public virtual int IGAExportDXFAsson(string assonFileName, string showDBSToAdd)
@@ -3241,8 +3156,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAExportDXFAsson", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAExportDXFAsson(assonFileName, showDBSToAdd);
-            return _retval;
+            return ocx.IGAExportDXFAsson(assonFileName, showDBSToAdd);
         }
 
         public virtual bool IGAOpenWork()
@@ -3251,8 +3165,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAOpenWork", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGAOpenWork();
-            return _retval;
+            return ocx.IGAOpenWork();
         }
 
         public virtual bool IGADelWork()
@@ -3261,8 +3174,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGADelWork", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGADelWork();
-            return _retval;
+            return ocx.IGADelWork();
         }
 
         public virtual bool IGASetWorkMainFolder(string workFolder)
@@ -3271,8 +3183,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetWorkMainFolder", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGASetWorkMainFolder(workFolder);
-            return _retval;
+            return ocx.IGASetWorkMainFolder(workFolder);
         }
 
         public virtual ObriMex.enumIGARetVal IGASet3DViewMode(ObriMex.enumIGAStatus enable, ObriMex.enumIGAView viewType)
@@ -3281,8 +3192,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASet3DViewMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGASet3DViewMode(enable, viewType);
-            return _retval;
+            return ocx.IGASet3DViewMode(enable, viewType);
         }
 
         public virtual bool IGAEndWork()
@@ -3291,8 +3201,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAEndWork", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool _retval = ocx.IGAEndWork();
-            return _retval;
+            return ocx.IGAEndWork();
         }
 
         public virtual int IGAAddFloor(ObriMex.IGAFloor floorClass)
@@ -3301,8 +3210,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddFloor(floorClass);
-            return _retval;
+            return ocx.IGAAddFloor(floorClass);
         }
 
         public virtual ObriMex.IGAFloor IGAGetFloor(int floorID)
@@ -3311,8 +3219,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGAFloor _retval = ocx.IGAGetFloor(floorID);
-            return _retval;
+            return ocx.IGAGetFloor(floorID);
         }
 
         public virtual ObriMex.enumIGARetVal IGADelFloor(int floorID)
@@ -3321,8 +3228,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGADelFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGADelFloor(floorID);
-            return _retval;
+            return ocx.IGADelFloor(floorID);
         }
 
         public virtual ObriMex.enumIGARetVal IGAModifyFloor(int floorID, ObriMex.IGAFloor floorClass)
@@ -3331,8 +3237,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAModifyFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAModifyFloor(floorID, floorClass);
-            return _retval;
+            return ocx.IGAModifyFloor(floorID, floorClass);
         }
 
         public virtual int IGAGestFloors(int hParentWnd)
@@ -3341,8 +3246,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGestFloors", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGestFloors(hParentWnd);
-            return _retval;
+            return ocx.IGAGestFloors(hParentWnd);
         }
 
         public virtual int IGAAddLayer(ObriMex.IGALayer layerClass)
@@ -3351,8 +3255,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddLayer(layerClass);
-            return _retval;
+            return ocx.IGAAddLayer(layerClass);
         }
 
         public virtual ObriMex.IGALayer IGAGetLayer(int layerID)
@@ -3361,8 +3264,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGALayer _retval = ocx.IGAGetLayer(layerID);
-            return _retval;
+            return ocx.IGAGetLayer(layerID);
         }
 
         public virtual ObriMex.enumIGARetVal IGAModifyColor(ObriMex.IGAColor colorClass)
@@ -3371,8 +3273,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAModifyColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAModifyColor(colorClass);
-            return _retval;
+            return ocx.IGAModifyColor(colorClass);
         }
 
         public virtual ObriMex.IGAColor IGAGetColor(int colorNum)
@@ -3381,8 +3282,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGAColor _retval = ocx.IGAGetColor(colorNum);
-            return _retval;
+            return ocx.IGAGetColor(colorNum);
         }
 
         public virtual int IGAAddObjectGroup(ObriMex.IGAObjectGroup groupClass)
@@ -3391,8 +3291,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddObjectGroup", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddObjectGroup(groupClass);
-            return _retval;
+            return ocx.IGAAddObjectGroup(groupClass);
         }
 
         public virtual ObriMex.IGAObjectGroup IGAGetObjectGroup(int objectGroupID)
@@ -3401,8 +3300,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetObjectGroup", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGAObjectGroup _retval = ocx.IGAGetObjectGroup(objectGroupID);
-            return _retval;
+            return ocx.IGAGetObjectGroup(objectGroupID);
         }
 
         public virtual ObriMex.enumIGARetVal IGAModifyLayer(int layerID, ObriMex.IGALayer layerClass)
@@ -3411,8 +3309,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAModifyLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.enumIGARetVal _retval = ocx.IGAModifyLayer(layerID, layerClass);
-            return _retval;
+            return ocx.IGAModifyLayer(layerID, layerClass);
         }
 
         public virtual ObriMex.IGADbcad IGAGetDbcocx()
@@ -3421,8 +3318,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetDbcocx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGADbcad _retval = ocx.IGAGetDbcocx();
-            return _retval;
+            return ocx.IGAGetDbcocx();
         }
 
         public virtual int IGAAddObject(object objectClass)
@@ -3431,8 +3327,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddObject", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddObject(objectClass);
-            return _retval;
+            return ocx.IGAAddObject(objectClass);
         }
 
         public virtual int IGAAddObjectDrag(object objectClass)
@@ -3441,8 +3336,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddObjectDrag", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddObjectDrag(objectClass);
-            return _retval;
+            return ocx.IGAAddObjectDrag(objectClass);
         }
 
         public virtual int IGAAddShowDBName(string showBDName, int showDBGroup)
@@ -3451,8 +3345,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddShowDBName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddShowDBName(showBDName, showDBGroup);
-            return _retval;
+            return ocx.IGAAddShowDBName(showBDName, showDBGroup);
         }
 
         public virtual int IGARemoveShowDBName(string showDBName)
@@ -3461,8 +3354,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGARemoveShowDBName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGARemoveShowDBName(showDBName);
-            return _retval;
+            return ocx.IGARemoveShowDBName(showDBName);
         }
 
         public virtual int IGASetShowDBNameStatus(string showDBName, short status)
@@ -3471,8 +3363,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetShowDBNameStatus", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetShowDBNameStatus(showDBName, status);
-            return _retval;
+            return ocx.IGASetShowDBNameStatus(showDBName, status);
         }
 
         public virtual int IGAGetOCXArea()
@@ -3481,8 +3372,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetOCXArea", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetOCXArea();
-            return _retval;
+            return ocx.IGAGetOCXArea();
         }
 
         public virtual int IGASetActiveFloor(int floorID)
@@ -3491,8 +3381,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASetActiveFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASetActiveFloor(floorID);
-            return _retval;
+            return ocx.IGASetActiveFloor(floorID);
         }
 
         public virtual int IGAAddPlugin(object pluginClass)
@@ -3501,8 +3390,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddPlugin", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddPlugin(pluginClass);
-            return _retval;
+            return ocx.IGAAddPlugin(pluginClass);
         }
 
         public virtual void IGAShowDlgAction(ObriMex.enumIGADlgAction showDlg)
@@ -3529,8 +3417,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAUndo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAUndo();
-            return _retval;
+            return ocx.IGAUndo();
         }
 
         /// <summary>
@@ -3554,8 +3441,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetNumUndo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short _retval = ocx.IGAGetNumUndo();
-            return _retval;
+            return ocx.IGAGetNumUndo();
         }
 
         public virtual int IGAAddFont(ObriMex.IGAFont fontClass)
@@ -3564,8 +3450,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAAddFont", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAAddFont(fontClass);
-            return _retval;
+            return ocx.IGAAddFont(fontClass);
         }
 
         public virtual ObriMex.IGAFont IGAGetFont(int fontID)
@@ -3574,8 +3459,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetFont", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            ObriMex.IGAFont _retval = ocx.IGAGetFont(fontID);
-            return _retval;
+            return ocx.IGAGetFont(fontID);
         }
 
         public virtual void IGASetCmdBarCtrl(ObriMex.EcCmdBar cmdBarClass)
@@ -3611,8 +3495,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAFloorDataChanged", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAFloorDataChanged(floorID, floorName, floorActive, floorVisible);
-            return _retval;
+            return ocx.IGAFloorDataChanged(floorID, floorName, floorActive, floorVisible);
         }
 
         public virtual void IGACmdBarItemClicked(int folderItemID, int itemID)
@@ -3679,8 +3562,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGALayerDataChanged", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGALayerDataChanged(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerActive);
-            return _retval;
+            return ocx.IGALayerDataChanged(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerActive);
         }
 
         public virtual int IGASelectedFloorChanging(int floorID)
@@ -3689,8 +3571,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASelectedFloorChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASelectedFloorChanging(floorID);
-            return _retval;
+            return ocx.IGASelectedFloorChanging(floorID);
         }
 
         public virtual int IGAFloorDataChanging(int floorID, string floorName, short floorActive, short floorVisible)
@@ -3699,8 +3580,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAFloorDataChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAFloorDataChanging(floorID, floorName, floorActive, floorVisible);
-            return _retval;
+            return ocx.IGAFloorDataChanging(floorID, floorName, floorActive, floorVisible);
         }
 
         /// <summary>
@@ -3712,8 +3592,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAChangeLayerColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAChangeLayerColor(layerID, ref newColor);
-            return _retval;
+            return ocx.IGAChangeLayerColor(layerID, ref newColor);
         }
 
         public virtual int IGALayerDataChanging(string layerID, string layerName, int layerColorIdx, int layerLType, short layerVisible, short layerEnabled)
@@ -3722,8 +3601,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGALayerDataChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGALayerDataChanging(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
-            return _retval;
+            return ocx.IGALayerDataChanging(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
         }
 
         public virtual int IGASelectedLayerChanging(string layerID)
@@ -3732,8 +3610,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASelectedLayerChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASelectedLayerChanging(layerID);
-            return _retval;
+            return ocx.IGASelectedLayerChanging(layerID);
         }
 
         public virtual void IGASetColorsCmbCtrl(ObriMex.EcColorsCmb colorsCmbClass)
@@ -3751,8 +3628,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASelectedColorChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASelectedColorChanging(colorIdx);
-            return _retval;
+            return ocx.IGASelectedColorChanging(colorIdx);
         }
 
         public virtual void IGASelectedColorChanged(int colorIdx)
@@ -3779,8 +3655,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASelectedLTypeChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASelectedLTypeChanging(lTypeIdx);
-            return _retval;
+            return ocx.IGASelectedLTypeChanging(lTypeIdx);
         }
 
         public virtual void IGASelectedLTypeChanged(int lTypeIdx)
@@ -3807,8 +3682,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGASelectedLDimChanging", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGASelectedLDimChanging(lDimIdx);
-            return _retval;
+            return ocx.IGASelectedLDimChanging(lDimIdx);
         }
 
         public virtual void IGASelectedLDimChanged(int lDimIdx)
@@ -3826,8 +3700,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetDefNTTColorIdx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetDefNTTColorIdx();
-            return _retval;
+            return ocx.IGAGetDefNTTColorIdx();
         }
 
         public virtual int IGAGetDefNTTLType()
@@ -3836,8 +3709,7 @@ namespace AxObriMex
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IGAGetDefNTTLType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int _retval = ocx.IGAGetDefNTTLType();
-            return _retval;
+            return ocx.IGAGetDefNTTLType();
         }
 
         /// <summary>

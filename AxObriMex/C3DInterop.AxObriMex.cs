@@ -185,8 +185,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetCurSel", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetCurSel();
-            return returnValue;
+            return this.ocx.GetCurSel();
         }
         
         /// <summary>
@@ -197,8 +196,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetCurSel", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.SetCurSel(selPos);
-            return returnValue;
+            return this.ocx.SetCurSel(selPos);
         }
         
         /// <summary>
@@ -209,8 +207,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AddFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.AddFloor(floorName, floorActive, floorVisible, floorID);
-            return returnValue;
+            return this.ocx.AddFloor(floorName, floorActive, floorVisible, floorID);
         }
 
         /// <summary>
@@ -221,8 +218,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("InsertFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.InsertFloor(insertPos, floorName, floorActive, floorVisible, floorID);
-            return returnValue;
+            return this.ocx.InsertFloor(insertPos, floorName, floorActive, floorVisible, floorID);
         }
 
         /// <summary>
@@ -232,24 +228,21 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RemoveFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.RemoveFloor(floorID);
-            return returnValue;
+            return this.ocx.RemoveFloor(floorID);
         }
 
         public virtual int ActivateFloor(int floorID) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ActivateFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.ActivateFloor(floorID);
-            return returnValue;
+            return this.ocx.ActivateFloor(floorID);
         }
         
         public virtual int ModifyFloorData(int floorID, string floorName, short floorActive, short floorVisible) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ModifyFloorData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.ModifyFloorData(floorID, floorName, floorActive, floorVisible);
-            return returnValue;
+            return this.ocx.ModifyFloorData(floorID, floorName, floorActive, floorVisible);
         }
         
         /// <summary>
@@ -273,8 +266,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetDroppedState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetDroppedState();
-            return returnValue;
+            return this.ocx.GetDroppedState();
         }
         
         /// <summary>
@@ -291,8 +283,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetActiveFloor", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetActiveFloor();
-            return returnValue;
+            return this.ocx.GetActiveFloor();
         }
         
         /// <summary>
@@ -620,16 +611,14 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetCurSel", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetCurSel();
-            return returnValue;
+            return this.ocx.GetCurSel();
         }
         
         public virtual int SetCurSel(int selPos) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetCurSel", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.SetCurSel(selPos);
-            return returnValue;
+            return this.ocx.SetCurSel(selPos);
         }
         
         /// <summary>
@@ -640,8 +629,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AddLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.AddLayer(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
-            return returnValue;
+            return this.ocx.AddLayer(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
         }
         
         /// <summary>
@@ -651,8 +639,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("InsertLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.InsertLayer(insertPos, layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
-            return returnValue;
+            return this.ocx.InsertLayer(insertPos, layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
         }
         
         /// <summary>
@@ -662,16 +649,14 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RemoveLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.RemoveLayer(layerID);
-            return returnValue;
+            return this.ocx.RemoveLayer(layerID);
         }
         
         public virtual int ActivateLayer(string layerID) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ActivateLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.ActivateLayer(layerID);
-            return returnValue;
+            return this.ocx.ActivateLayer(layerID);
         }
         
         /// <summary>
@@ -681,8 +666,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ModifyLayerData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.ModifyLayerData(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
-            return returnValue;
+            return this.ocx.ModifyLayerData(layerID, layerName, layerColorIdx, layerLType, layerVisible, layerEnabled);
         }
         
         public virtual void SetEnabled(short enabled) {
@@ -714,8 +698,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetDroppedState", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = this.ocx.GetDroppedState();
-            return returnValue;
+            return this.ocx.GetDroppedState();
         }
         
         public virtual void ShowDropDown(short showHide, short saveSelection) {
@@ -733,8 +716,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetActiveLayer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnValue = this.ocx.GetActiveLayer();
-            return returnValue;
+            return this.ocx.GetActiveLayer();
         }
         
         /// <summary>
@@ -745,8 +727,7 @@ namespace AxObriMex {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsEnabled", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short returnValue = this.ocx.IsEnabled();
-            return returnValue;
+            return this.ocx.IsEnabled();
         }
         
         /// <summary>

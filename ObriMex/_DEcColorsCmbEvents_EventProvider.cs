@@ -27,8 +27,7 @@ namespace ObriMex {
         0x94, 0x8e, 0xc3, 0x5e, 0xdd, 0xf5, 0x9f, 0xb6
       });
       m_ConnectionPointContainer.FindConnectionPoint(ref mLocal_Guid, out mLocal_ConnectionPoint);
-      m_ConnectionPoint
-        = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) mLocal_ConnectionPoint;
+      m_ConnectionPoint = mLocal_ConnectionPoint;
       m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
 
@@ -62,7 +61,7 @@ namespace ObriMex {
               = (_DEcColorsCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
             // Only the first sink whose delegate equals the one given is removed; an unknown
             // delegate changes nothing.
-            if (eventSinkHelper.m_SelectedColorChangedDelegate != null && (bool) eventSinkHelper.m_SelectedColorChangedDelegate.Equals(value)) {
+            if (eventSinkHelper.m_SelectedColorChangedDelegate != null && eventSinkHelper.m_SelectedColorChangedDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               // Counts listeners of all three events together, so the connection point is released
@@ -105,7 +104,7 @@ namespace ObriMex {
           for(int mLocal_Cnt = 0; mLocal_Cnt < eventSinkCount; mLocal_Cnt++) {
             _DEcColorsCmbEvents_SinkHelper eventSinkHelper
               = (_DEcColorsCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
-            if (eventSinkHelper.m_SelectedColorChangingDelegate != null && (bool) eventSinkHelper.m_SelectedColorChangingDelegate.Equals(value)) {
+            if (eventSinkHelper.m_SelectedColorChangingDelegate != null && eventSinkHelper.m_SelectedColorChangingDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               if (eventSinkCount == 1) {
@@ -146,7 +145,7 @@ namespace ObriMex {
           for(int mLocal_Cnt = 0; mLocal_Cnt < eventSinkCount; mLocal_Cnt++) {
             _DEcColorsCmbEvents_SinkHelper eventSinkHelper
               = (_DEcColorsCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
-            if (eventSinkHelper.m_ColorsComboListClosedDelegate != null && (bool) eventSinkHelper.m_ColorsComboListClosedDelegate.Equals(value)) {
+            if (eventSinkHelper.m_ColorsComboListClosedDelegate != null && eventSinkHelper.m_ColorsComboListClosedDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               if (eventSinkCount == 1) {

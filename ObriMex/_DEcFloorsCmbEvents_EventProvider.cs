@@ -30,7 +30,7 @@ namespace ObriMex
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
             System.Guid tmp = new System.Guid(new byte[] {16, 114, 243, 29, 188, 62, 236, 64, 133, 56, 137, 68, 251, 39, 227, 41});
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
@@ -78,7 +78,6 @@ namespace ObriMex
         public void remove_SelectedFloorChanged(_DEcFloorsCmbEvents_SelectedFloorChangedEventHandler handler)
         {
             int index;
-            int cookie;
             int eventSinkCount;
             _DEcFloorsCmbEvents_SinkHelper sinkHelper;
             bool lockTaken = false;
@@ -102,8 +101,7 @@ namespace ObriMex
                             // The sink leaves the list before Unadvise runs. If Unadvise throws,
                             // the sink is already gone from the list.
                             m_aEventSinkHelpers.RemoveAt(index);
-                            cookie = sinkHelper.m_dwCookie;
-                            m_ConnectionPoint.Unadvise(cookie);
+                            m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             // The last subscription is gone. The connection point is released and
                             // both fields cleared so the next add runs Init again.
                             if ((eventSinkCount == 1))
@@ -167,7 +165,6 @@ namespace ObriMex
         public void remove_FloorPropertiesChanged(_DEcFloorsCmbEvents_FloorPropertiesChangedEventHandler handler)
         {
             int index;
-            int cookie;
             int eventSinkCount;
             _DEcFloorsCmbEvents_SinkHelper sinkHelper;
             bool lockTaken = false;
@@ -184,8 +181,7 @@ namespace ObriMex
                                     && sinkHelper.m_FloorPropertiesChangedDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
-                            cookie = sinkHelper.m_dwCookie;
-                            m_ConnectionPoint.Unadvise(cookie);
+                            m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if ((eventSinkCount == 1))
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -245,7 +241,6 @@ namespace ObriMex
         public void remove_SelectedFloorChanging(_DEcFloorsCmbEvents_SelectedFloorChangingEventHandler handler)
         {
             int index;
-            int cookie;
             int eventSinkCount;
             _DEcFloorsCmbEvents_SinkHelper sinkHelper;
             bool lockTaken = false;
@@ -262,8 +257,7 @@ namespace ObriMex
                                     && sinkHelper.m_SelectedFloorChangingDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
-                            cookie = sinkHelper.m_dwCookie;
-                            m_ConnectionPoint.Unadvise(cookie);
+                            m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if ((eventSinkCount == 1))
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -323,7 +317,6 @@ namespace ObriMex
         public void remove_FloorPropertiesChanging(_DEcFloorsCmbEvents_FloorPropertiesChangingEventHandler handler)
         {
             int index;
-            int cookie;
             int eventSinkCount;
             _DEcFloorsCmbEvents_SinkHelper sinkHelper;
             bool lockTaken = false;
@@ -340,8 +333,7 @@ namespace ObriMex
                                     && sinkHelper.m_FloorPropertiesChangingDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
-                            cookie = sinkHelper.m_dwCookie;
-                            m_ConnectionPoint.Unadvise(cookie);
+                            m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if ((eventSinkCount == 1))
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -401,7 +393,6 @@ namespace ObriMex
         public void remove_FloorComboListClosed(_DEcFloorsCmbEvents_FloorComboListClosedEventHandler handler)
         {
             int index;
-            int cookie;
             int eventSinkCount;
             _DEcFloorsCmbEvents_SinkHelper sinkHelper;
             bool lockTaken = false;
@@ -418,8 +409,7 @@ namespace ObriMex
                                     && sinkHelper.m_FloorComboListClosedDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
-                            cookie = sinkHelper.m_dwCookie;
-                            m_ConnectionPoint.Unadvise(cookie);
+                            m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if ((eventSinkCount == 1))
                             {
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);

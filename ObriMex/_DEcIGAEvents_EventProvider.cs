@@ -61,7 +61,7 @@ namespace ObriMex
                             74,
                             154});
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmp));
+            m_ConnectionPoint = tmp;
             // The list is created only after the lookup succeeds, so a failed lookup leaves both
             // fields null together.
             m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -59,7 +59,7 @@ namespace ObriMex
             // A failing HRESULT surfaces as an exception before either field is set, so a later
             // add simply retries Init.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out connectionPoint);
-            this.m_ConnectionPoint = (IConnectionPoint)connectionPoint;
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -59,7 +59,7 @@ namespace ObriMex
             // Failure throws before any field changes, so the provider stays unconnected and the
             // next add retries.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out connectionPoint);
-            this.m_ConnectionPoint = (IConnectionPoint)connectionPoint;
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -30,8 +30,7 @@ namespace ObriMex {
       });
       // If the lookup fails, the connection point stays null, so the next add calls Init again.
       m_ConnectionPointContainer.FindConnectionPoint(ref mLocal_Guid, out mLocal_ConnectionPoint);
-      m_ConnectionPoint
-        = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) mLocal_ConnectionPoint;
+      m_ConnectionPoint = mLocal_ConnectionPoint;
       m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
 
@@ -68,7 +67,7 @@ namespace ObriMex {
             // Delegate equality compares target and method. Only the first matching sink is
             // removed, so a delegate added twice needs two removes. A delegate that was never
             // added falls through the loop without effect.
-            if (eventSinkHelper.m_SelectedLayerChangedDelegate != null && (bool) eventSinkHelper.m_SelectedLayerChangedDelegate.Equals(value)) {
+            if (eventSinkHelper.m_SelectedLayerChangedDelegate != null && eventSinkHelper.m_SelectedLayerChangedDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               // The count spans all five events. With one SelectedLayerChanged and one
@@ -115,7 +114,7 @@ namespace ObriMex {
           for(int mLocal_Cnt = 0; mLocal_Cnt < eventSinkCount; mLocal_Cnt++) {
             _DEcLayersCmbEvents_SinkHelper eventSinkHelper
               = (_DEcLayersCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
-            if (eventSinkHelper.m_LayerPropertiesChangedDelegate != null && (bool) eventSinkHelper.m_LayerPropertiesChangedDelegate.Equals(value)) {
+            if (eventSinkHelper.m_LayerPropertiesChangedDelegate != null && eventSinkHelper.m_LayerPropertiesChangedDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               if (eventSinkCount == 1) {
@@ -156,7 +155,7 @@ namespace ObriMex {
           for(int mLocal_Cnt = 0; mLocal_Cnt < eventSinkCount; mLocal_Cnt++) {
             _DEcLayersCmbEvents_SinkHelper eventSinkHelper
               = (_DEcLayersCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
-            if (eventSinkHelper.m_SelectedLayerChangingDelegate != null && (bool) eventSinkHelper.m_SelectedLayerChangingDelegate.Equals(value)) {
+            if (eventSinkHelper.m_SelectedLayerChangingDelegate != null && eventSinkHelper.m_SelectedLayerChangingDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               if (eventSinkCount == 1) {
@@ -197,7 +196,7 @@ namespace ObriMex {
           for(int mLocal_Cnt = 0; mLocal_Cnt < eventSinkCount; mLocal_Cnt++) {
             _DEcLayersCmbEvents_SinkHelper eventSinkHelper
               = (_DEcLayersCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
-            if (eventSinkHelper.m_LayerPropertiesChangingDelegate != null && (bool) eventSinkHelper.m_LayerPropertiesChangingDelegate.Equals(value)) {
+            if (eventSinkHelper.m_LayerPropertiesChangingDelegate != null && eventSinkHelper.m_LayerPropertiesChangingDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               if (eventSinkCount == 1) {
@@ -239,7 +238,7 @@ namespace ObriMex {
           for(int mLocal_Cnt = 0; mLocal_Cnt < eventSinkCount; mLocal_Cnt++) {
             _DEcLayersCmbEvents_SinkHelper eventSinkHelper
               = (_DEcLayersCmbEvents_SinkHelper) m_aEventSinkHelpers[mLocal_Cnt];
-            if (eventSinkHelper.m_LayersComboListClosedDelegate != null && (bool) eventSinkHelper.m_LayersComboListClosedDelegate.Equals(value)) {
+            if (eventSinkHelper.m_LayersComboListClosedDelegate != null && eventSinkHelper.m_LayersComboListClosedDelegate.Equals(value)) {
               m_aEventSinkHelpers.RemoveAt(mLocal_Cnt);
               m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
               if (eventSinkCount == 1) {

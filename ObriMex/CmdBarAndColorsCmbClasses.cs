@@ -100,8 +100,8 @@ namespace ObriMex {
     [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("ObriMex._DEcCmdBarEvents\0\0")]
     [System.Runtime.InteropServices.GuidAttribute("C9718100-14D9-4121-A519-89CF4F6F22F6")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(34)))]
-    [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class EcCmdBarClass : _DEcCmdBar, EcCmdBar, _DEcCmdBarEvents_Event {
         
         /// <summary>
@@ -263,8 +263,8 @@ namespace ObriMex {
     [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("ObriMex._DEcColorsCmbEvents\0\0")]
     [System.Runtime.InteropServices.GuidAttribute("9F0F9AEE-9DB1-4E93-8AB8-426CED573921")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(34)))]
-    [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class EcColorsCmbClass : _DEcColorsCmb, EcColorsCmb, _DEcColorsCmbEvents_Event {
         
         [System.Runtime.InteropServices.DispIdAttribute(1)]

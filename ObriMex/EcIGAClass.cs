@@ -8,10 +8,9 @@ namespace ObriMex
     
     
     /// <summary>
-    /// 34 combines the TypeLibTypeFlags values FCanCreate (2) and FControl (32): a creatable class
-    /// that is also a control. The runtime does not use it to bind calls.
+    /// A creatable class that is also a control. The runtime does not use these flags to bind calls.
     /// </summary>
-    [TypeLibType(((short)(34)))]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
     [Guid("059DDC09-0E91-4B82-BA9B-B566B2E94983")]
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces("ObriMex._DEcIGAEvents\0\0")]

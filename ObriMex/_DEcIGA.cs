@@ -7,13 +7,11 @@ namespace ObriMex
    
 
     /// <summary>
-    /// Dispatch-only COM interface: InterfaceType 2 is InterfaceIsIDispatch, so every call goes
-    /// through IDispatch.Invoke by DispId and the member order here does not matter, but each
-    /// DispId must match the type library exactly. Renaming a method is harmless; changing or
-    /// reusing a DispId sends the call to a different member. TypeLibType 0x1010 marks it hidden
-    /// and dispatchable.
+    /// Dispatch-only COM interface: every call goes through IDispatch.Invoke by DispId and the
+    /// member order here does not matter, but each DispId must match the type library exactly. Renaming a method is harmless; changing or
+    /// reusing a DispId sends the call to a different member.
     /// </summary>
-    [Guid("7FE0FF23-2A62-4834-8DCF-9135B8F61911"), TypeLibType((short) 0x1010), ComImport, InterfaceType((short) 2)]
+    [Guid("7FE0FF23-2A62-4834-8DCF-9135B8F61911"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DEcIGA
     {
         [DispId(1)]

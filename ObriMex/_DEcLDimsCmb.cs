@@ -9,7 +9,7 @@ namespace ObriMex
     /// DispId, so each DispId must stay equal to the one the control publishes; reordering members
     /// here changes nothing, but renumbering breaks the call.
     /// </summary>
-    [ComImport, Guid("468162D1-52A5-4836-BFB2-1DE1C0ED6B12"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1010)]
+    [ComImport, Guid("468162D1-52A5-4836-BFB2-1DE1C0ED6B12"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface _DEcLDimsCmb
     {
         /// <summary>

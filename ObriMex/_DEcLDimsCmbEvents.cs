@@ -8,7 +8,7 @@ namespace ObriMex
     /// Outgoing event interface of the line-dimensions list; the handler side must keep these
     /// DispIds.
     /// </summary>
-    [ComImport, Guid("5E791D38-2F35-4787-88A9-592576EAA388"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1000)]
+    [ComImport, Guid("5E791D38-2F35-4787-88A9-592576EAA388"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DEcLDimsCmbEvents
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(3)]

@@ -8,7 +8,7 @@ namespace ObriMex
     /// Dispatch interface of the line-types list. It matches the line-dimensions list member for
     /// member, DispIds included, apart from the names.
     /// </summary>
-    [ComImport, Guid("9F3A0268-BD15-4657-8464-0A27BF455D8B"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1010)]
+    [ComImport, Guid("9F3A0268-BD15-4657-8464-0A27BF455D8B"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface _DEcLTypesCmb
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(8)]

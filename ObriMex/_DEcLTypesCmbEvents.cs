@@ -7,7 +7,7 @@ namespace ObriMex
     /// <summary>
     /// Events from the line-types list; DispIds 1 to 3 must match the control.
     /// </summary>
-    [ComImport, Guid("39F8794C-14F8-46C4-9607-9C293C60D937"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1000)]
+    [ComImport, Guid("39F8794C-14F8-46C4-9607-9C293C60D937"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DEcLTypesCmbEvents
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(3)]

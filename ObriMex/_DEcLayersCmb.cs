@@ -8,7 +8,7 @@ namespace ObriMex
     /// Dispatch interface of the layers list. Layers are identified by a string LayerID, unlike the
     /// two other lists, which use integer indexes.
     /// </summary>
-    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("A2F0A76F-718E-4D15-9F46-DAF7D4F4D0C7"), TypeLibType((short) 0x1010)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("A2F0A76F-718E-4D15-9F46-DAF7D4F4D0C7"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface _DEcLayersCmb
     {
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

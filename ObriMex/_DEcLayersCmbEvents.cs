@@ -7,7 +7,7 @@ namespace ObriMex
     /// <summary>
     /// Events from the layers list; DispIds 1 to 5 must match the control.
     /// </summary>
-    [ComImport, Guid("A59546F9-5BB9-4B60-926A-2CCCDCC0B8C9"), TypeLibType((short) 0x1000), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+    [ComImport, Guid("A59546F9-5BB9-4B60-926A-2CCCDCC0B8C9"), TypeLibType(TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DEcLayersCmbEvents
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(5)]

@@ -8,7 +8,7 @@ namespace ObriMex
     /// Dispatch interface of the status bar. Every item call is keyed by the SBItemID given to
     /// AddSBItem, so that ID must be unique and stay in use until RemoveSBItem.
     /// </summary>
-    [ComImport, Guid("B734F74E-3562-4B91-B6B2-955858D2D75F"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1010)]
+    [ComImport, Guid("B734F74E-3562-4B91-B6B2-955858D2D75F"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface _DEcStatusBar
     {
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

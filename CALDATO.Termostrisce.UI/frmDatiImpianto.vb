@@ -36,7 +36,7 @@ Public Class frmDatiImpianto
         ' Section data wins whenever at least one row exists in Tratti. A failed count also
         ' returns 0, so an unreadable database falls back to the terminal-unit sums and shows a
         ' pump head of 0.
-        If GetNumTatti() > 0 Then
+        If GetNumTratti() > 0 Then
             'Portata Totale impianto
             txtPortTotale.TextD = GetPortataImpianto()
 
@@ -66,9 +66,9 @@ Public Class frmDatiImpianto
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function GetNumTatti() As Integer
+    Private Function GetNumTratti() As Integer
 
-        Dim NumTatti As Integer = 0
+        Dim NumTratti As Integer = 0
 
         Try
 
@@ -77,13 +77,13 @@ Public Class frmDatiImpianto
             SQL = "SELECT COUNT(IDTratto) AS NumTratti FROM Tratti"
             ' COUNT never returns NULL, so a non-zero value here means the Tratti table holds
             ' rows.
-            NumTatti = CInt(_SqLiteWork.ExecuteScalar(SQL, Nothing))
+            NumTratti = CInt(_SqLiteWork.ExecuteScalar(SQL, Nothing))
 
         Catch ex As Exception
-            NumTatti = 0
+            NumTratti = 0
         End Try
 
-        Return NumTatti
+        Return NumTratti
 
     End Function
 

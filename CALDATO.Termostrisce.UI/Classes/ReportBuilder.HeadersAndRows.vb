@@ -50,7 +50,7 @@ Namespace Classes
                 Case ETipoTabella.TabellaLunghezzeLinee
                     CellHeaderLunghezzaLinee(nCell)
                 Case ETipoTabella.TabellaRiepilogoTermo
-                    CellHeaderRiepilogoTermotrisce(nCell)
+                    CellHeaderRiepilogoTermostrisce(nCell)
                 Case ETipoTabella.TabellaRiepilogoUSP
                     CellHeaderRiepilogoUsp(nCell)
                 Case ETipoTabella.TabellaComputoTermo

@@ -20,7 +20,7 @@ Partial Public Class ReportBuilder
     ''' Replaces _elencoComputo with a single total row, so call it only after the detail table that
     ''' accumulated _localTotale has been written.
     ''' </summary>
-    Private Sub CreaComputoTotaleUsp(ByVal MoltiplicatorePrezziNetti As Double)
+    Private Sub CreaComputoTotale(ByVal MoltiplicatorePrezziNetti As Double)
         ' aggiungo al termostrisce
 
         _elencoComputo = New List(Of ItemComputo)

@@ -104,7 +104,7 @@ Partial Public Class ReportBuilder
 
     End Sub
 
-    Private Sub CellHeaderRiepilogoTermotrisce(ByVal nCell As Integer)
+    Private Sub CellHeaderRiepilogoTermostrisce(ByVal nCell As Integer)
 
         With _rtfBuilder
             .AddSpaceBefore(40)

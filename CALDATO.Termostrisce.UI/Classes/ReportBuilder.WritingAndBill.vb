@@ -261,13 +261,13 @@ Namespace Classes
             Next
             If _elencoComputo.Count > 0 Then
                 StampaPrezziTermoDett()
-                CreaComputoTotaleUsp(MoltiplicatorePrezziNetti)
+                CreaComputoTotale(MoltiplicatorePrezziNetti)
                 If Math.Abs(MoltiplicatorePrezziNetti - 1) < 0.00001 Then StampaPrezzoTotaleTermoDett() Else StampaPrezzoTotaleScontatoTermoDett()
             End If
 
             If ElencaPrezziUSPDett(item, MoltiplicatorePrezziNetti) Then
                 StampaPrezziUSPDett()
-                CreaComputoTotaleUsp(MoltiplicatorePrezziNetti)
+                CreaComputoTotale(MoltiplicatorePrezziNetti)
                 StampaPrezzoTotaleScontatoUSPDett()
             End If
 

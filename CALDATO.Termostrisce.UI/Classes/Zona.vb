@@ -381,9 +381,9 @@ Public Class Zona
     ''' <summary>
     ''' Fills only the caller's BindingSource. mSottozone is not touched.
     ''' </summary>
-    Public Function LoadSottozone(databaseProvider As SqlDatabaseProvider, ByRef bsZottozone As BindingSource) As Boolean
-        bsZottozone = Nothing
-        Return mSottozoneManager.LoadSottozoneInZona(Me.ID, databaseProvider, bsZottozone)
+    Public Function LoadSottozone(databaseProvider As SqlDatabaseProvider, ByRef bsSottozone As BindingSource) As Boolean
+        bsSottozone = Nothing
+        Return mSottozoneManager.LoadSottozoneInZona(Me.ID, databaseProvider, bsSottozone)
     End Function
 
     ''' <summary>

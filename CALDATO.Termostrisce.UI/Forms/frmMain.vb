@@ -52,7 +52,7 @@ Public Class frmMain
         End If
 
         'dichiariamo così PathInstallazione dovuto al kick-off che lo cancella
-        PathInstallazione = FolderAndFilePathProvider.BuildProgramDataPath()
+        PathInstallazione = FolderAndFilePathProvider.BuildLocalAppDataPath()
 
         Dim strLanguage = IniGetLanguage()
         ECLanguage = strLanguage

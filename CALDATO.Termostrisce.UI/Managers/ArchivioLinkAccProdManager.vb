@@ -79,8 +79,8 @@ Namespace Managers
                     Dim accessoryKey As String = ""
 
                     Try
-                        Dim transaction As Boolean = databaseProvider.BeginTransaction(cnn)
-                        If transaction Then
+                        Dim commit As Boolean = databaseProvider.BeginTransaction(cnn)
+                        If commit Then
                             Dim archPrd As New ArchivioProdottiManager
                             Dim archAcc As New ArchivioAccessoriManager
                             Dim CsvColumns() As String = linkAccProd(0)
@@ -106,10 +106,10 @@ Namespace Managers
                                             where = "id=" & itemKey
                                             If archPrd.FindIDProdotto(databaseProvider, cnn, where) > 0 Then
                                                 REM trovato prodotto
-                                                transaction = InsertNewLinkAccProd(databaseProvider, cnn, DBAccColumns, CsvColumns, linkAccProd(i))
+                                                commit = InsertNewLinkAccProd(databaseProvider, cnn, DBAccColumns, CsvColumns, linkAccProd(i))
                                                 ' A failed insert ends the loop. The False flag is
                                                 ' then handed to EndTransaction.
-                                                If Not transaction Then Exit For
+                                                If Not commit Then Exit For
                                                 deltaNewLink = deltaNewLink + 1
                                             End If
                                         End If
@@ -120,7 +120,7 @@ Namespace Managers
 
                         ' Also reached when BeginTransaction returned False, with that False
                         ' passed on.
-                        databaseProvider.EndTransaction(cnn, transaction)
+                        databaseProvider.EndTransaction(cnn, commit)
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Errore")
                     End Try
@@ -139,18 +139,18 @@ Namespace Managers
         ''' </summary>
         Public Function FindIDLinkAccProd(databaseProvider As SqlDatabaseProvider, ByRef cnn As SQLiteConnection, ByVal whereClause As String) As Integer
 
-            Dim deltaNewLink As Integer = 0
+            Dim idLink As Integer = 0
 
             Dim cmdQuery As String = "SELECT IDLink FROM LinkAccProd " & whereClause
             Try
                 Dim id As String = databaseProvider.ExecuteScalar(cmdQuery, cnn)
-                If id.Length > 0 Then deltaNewLink = CInt(id)
+                If id.Length > 0 Then idLink = CInt(id)
             Catch ex As Exception
-                deltaNewLink = 0
+                idLink = 0
                 LogException($"{Me.GetType.Name}.{System.Reflection.MethodInfo.GetCurrentMethod()}", ex)
             End Try
 
-            Return deltaNewLink
+            Return idLink
 
         End Function
 

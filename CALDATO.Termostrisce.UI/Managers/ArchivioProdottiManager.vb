@@ -42,7 +42,7 @@ Public Class ArchivioProdottiManager
                 Dim modelVersion As String = ""
                 Dim tubeNumber As String = ""
                 Dim modelID As Integer = 0
-                Dim LinkAsProdMng As New ArchivioLinkAccProdManager()
+                Dim linkAccProdMng As New ArchivioLinkAccProdManager()
 
                 Try
                     Dim res As Boolean = databaseProvider.BeginTransaction(cnn)
@@ -69,12 +69,12 @@ Public Class ArchivioProdottiManager
                                     ' The id column is read before the update because the imported
                                     ' row may overwrite it. The old and new values go to
                                     ' updateLinkProd only when both are non-empty.
-                                    Dim IDAcc1 As String = Me.FindItemProdValue(databaseProvider, cnn, "id", whereClause)
+                                    Dim itemProdId As String = Me.FindItemProdValue(databaseProvider, cnn, "id", whereClause)
                                     res = UpdateModello(databaseProvider, cnn, columns, columnNames, newModelli(i), whereClause)
                                     If (res) Then
-                                        Dim IDAcc2 As String = Me.FindItemProdValue(databaseProvider, cnn, "id", whereClause)
-                                        If (IDAcc1.Length > 0) AndAlso (IDAcc2.Length > 0) Then
-                                            res = LinkAsProdMng.updateLinkProd(databaseProvider, cnn, IDAcc1, IDAcc2)
+                                        Dim itemProdIdNew As String = Me.FindItemProdValue(databaseProvider, cnn, "id", whereClause)
+                                        If (itemProdId.Length > 0) AndAlso (itemProdIdNew.Length > 0) Then
+                                            res = linkAccProdMng.updateLinkProd(databaseProvider, cnn, itemProdId, itemProdIdNew)
                                         End If
                                     End If
                                 Else

@@ -14,10 +14,10 @@ Public Class PlantInputManager
 
     Private ReadOnly _mTabularInput As PlantInput
 
-    Sub New(ByRef tcip As PlantInput)
+    Sub New(ByRef plantInput As PlantInput)
         MyBase.New("DatiInputTabellare")
         MyBase.mRowID = "ID"
-        _mTabularInput = tcip
+        _mTabularInput = plantInput
     End Sub
 
     ''' <summary>

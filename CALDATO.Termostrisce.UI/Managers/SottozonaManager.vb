@@ -102,9 +102,9 @@ Namespace Managers
         ''' <summary>
         ''' Unlike the other operations, this one has no caller check.
         ''' </summary>
-        Public Function IsExisting(ByVal IDLinea As Integer, ByRef databaseProvider As SqlDatabaseProvider) As Boolean
+        Public Function IsExisting(ByVal IDSZona As Integer, ByRef databaseProvider As SqlDatabaseProvider) As Boolean
 
-            Return (MyBase.RowExists(IDLinea, databaseProvider))
+            Return (MyBase.RowExists(IDSZona, databaseProvider))
         End Function
 
 #End Region

@@ -16,13 +16,13 @@ Friend Module FolderAndFilePathProvider
     ''' Creates the job folder under the user's Documents on first use and returns it either way.
     ''' </summary>
     Public Function CreateFolderLavori() As String
-        Dim fileName As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "SBTermostrisce")
+        Dim folderPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "SBTermostrisce")
 
-        If Not Directory.Exists(fileName) Then
-            Directory.CreateDirectory(fileName)
+        If Not Directory.Exists(folderPath) Then
+            Directory.CreateDirectory(folderPath)
         End If
 
-        Return fileName
+        Return folderPath
     End Function
     ''' <summary>
     ''' Only builds the path under ProgramData; the folder is not created.
@@ -54,17 +54,17 @@ Friend Module FolderAndFilePathProvider
     ''' <summary>
     ''' Creates the per-user folder under LocalApplicationData if it is missing.
     ''' </summary>
-    Public Function BuildProgramDataPath() As String
+    Public Function BuildLocalAppDataPath() As String
 
-        Dim fileName As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "SBTermostrisce")
+        Dim folderPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "SBTermostrisce")
 
-        If Not Directory.Exists(fileName) Then
+        If Not Directory.Exists(folderPath) Then
 
-            Directory.CreateDirectory(fileName)
+            Directory.CreateDirectory(folderPath)
 
         End If
 
-        Return fileName
+        Return folderPath
     End Function
 End Module
 End Namespace

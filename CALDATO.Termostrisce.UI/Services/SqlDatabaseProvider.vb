@@ -420,7 +420,7 @@ Public Class SqlDatabaseProvider
     End Function
 
     Public Sub CreateDatabaseReport(title As String)
-        Dim testConnection = New SQLite.SQLiteConnection(_databaseConnection)
+        Dim connection = New SQLite.SQLiteConnection(_databaseConnection)
 
         Dim reportPath As String
         Try
@@ -435,10 +435,10 @@ Public Class SqlDatabaseProvider
         Try
 
             Dim dtTables As New DataTable()
-            Dim sqlCmd As New SQLite.SQLiteCommand(testConnection)
+            Dim sqlCmd As New SQLite.SQLiteCommand(connection)
             Dim dr As SQLite.SQLiteDataReader
 
-            testConnection.Open()
+            connection.Open()
 
             sqlCmd.CommandText = "SELECT name FROM sqlite_master WHERE type='table'"
             dr = sqlCmd.ExecuteReader()
@@ -454,7 +454,7 @@ Public Class SqlDatabaseProvider
         Catch ex As Exception
             LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
         Finally
-            testConnection.Close()
+            connection.Close()
         End Try
 
         System.IO.File.AppendAllText(reportPath, StrDup(50, "-") + Environment.NewLine)
@@ -462,16 +462,16 @@ Public Class SqlDatabaseProvider
 
     Public Sub CreateTableReport(tableName As String, filePath As String)
         Dim tableData As DataTable = Nothing
-        Dim testConnection = New SQLite.SQLiteConnection(_databaseConnection)
+        Dim connection = New SQLite.SQLiteConnection(_databaseConnection)
 
         System.IO.File.AppendAllText(filePath, StrDup(50, "-") + Environment.NewLine)
 
         Try
             tableData = New DataTable()
-            Dim sqlCmd As New SQLite.SQLiteCommand(testConnection)
+            Dim sqlCmd As New SQLite.SQLiteCommand(connection)
             Dim dr As SQLite.SQLiteDataReader
 
-            testConnection.Open()
+            connection.Open()
 
             sqlCmd.CommandText = String.Format("SELECT * FROM {0}", tableName)
             dr = sqlCmd.ExecuteReader()
@@ -498,7 +498,7 @@ Public Class SqlDatabaseProvider
         Catch ex As Exception
             LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
         Finally
-            testConnection.Close()
+            connection.Close()
         End Try
 
     End Sub

@@ -150,14 +150,14 @@ Public Class FrmAerotermi
     End Sub
 
     Private Sub SetupGrid()
-        ' Get temp mandata
-        Dim tempMandata As Double = FrmMdiParent.ProjectDataGenerali.TemperaturaMandata - FrmMdiParent.ProjectDataGenerali.SaltoTermico / 2
+        ' Mean water temperature
+        Dim tempMedia As Double = FrmMdiParent.ProjectDataGenerali.TemperaturaMandata - FrmMdiParent.ProjectDataGenerali.SaltoTermico / 2
         ' Fill bs
         Dim apm As ArchivioProdottiManager = New ArchivioProdottiManager
         ' The archive is filtered by mean water temperature, i.e. supply minus half the thermal
         ' drop: supply 80 °C with a 10 K drop gives 75 °C. IGASelectedAerotBatter and
         ' IGASelectedAerotPoli must already hold the current choice when this runs.
-        _bsAerotArc = apm.LoadModelliAerotermi(SqLiteDbManagerArchivio, IGASelectedAerotBatter, IGASelectedAerotPoli, tempMandata)
+        _bsAerotArc = apm.LoadModelliAerotermi(SqLiteDbManagerArchivio, IGASelectedAerotBatter, IGASelectedAerotPoli, tempMedia)
         grdAerot.DataSource = _bsAerotArc
     End Sub
 

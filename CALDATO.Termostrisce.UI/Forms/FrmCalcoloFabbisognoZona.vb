@@ -57,7 +57,7 @@ Partial Public Class FrmCalcoloFabbisognoZona
 
     End Sub
 
-    Private Sub frmZona_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmCalcoloFabbisognoZona_Load(sender As Object, e As EventArgs) Handles Me.Load
         Select Case mtipoCalcZona
             Case eTipoCalcoloZona.eQZona
                 ' Checking a radio button raises its CheckedChanged handler, which sets the mode

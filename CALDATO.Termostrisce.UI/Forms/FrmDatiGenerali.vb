@@ -50,7 +50,7 @@ Public Class frmDatiGenerali
         mfrmDatiGeneraliTab = Nothing
     End Sub
 
-    Private Sub frmDatiDefault_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDatiGenerali_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Must be opened as a child of FrmMdi2014. Another parent type makes the cast throw, and
         ' no parent leaves it Nothing, so LoadTabs fails when it reads CmdBar.
         _frmMdiParent = CType(Me.ParentForm, FrmMdi2014)
@@ -78,20 +78,20 @@ Public Class frmDatiGenerali
         Modified = True
     End Sub
 
-    Private Sub frmLocali_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Validating
+    Private Sub frmDatiGenerali_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Validating
 
     End Sub
 
-    Private Sub frmStep3_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmDatiGenerali_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             Dim frmDocument As ECTemplate.ECMDIChild = DirectCast(Me.EcDockDatiGenerali.ActiveDocument, ECTemplate.ECMDIChild)
             Dim tabC As frmDatiGeneraliTab = Me.mfrmDatiGeneraliTab
         Catch ex As Exception
-            Console.Write("ERROR ---- frmDatiGenerali.frmStep3_Activated(): " & ex.Message & vbCrLf & vbCrLf)
+            Console.Write("ERROR ---- frmDatiGenerali.frmDatiGenerali_Activated(): " & ex.Message & vbCrLf & vbCrLf)
         End Try
     End Sub
 
-    Private Sub EcDockLocali_ActiveDocumentChanged(sender As Object, e As EventArgs) Handles EcDockDatiGenerali.ActiveDocumentChanged
+    Private Sub EcDockDatiGenerali_ActiveDocumentChanged(sender As Object, e As EventArgs) Handles EcDockDatiGenerali.ActiveDocumentChanged
         ' ActiveDocument can be Nothing and passes through the cast, but a non-ECMDIChild document
         ' would throw.
         Dim frmDocument As ECTemplate.ECMDIChild = DirectCast(Me.EcDockDatiGenerali.ActiveDocument, ECTemplate.ECMDIChild)

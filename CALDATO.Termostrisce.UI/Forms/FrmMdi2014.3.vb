@@ -261,20 +261,20 @@ Partial Public Class FrmMdi2014
                         End If
                         Call CloseHOMEmnu()
                     Case 3 'salva
-                        ' CancelPressed comes back in mbytSalta but is not used here.
-                        Dim mbytSalta As Boolean
+                        ' CancelPressed comes back in cancelPressed but is not used here.
+                        Dim cancelPressed As Boolean
                         If FormLayout = ECTemplate.ECMDIParent.eFormLayout.elButtonedDocking Then
                             txtHiddenSelect.Select()
                         End If
-                        Call SaveProject(False, False, mbytSalta)
+                        Call SaveProject(False, False, cancelPressed)
                         Call CloseHOMEmnu()
                     Case 4 'salva con relativo eventuale PUD
-                        Dim mbytSalta As Boolean
+                        Dim cancelPressed As Boolean
                         If FormLayout = ECTemplate.ECMDIParent.eFormLayout.elButtonedDocking Then
                             txtHiddenSelect.Select()
                         End If
                         ' Passing True asks for a file name, which makes this a save-as.
-                        Call SaveProject(True, False, mbytSalta)
+                        Call SaveProject(True, False, cancelPressed)
                         Call CloseHOMEmnu()
                     Case 5 'mailto
                         ' Unlike the other actions, the menu is closed before focus moves and the
@@ -314,10 +314,10 @@ Partial Public Class FrmMdi2014
                 Case 1
                     OpenProject()
                 Case 2
-                    Dim mbytSalta As Boolean
+                    Dim cancelPressed As Boolean
 
                     txtHiddenSelect.Select()
-                    SaveProject(False, False, mbytSalta)
+                    SaveProject(False, False, cancelPressed)
             End Select
 
         End Sub
@@ -404,8 +404,8 @@ Partial Public Class FrmMdi2014
         End Sub
 
         Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click, rbHomeSave_save.Click, RibbonOrbMenuSave.Click, rbQuickSave.Click
-            Dim mbytSalta As Boolean
-            Call SaveProject(False, False, mbytSalta)
+            Dim cancelPressed As Boolean
+            Call SaveProject(False, False, cancelPressed)
         End Sub
         ''' <summary>
         ''' Closing goes ahead at once when no command bar exists or no project is open. With an

@@ -63,8 +63,8 @@ Partial Public Class FrmMdi2014
             Dim answerSave = MessageBox.Show(ECStringFormat(strProjectModified) & ControlChars.NewLine & ECStringFormat(strAskForSaving),
                     ECStringFormat(strQuestWar_Titolo_Attenzione), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If answerSave = DialogResult.Yes Then
-                Dim NewProject As Boolean = False
-                ProjectModified = Not SaveProject(False, True, NewProject)
+                Dim cancelPressed As Boolean = False
+                ProjectModified = Not SaveProject(False, True, cancelPressed)
             ElseIf answerSave = DialogResult.Cancel Then
                 ProjectModified = True
             End If

@@ -87,10 +87,10 @@ Public Class frmAggiornaArchivio
                             ' True only when at least one data row was accepted. Otherwise no
                             ' manager runs and n stays 0.
                             If UBound(delimitedRows) > 0 Then
-                                Dim fopManager As New ArchivioProdottiManager()
+                                Dim manager As New ArchivioProdottiManager()
                                 ' n is whatever count the manager returns, and the message below
                                 ' shows it as the number of imported models.
-                                n = fopManager.updateModelli(_sqLiteDbManagerArchivio, delimitedRows)
+                                n = manager.updateModelli(_sqLiteDbManagerArchivio, delimitedRows)
                             End If
                         End If
                     End If
@@ -146,8 +146,8 @@ Public Class frmAggiornaArchivio
                             Loop While Not line Is Nothing
 
                             If UBound(delimitedRows) > 0 Then
-                                Dim fopManager As New ArchivioAccessoriManager()
-                                n = fopManager.updateAccessori(_sqLiteDbManagerArchivio, delimitedRows)
+                                Dim manager As New ArchivioAccessoriManager()
+                                n = manager.updateAccessori(_sqLiteDbManagerArchivio, delimitedRows)
                             End If
                         End If
                     End If
@@ -200,8 +200,8 @@ Public Class frmAggiornaArchivio
                             Loop While Not line Is Nothing
 
                             If UBound(delimitedRows) > 0 Then
-                                Dim fopManager As New ArchivioLinkAccProdManager()
-                                n = fopManager.updateLinkAccProd(_sqLiteDbManagerArchivio, delimitedRows)
+                                Dim manager As New ArchivioLinkAccProdManager()
+                                n = manager.updateLinkAccProd(_sqLiteDbManagerArchivio, delimitedRows)
                             End If
                         End If
                     End If

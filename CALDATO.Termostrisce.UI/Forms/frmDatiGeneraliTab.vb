@@ -195,7 +195,7 @@ Public Class frmDatiGeneraliTab
     End Sub
 
 
-    Private Sub cmbTempMand_SelectedValueChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cmbTempMand.SelectedIndexChanged
+    Private Sub cmbTempMand_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cmbTempMand.SelectedIndexChanged
         Dim cmb As ComboBox
         Dim formTemp As Integer
 
@@ -210,7 +210,7 @@ Public Class frmDatiGeneraliTab
     End Sub
 
 
-    Private Sub cmbSaltoTermico_SelectedValueChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cmbSaltoTermico.SelectedIndexChanged
+    Private Sub cmbSaltoTermico_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cmbSaltoTermico.SelectedIndexChanged
 
         Dim cmb As ComboBox
         Dim formSaltoTermico As Integer

@@ -188,18 +188,18 @@ Public Class frmEditLineeTermostrisce
                     calcolo.CurrZona = mCurrZona
                     calcolo.CurrTermostriscia = mCurrCalcolo
                     calcolo.Sottozone = bsSottozone
-                    Dim LunghLinee As Double = 0
+                    Dim dpTot As Double = 0
                     Dim resaTot As Double = 0
                     Dim contH2O As Double = 0
                     ' The recalculation covers every line of the zone, not just the visible
                     ' sub-zone. The three totals come back through the last three arguments.
-                    If calcolo.RicalcolaRese(bsAllLineeDS, LunghLinee, resaTot, contH2O) Then
+                    If calcolo.RicalcolaRese(bsAllLineeDS, dpTot, resaTot, contH2O) Then
                         ' Repainting shows the derived Dp, output and water columns again; the rows
                         ' are not rebuilt while the grid is still moving to the next cell.
                         Dim currIdx As Integer = bsLineeDS.Position
                         grdLinee.Invalidate()
                         bsLineeDS.Position = currIdx
-                        txtDPMax.TextD = LunghLinee
+                        txtDPMax.TextD = dpTot
                         txtContH2O.TextD = contH2O
                         txtResaTot.TextD = resaTot
                         If Not mCurrZona Is Nothing Then
@@ -377,12 +377,12 @@ Public Class frmEditLineeTermostrisce
     ''' length column would not use the numeric editor.
     ''' </summary>
     Private Sub setupGrid()
-        Dim speedCell As New ECGrid.UecTextDataGridViewCell
-        speedCell.CommandType = uecText.eCmdType.None
-        speedCell.TextType = uecText.eTxtType.Numerico
-        speedCell.UecReadOnly = False
-        speedCell.TextAlign = HorizontalAlignment.Right
-        colLung.CellTemplate = speedCell
+        Dim lunghezzaCell As New ECGrid.UecTextDataGridViewCell
+        lunghezzaCell.CommandType = uecText.eCmdType.None
+        lunghezzaCell.TextType = uecText.eTxtType.Numerico
+        lunghezzaCell.UecReadOnly = False
+        lunghezzaCell.TextAlign = HorizontalAlignment.Right
+        colLung.CellTemplate = lunghezzaCell
     End Sub
     ''' <summary>
     ''' The demand question is asked only after every line passes the 2 m minimum.

@@ -406,21 +406,21 @@ Public Class frmRisStrisceTAB
     ''' "12" adds 1, giving 3. For "3;7;" the tail is empty, giving 2.
     ''' </summary>
     Public Function GetSelectedRows() As Integer
-        Dim mdlGlobals_bRet As Integer = 0
+        Dim count As Integer = 0
         Dim str As String = GetSelectedRows(";")
         If str.Length > 0 Then
             Dim _pos As Integer = str.IndexOf(";")
             While _pos > 0
-                mdlGlobals_bRet = mdlGlobals_bRet + 1
+                count = count + 1
                 str = str.Substring(_pos + 1)
                 _pos = str.IndexOf(";")
             End While
             If str.Length > 0 Then
-                mdlGlobals_bRet = mdlGlobals_bRet + 1
+                count = count + 1
             End If
         End If
 
-        GetSelectedRows = mdlGlobals_bRet
+        GetSelectedRows = count
     End Function
 
     Public Function GetSelectedRows(ByVal [separator] As String) As String
@@ -438,12 +438,12 @@ Public Class frmRisStrisceTAB
         ' Every call is bracketed by Start and EndSelectNTTInView, including the reset path.
         ParentChild.StartSelectNTTInView()
         If str.Length > 0 Then
-            Dim _append_ As Boolean = True
+            Dim singleRow As Boolean = True
             ' With several rows, the first replaces the view selection through SelectNTTInView and
-            ' the rest are appended. With one row, _append_ stays True and that row is selected
+            ' the rest are appended. With one row, singleRow stays True and that row is selected
             ' with zoom.
             If str.Contains(";") Then
-                _append_ = False
+                singleRow = False
                 Dim _pos As Integer = str.IndexOf(";")
                 Dim _row As String = str.Substring(0, _pos)
                 str = str.Substring(_pos + 1)
@@ -469,7 +469,7 @@ Public Class frmRisStrisceTAB
                 Dim _IDUnivoco As String = _striscia.IDUnivoco
                 Dim _Piano As Integer = _striscia.Piano
                 Dim _NTTType As Integer = _striscia.NTTType
-                If _append_ Then
+                If singleRow Then
                     ParentChild.SelectNTTInView(_IDUnivoco, _Piano, _NTTType, _ZoomNTT)
                 Else
                     ParentChild.AddNTTInView(_IDUnivoco, _Piano, _NTTType)

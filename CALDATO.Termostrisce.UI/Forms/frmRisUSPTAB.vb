@@ -71,7 +71,7 @@ Public Class frmRisUSPTAB
         End Set
     End Property
 #End Region
-    Private Sub frmTrattiTAB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRisUSPTAB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetupGrid()
     End Sub
     Public Sub SetupGrid()
@@ -283,7 +283,7 @@ Public Class frmRisUSPTAB
     ''' Mirrors the grid selection into the drawing view, unless the parent is disabled or
     ''' PreserveNTTs is nonzero. An empty selection clears the view's selection. Errors are ignored.
     ''' </summary>
-    Private Sub gridStrisce_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridUSP.SelectionChanged
+    Private Sub gridUSP_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridUSP.SelectionChanged
         If _ParentChild.Enabled Then
             Try
                 If PreserveNTTs = 0 Then
@@ -315,23 +315,23 @@ Public Class frmRisUSPTAB
         If _ParentChild.Enabled Then
             ' Row indexes are joined by ";". For example, with "2;5;7", rows 2 and 5 are taken
             ' inside the loop and row 7 after it.
-            Dim test As String = GetSelectedRows(";")
-            If test.Length > 0 Then
-                If test.Contains(";") Then
+            Dim rows As String = GetSelectedRows(";")
+            If rows.Length > 0 Then
+                If rows.Contains(";") Then
                     _ParentChild.StartSelectNTTInView()
-                    Dim idx As Integer = test.IndexOf(";")
+                    Dim idx As Integer = rows.IndexOf(";")
                     While idx > 0
-                        Dim sIdx As String = test.Substring(0, idx)
-                        test = test.Substring(idx + 1)
+                        Dim sIdx As String = rows.Substring(0, idx)
+                        rows = rows.Substring(idx + 1)
                         Dim la As gridElementData = CType(unitaSb(CInt(sIdx)), gridElementData)
                         Dim idUnivoco As String = la.IDUnivoco
                         Dim piano As Integer = la.Piano
                         Dim nttType As Integer = la.NTTType
                         _ParentChild.AddNTTInView(idUnivoco, piano, nttType)
-                        idx = test.IndexOf(";")
+                        idx = rows.IndexOf(";")
                     End While
-                    If test.Length > 0 Then
-                        Dim la As gridElementData = CType(unitaSb(CInt(test)), gridElementData)
+                    If rows.Length > 0 Then
+                        Dim la As gridElementData = CType(unitaSb(CInt(rows)), gridElementData)
                         Dim idUnivoco As String = la.IDUnivoco
                         Dim piano As Integer = la.Piano
                         Dim nttType As Integer = la.NTTType
@@ -351,15 +351,15 @@ Public Class frmRisUSPTAB
     ''' </summary>
     Public Function GetSelectedRows() As Integer
         Dim nRows As Integer = 0
-        Dim test As String = GetSelectedRows(";")
-        If test.Length > 0 Then
-            Dim idx As Integer = test.IndexOf(";")
+        Dim rows As String = GetSelectedRows(";")
+        If rows.Length > 0 Then
+            Dim idx As Integer = rows.IndexOf(";")
             While idx > 0
                 nRows += 1
-                test = test.Substring(idx + 1)
-                idx = test.IndexOf(";")
+                rows = rows.Substring(idx + 1)
+                idx = rows.IndexOf(";")
             End While
-            If test.Length > 0 Then
+            If rows.Length > 0 Then
                 nRows += 1
             End If
         End If
@@ -374,44 +374,44 @@ Public Class frmRisUSPTAB
     ''' StartSelectNTTInView and EndSelectNTTInView.
     ''' </summary>
     Public Sub CheckSelectedRow(ByVal ZoomNTT As Integer)
-        Dim test As String = GetSelectedRows(";")
+        Dim rows As String = GetSelectedRows(";")
         ' The equality test means Ctrl alone turns zooming off; Ctrl+Shift keeps zoom on.
         If (ModifierKeys = Keys.Control) Then
             ZoomNTT = 0
         End If
         _ParentChild.StartSelectNTTInView()
-        If test.Length > 0 Then
-            ' zoom stays True only when a single row is selected, so that row is selected with
+        If rows.Length > 0 Then
+            ' singleRow stays True only when a single row is selected, so that row is selected with
             ' zoom rather than added.
-            Dim zoom As Boolean = True
-            If test.Contains(";") Then
-                zoom = False
-                Dim idx As Integer = test.IndexOf(";")
-                Dim sIdx As String = test.Substring(0, idx)
-                test = test.Substring(idx + 1)
+            Dim singleRow As Boolean = True
+            If rows.Contains(";") Then
+                singleRow = False
+                Dim idx As Integer = rows.IndexOf(";")
+                Dim sIdx As String = rows.Substring(0, idx)
+                rows = rows.Substring(idx + 1)
                 Dim la As gridElementData = CType(unitaSb(CInt(sIdx)), gridElementData)
                 Dim idUnivoco As String = la.IDUnivoco
                 Dim piano As Integer = la.Piano
                 Dim nttType As Integer = la.NTTType
                 _ParentChild.SelectNTTInView(idUnivoco, piano, nttType, ZoomNTT)
-                idx = test.IndexOf(";")
+                idx = rows.IndexOf(";")
                 While idx > 0
-                    sIdx = test.Substring(0, idx)
-                    test = test.Substring(idx + 1)
+                    sIdx = rows.Substring(0, idx)
+                    rows = rows.Substring(idx + 1)
                     la = CType(unitaSb(CInt(sIdx)), gridElementData)
                     idUnivoco = la.IDUnivoco
                     piano = la.Piano
                     nttType = la.NTTType
                     _ParentChild.AddNTTInView(idUnivoco, piano, nttType)
-                    idx = test.IndexOf(";")
+                    idx = rows.IndexOf(";")
                 End While
             End If
-            If test.Length > 0 Then
-                Dim la As gridElementData = CType(unitaSb(CInt(test)), gridElementData)
+            If rows.Length > 0 Then
+                Dim la As gridElementData = CType(unitaSb(CInt(rows)), gridElementData)
                 Dim idUnivoco As String = la.IDUnivoco
                 Dim piano As Integer = la.Piano
                 Dim nttType As Integer = la.NTTType
-                If zoom Then
+                If singleRow Then
                     _ParentChild.SelectNTTInView(idUnivoco, piano, nttType, ZoomNTT)
                 Else
                     _ParentChild.AddNTTInView(idUnivoco, piano, nttType)

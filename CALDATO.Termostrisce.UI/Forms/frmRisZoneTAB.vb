@@ -369,7 +369,7 @@ Public Class frmRisZoneTAB
         End Try
     End Sub
 
-    Private Sub gridStrisce_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridZone.SelectionChanged
+    Private Sub gridZone_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridZone.SelectionChanged
         If _ParentChild.Enabled Then
             Try
 

@@ -130,48 +130,48 @@ Public Class frmRisultati
     ''' when IGAGetColor returns one.
     ''' </summary>
     Private Sub SetupColors()
-        Dim GiallowColor As ObriMex.IGAColor = Nothing
-        Dim DefColor As Integer
-        GiallowColor = IGAView.IGAGetColor(ObriMex.IGAColorNumber.IGA_Giallo)
-        If Not IsNothing(GiallowColor) Then
-            GiallowColor.ColorDescr = My.Resources.strLab_Giallo
-            GiallowColor.ColorNum = ObriMex.IGAColorNumber.IGA_Giallo
-            GiallowColor.ColorRGBValue = &HF2FF
-            IGAView.IGAModifyColor(GiallowColor)
+        Dim igaColor As ObriMex.IGAColor = Nothing
+        Dim refCount As Integer
+        igaColor = IGAView.IGAGetColor(ObriMex.IGAColorNumber.IGA_Giallo)
+        If Not IsNothing(igaColor) Then
+            igaColor.ColorDescr = My.Resources.strLab_Giallo
+            igaColor.ColorNum = ObriMex.IGAColorNumber.IGA_Giallo
+            igaColor.ColorRGBValue = &HF2FF
+            IGAView.IGAModifyColor(igaColor)
         End If
-        DefColor = 1
+        refCount = 1
         ' ReleaseComObject returns the remaining reference count, so the loop runs until the
         ' wrapper holds no references before the variable is reused.
-        Do While DefColor > 0 AndAlso GiallowColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(GiallowColor)
-            DefColor = System.Runtime.InteropServices.Marshal.ReleaseComObject(GiallowColor)
+        Do While refCount > 0 AndAlso igaColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(igaColor)
+            refCount = System.Runtime.InteropServices.Marshal.ReleaseComObject(igaColor)
         Loop
-        GiallowColor = Nothing
+        igaColor = Nothing
 
-        GiallowColor = IGAView.IGAGetColor(ObriMex.IGAColorNumber.IGA_Verde_acqua)
-        If Not IsNothing(GiallowColor) Then
-            GiallowColor.ColorDescr = My.Resources.strLab_VerdeAcqua
-            GiallowColor.ColorNum = ObriMex.IGAColorNumber.IGA_Verde_acqua
-            GiallowColor.ColorRGBValue = &H4CB122
-            IGAView.IGAModifyColor(GiallowColor)
+        igaColor = IGAView.IGAGetColor(ObriMex.IGAColorNumber.IGA_Verde_acqua)
+        If Not IsNothing(igaColor) Then
+            igaColor.ColorDescr = My.Resources.strLab_VerdeAcqua
+            igaColor.ColorNum = ObriMex.IGAColorNumber.IGA_Verde_acqua
+            igaColor.ColorRGBValue = &H4CB122
+            IGAView.IGAModifyColor(igaColor)
         End If
-        DefColor = 1
-        Do While DefColor > 0 AndAlso GiallowColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(GiallowColor)
-            DefColor = System.Runtime.InteropServices.Marshal.ReleaseComObject(GiallowColor)
+        refCount = 1
+        Do While refCount > 0 AndAlso igaColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(igaColor)
+            refCount = System.Runtime.InteropServices.Marshal.ReleaseComObject(igaColor)
         Loop
-        GiallowColor = Nothing
+        igaColor = Nothing
 
-        GiallowColor = IGAView.IGAGetColor(ObriMex.IGAColorNumber.IGA_Arancio)
-        If Not IsNothing(GiallowColor) Then
-            GiallowColor.ColorDescr = My.Resources.strLab_Arancione
-            GiallowColor.ColorNum = ObriMex.IGAColorNumber.IGA_Arancio
-            GiallowColor.ColorRGBValue = &H7EFF
-            IGAView.IGAModifyColor(GiallowColor)
+        igaColor = IGAView.IGAGetColor(ObriMex.IGAColorNumber.IGA_Arancio)
+        If Not IsNothing(igaColor) Then
+            igaColor.ColorDescr = My.Resources.strLab_Arancione
+            igaColor.ColorNum = ObriMex.IGAColorNumber.IGA_Arancio
+            igaColor.ColorRGBValue = &H7EFF
+            IGAView.IGAModifyColor(igaColor)
         End If
-        DefColor = 1
-        Do While DefColor > 0 AndAlso GiallowColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(GiallowColor)
-            DefColor = System.Runtime.InteropServices.Marshal.ReleaseComObject(GiallowColor)
+        refCount = 1
+        Do While refCount > 0 AndAlso igaColor IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(igaColor)
+            refCount = System.Runtime.InteropServices.Marshal.ReleaseComObject(igaColor)
         Loop
-        GiallowColor = Nothing
+        igaColor = Nothing
 
     End Sub
 
@@ -721,17 +721,17 @@ Public Class frmRisultati
                 Case Else
                     e.pCanSelect = CanSelectNTT(e.nTTType, e.nTTDBCId, e.floorID)
                     If e.pCanSelect > 0 Then
-                        Dim ExistontedPos As Int32 = -1
+                        Dim existingPos As Int32 = -1
                         Dim ind As Int32
                         For ind = LBound(Me._SelectedNTTs) To UBound(Me._SelectedNTTs)
                             If Not (IsNothing(Me._SelectedNTTs(UBound(Me._SelectedNTTs)))) Then
                                 If Me._SelectedNTTs(ind).NTTDbcID = e.nTTDBCId And Me._SelectedNTTs(ind).NTTFloorID = e.floorID And Me._SelectedNTTs(ind).NTTType = e.nTTType Then
-                                    ExistontedPos = ind
+                                    existingPos = ind
                                     Exit For
                                 End If
                             End If
                         Next
-                        If ExistontedPos < 0 Then
+                        If existingPos < 0 Then
                             If IsNothing(Me._SelectedNTTs(UBound(Me._SelectedNTTs))) Then
                                 Me._SelectedNTTs(UBound(Me._SelectedNTTs)) = New SelectedNTT
                             End If
@@ -747,7 +747,7 @@ Public Class frmRisultati
                         Else
                             ' Removal shifts later entries left, then drops the last slot.
                             ' Example: removing A from {A,B,C} gives {B,C,C}, then {B,C}.
-                            For ind = ExistontedPos To UBound(Me._SelectedNTTs) - 1
+                            For ind = existingPos To UBound(Me._SelectedNTTs) - 1
                                 Me._SelectedNTTs(ind).NTTDbcID = Me._SelectedNTTs(ind + 1).NTTDbcID
                                 Me._SelectedNTTs(ind).NTTFloorID = Me._SelectedNTTs(ind + 1).NTTFloorID
                                 Me._SelectedNTTs(ind).NTTType = Me._SelectedNTTs(ind + 1).NTTType
@@ -793,7 +793,7 @@ Public Class frmRisultati
                             End If
                             If CanSelect Then
                                 If Control.ModifierKeys = Keys.Control Then
-                                    Dim ExistontedPos As Int32 = -1
+                                    Dim existingPos As Int32 = -1
                                     Dim ind As Int32
                                     If IsNothing(Me._SelectedNTTs) Then
                                         ReDim Me._SelectedNTTs(0)
@@ -801,12 +801,12 @@ Public Class frmRisultati
                                     For ind = LBound(Me._SelectedNTTs) To UBound(Me._SelectedNTTs)
                                         If Not (IsNothing(Me._SelectedNTTs(UBound(Me._SelectedNTTs)))) Then
                                             If Me._SelectedNTTs(ind).NTTDbcID = e.nTTDBCId And Me._SelectedNTTs(ind).NTTFloorID = e.floorID And Me._SelectedNTTs(ind).NTTType = e.nTTType Then
-                                                ExistontedPos = ind
+                                                existingPos = ind
                                                 Exit For
                                             End If
                                         End If
                                     Next
-                                    If ExistontedPos < 0 Then
+                                    If existingPos < 0 Then
                                         If IsNothing(Me._SelectedNTTs(UBound(Me._SelectedNTTs))) Then
                                             Me._SelectedNTTs(UBound(Me._SelectedNTTs)) = New SelectedNTT
                                         End If
@@ -820,7 +820,7 @@ Public Class frmRisultati
                                         SetSelectedNTTs(Me._SelectedNTTs)
                                         Exit Sub
                                     Else
-                                        For ind = ExistontedPos To UBound(Me._SelectedNTTs) - 1
+                                        For ind = existingPos To UBound(Me._SelectedNTTs) - 1
                                             Me._SelectedNTTs(ind).NTTDbcID = Me._SelectedNTTs(ind + 1).NTTDbcID
                                             Me._SelectedNTTs(ind).NTTFloorID = Me._SelectedNTTs(ind + 1).NTTFloorID
                                             Me._SelectedNTTs(ind).NTTType = Me._SelectedNTTs(ind + 1).NTTType
@@ -1516,10 +1516,10 @@ Public Class frmRisultati
     ''' Modal dialog that reads from the project's working database.
     ''' </summary>
     Public Sub MostraDatiImpianto()
-        Dim picker As frmDatiImpianto = New frmDatiImpianto()
-        picker.SqLiteWork = _frmMdiParent.SqLiteDbManager
+        Dim frmDati As frmDatiImpianto = New frmDatiImpianto()
+        frmDati.SqLiteWork = _frmMdiParent.SqLiteDbManager
 
-        picker.ShowDialog()
+        frmDati.ShowDialog()
     End Sub
 #End Region
 

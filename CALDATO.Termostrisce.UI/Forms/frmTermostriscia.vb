@@ -783,7 +783,7 @@ Public Class frmTermostriscia
     ''' throws. The model combo is enabled only in the model modes. selectModello runs in every
     ''' mode, so the strip always takes the combo's current selection.
     ''' </summary>
-    Private Sub selectTipoCalcolo(ByVal tipoCacl As ETipoCalcoloTermostriscia)
+    Private Sub selectTipoCalcolo(ByVal tipoCalc As ETipoCalcoloTermostriscia)
 
         rbSceltaAuto.Checked = False
         rbCalcDaNum.Checked = False
@@ -791,9 +791,9 @@ Public Class frmTermostriscia
         rbCalcDaNumMod.Checked = False
         cmbModello.Enabled = False
         txtNumLinee.ReadOnly = True
-        _termostriscia.TipoDiCalcolo = tipoCacl
+        _termostriscia.TipoDiCalcolo = tipoCalc
 
-        Select Case tipoCacl
+        Select Case tipoCalc
             Case ETipoCalcoloTermostriscia.eAuto
                 'scelta auto...
                 rbSceltaAuto.Checked = True
@@ -1072,11 +1072,11 @@ Public Class frmTermostriscia
             Dim selected As Integer = -1
             Dim bsSource As New BindingSource
 
-            For Each datiAcuaFc As DatiTecniciDuckStrip In bsList
-                Dim kvp As KeyValuePair(Of Integer, String) = New KeyValuePair(Of Integer, String)(datiAcuaFc.IDDatiArch, datiAcuaFc.Model)
+            For Each datiTecnici As DatiTecniciDuckStrip In bsList
+                Dim kvp As KeyValuePair(Of Integer, String) = New KeyValuePair(Of Integer, String)(datiTecnici.IDDatiArch, datiTecnici.Model)
                 Dim i As Integer = bsSource.Add(kvp)
 
-                If _termostriscia IsNot Nothing AndAlso _termostriscia.IDDatiArch = datiAcuaFc.IDDatiArch Then
+                If _termostriscia IsNot Nothing AndAlso _termostriscia.IDDatiArch = datiTecnici.IDDatiArch Then
                     selected = i
                 End If
             Next

@@ -262,7 +262,7 @@ Public Class frmZona
 
     End Sub
 
-    Private Sub cmbTempAmb_Validating(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTempAmb.SelectedIndexChanged
+    Private Sub cmbTempAmb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTempAmb.SelectedIndexChanged
         mZona.Temperatura = CInt(Me.cmbTempAmb.SelectedItem)
 
     End Sub

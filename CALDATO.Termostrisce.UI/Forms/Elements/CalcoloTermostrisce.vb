@@ -1091,14 +1091,14 @@ Namespace Forms.Elements
       Dim TempZona As Double = mCurrZona.Temperatura
       Dim kcal As Integer = CInt(mCurrCalcoloDS.ValoreY)
       Dim FC As Double = mCurrZona.Fabbisogno * (1.0 + _frmMdiParent.ProjectDataGenerali.IncrFabbisogno / 100.0)
-      Dim cfr As New ArchivioProdottiManager()
+      Dim modelli As New ArchivioProdottiManager()
       Dim d As New DatiTecniciDuckStrip()
       Dim x As Double, DTrattaTermo As Double, RLLin As Double
       Dim KDPunTerm As Double, DPunTerm As Double, GLinTubo As Double
       Dim espDP As Double
       d.Model = modello
       d.IDDatiArch = mCurrCalcoloDS.IDDatiArch
-      If Not cfr.LoadModelloDuckStrip(d, _sqLiteDbManagerArchivio) Then
+      If Not modelli.LoadModelloDuckStrip(d, _sqLiteDbManagerArchivio) Then
         Return
       End If
       DTrattaTermo = TempMand - dTemp / 2.0 - TempZona

@@ -200,8 +200,7 @@ Public Class Aerotermo
                 retValue = True
                 ' A single matching row is required, since ID is expected to identify one zone.
                 If dataTable.Rows.Count = 1 Then
-                    Dim artData As DataRow = dataTable.Rows.Item(0)
-                    Me.mDescrZona = CStr(artData.Item("DescrZona"))
+                    Me.mDescrZona = CStr(dataTable.Rows.Item(0).Item("DescrZona"))
                 End If
             End If
         Catch ex As Exception

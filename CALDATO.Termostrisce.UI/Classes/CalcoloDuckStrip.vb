@@ -501,8 +501,7 @@ Public Class CalcoloDuckStrip
             If dtCalc IsNot Nothing Then
                 bRetVal = True
                 If dtCalc.Rows.Count = 1 Then
-                    Dim calcData As System.Data.DataRow = dtCalc.Rows(0)
-                    mDescrZona = CStr(calcData.Item("DescrZona"))
+                    mDescrZona = CStr(dtCalc.Rows(0).Item("DescrZona"))
                 End If
             End If
         Catch ex As Exception

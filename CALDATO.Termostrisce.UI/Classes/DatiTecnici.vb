@@ -385,8 +385,7 @@ Namespace Classes
             ' looks for IDDatiArch = -1.
             Dim sSQL As String = "SELECT * FROM DatiTecniciAero WHERE (IDDatiArch = " & Me.mIDDatiArch.ToString & ")"
 
-            Dim conn As SQLiteConnection = Nothing
-            Dim myTable As DataTable = sqlDatabaseProviderArchivio.GetDataTable(sSQL, conn)
+            Dim myTable As DataTable = sqlDatabaseProviderArchivio.GetDataTable(sSQL)
 
             If Not myTable Is Nothing Then
                 If myTable.Rows.Count > 0 Then

@@ -278,8 +278,7 @@ Namespace Classes
 
                 If (lst.Any()) Then
                     lst.ToList().ForEach(Sub(tt)
-                                             Dim c1 = New ItemComputo() With {.Tipo = tt.Modello, .Caratteristica = tt.TipoAndataRitorno}
-                                             _elencoComputo.Add(c1)
+                                             _elencoComputo.Add(New ItemComputo() With {.Tipo = tt.Modello, .Caratteristica = tt.TipoAndataRitorno})
                                          End Sub)
 
                     Return True

@@ -111,7 +111,7 @@ Namespace Classes
                 Return (From t1 In _termostrisceProvider.db.LunghezzaTermostrisce
                         Where t1.IDCalc = id
                         Group By t1.IDCalc, t1.IDSZona, t1.ResaStriscia, t1.LunghezzaReale Into g = Group
-                        Select ResaStriscia / CType(LunghezzaReale, Double)).Average() 'per ora faccio la media
+                        Select ResaStriscia / LunghezzaReale).Average() 'per ora faccio la media
             Catch ex As Exception
                     LogProvider.LogException($"{Me.[GetType]().Name}.{System.Reflection.MethodBase.GetCurrentMethod()} ", ex)
             End Try

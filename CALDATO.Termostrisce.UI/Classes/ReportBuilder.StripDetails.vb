@@ -234,8 +234,7 @@ Namespace Classes
                 ' of 12, 12 and 15 give 2 groups and a table, while 12, 12, 12 gives 1 group and a
                 ' single row. A calculation with no rows gives 0 and also takes the single-row
                 ' branch.
-                Dim cnt = (qs).Count()
-                If (cnt > 1) Then
+                If qs.Count() > 1 Then
                     Dim q =
                         From t1 In _termostrisceProvider.db.LunghezzaTermostrisce
                         Where t1.IDCalc = id

@@ -239,9 +239,8 @@ Namespace Classes
                          Select t.Modello, t.GruppoDatiTecnici, t.TipoAndataRitorno, l.LunghezzaReale).ToList()
             If CreateComputoTermostrisce(item) Then
                 For Each riga In _elencoComputo
-                    Dim r = riga
-                    r.Dato1 = EstraiTipologia(r.Caratteristica)
-                    r.Lunghezza = linee.Where(Function(l) l.Modello = r.Tipo AndAlso l.TipoAndataRitorno = r.Caratteristica).Sum(Function(l) l.LunghezzaReale)
+                    riga.Dato1 = EstraiTipologia(riga.Caratteristica)
+                    riga.Lunghezza = linee.Where(Function(l) l.Modello = riga.Tipo AndAlso l.TipoAndataRitorno = riga.Caratteristica).Sum(Function(l) l.LunghezzaReale)
                 Next
                 StampaComputoTermo()
             End If

@@ -128,8 +128,7 @@ Public Class Rete
             Try
                 ' carica i modelli di tubazione che verranno successivamente utilizzati nel corso della generazione
                 ' del computo metrico
-                Dim lang As String = modUtils.IniGetLanguage()
-                mTubazioniManager.LoadModelliTubazioni(lang, _sqLiteDBArch)
+                mTubazioniManager.LoadModelliTubazioni(modUtils.IniGetLanguage(), _sqLiteDBArch)
             Catch ex As Exception
 
             End Try
@@ -439,7 +438,7 @@ Public Class Rete
         If mPartenze.Count > 0 Then
             For Each nd As Nodo In mPartenze
                 If TypeOf (nd) Is NodoTerminale Then
-                    If DirectCast(nd, NodoTerminale).NumTerminale = NumNodo Then
+                    If nd.NumTerminale = NumNodo Then
                         res = nd
                     End If
                 End If

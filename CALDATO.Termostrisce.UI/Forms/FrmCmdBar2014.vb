@@ -149,8 +149,7 @@ Public Class FrmCmdBar2014
             If TypeOf (l_ts) Is ToolStripButton Then
                 ' A button whose Tag is Nothing converts to 0 here, so it compares as command 0.
                 If (CInt(CType(l_ts, ToolStripButton).Tag) = vintCmdNumber) Then
-                    Dim l_tsb As ToolStripButton = CType(l_ts, ToolStripButton)
-                    l_tsb.Checked = True
+                    CType(l_ts, ToolStripButton).Checked = True
                     blnHasSelected = True
                 Else
                     CType(l_ts, ToolStripButton).Checked = False

@@ -165,9 +165,8 @@ Partial Public Class FrmMdi2014
                 Me.pnlMDI.DockLeftPortion = _cmdBarSize
             End If
 
-            ' IGABkColor defaults to 1 when the key is absent.
-            Dim lstrSize2 = EcSystem.IniGet(ManagerForm.INIClass.ININame, "Settings", "IGABkColor", CInt(1).ToString())
-            Me.IGA_BkColor = CInt(lstrSize2)
+            ' IGABkColor defaults to black when the key is absent.
+            Me.IGA_BkColor = CInt(EcSystem.IniGet(ManagerForm.INIClass.ININame, "Settings", "IGABkColor", IGA_BkColorBlack.ToString()))
 
             ' The recent-projects frame exists only when there are MRU entries. Otherwise
             ' FindMRUFrame returns Nothing.

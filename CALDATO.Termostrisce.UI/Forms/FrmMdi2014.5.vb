@@ -574,9 +574,8 @@ Partial Public Class FrmMdi2014
     ''' Always returns 0.
     ''' </summary>
     Public Function SaveUserConfig(ConfigGrp As String, ConfigKey As String, ConfigVal As String) As Integer
-        Dim i As Integer = 0
         EcSystem.IniSet(Me.ManagerForm.INIClass.ININame, ConfigGrp, ConfigKey, ConfigVal)
-        Return i
+        Return 0
     End Function
 
     Private Sub cmdDettagli_Click(sender As Object, e As EventArgs)

@@ -84,8 +84,7 @@ Public Class dlgDettagliZona
           Try
             ' Implicit VB conversion using the current culture. Text that cannot be converted is
             ' ignored, so the previous quantity stays, e.g. "abc" leaves 2.5 unchanged.
-            Dim d As Double = Value
-            _quantity = d
+            _quantity = Value
           Catch ex As Exception
           End Try
         Else

@@ -431,9 +431,8 @@ Public Class frmConfiguratoreTabellare
         Dim termos As CalcoloDuckStrip = getCurrCalcoloDSSelected()
         If termos IsNot Nothing Then
             _frmMdiParent.ProjectDataGenerali.PlantInput.DeleteCalcoloDuckStrip(termos, _SqLiteDbManagerTmp)
-            Dim zn As Integer = getCurrIDZonaSelected()
             'refresh
-            loadCalcoloDuckStripInZona(zn, -1)
+            loadCalcoloDuckStripInZona(getCurrIDZonaSelected(), -1)
             isModified = True
         End If
     End Sub
@@ -443,9 +442,8 @@ Public Class frmConfiguratoreTabellare
             Dim newTermos As New CalcoloDuckStrip
             newTermos.Clone(termos, True)
             _frmMdiParent.ProjectDataGenerali.PlantInput.SaveCalcoloDuckStrip(newTermos, _SqLiteDbManagerTmp)
-            Dim currIDZn As Integer = getCurrIDZonaSelected()
             'refresh
-            loadCalcoloDuckStripInZona(currIDZn, -1)
+            loadCalcoloDuckStripInZona(getCurrIDZonaSelected(), -1)
             isModified = True
         End If
     End Sub

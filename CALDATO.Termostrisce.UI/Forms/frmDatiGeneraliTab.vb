@@ -197,13 +197,11 @@ Public Class frmDatiGeneraliTab
 
     Private Sub cmbTempMand_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cmbTempMand.SelectedIndexChanged
         Dim cmb As ComboBox
-        Dim formTemp As Integer
 
         cmb = CType(Sender, ComboBox)
 
         If cmb IsNot Nothing Then
-            formTemp = TemperatureMandata(cmb.SelectedIndex)
-            _frmMdiParent.ProjectDataGenerali.TemperaturaMandata = formTemp
+            _frmMdiParent.ProjectDataGenerali.TemperaturaMandata = TemperatureMandata(cmb.SelectedIndex)
             Modified = True
         End If
 
@@ -213,13 +211,11 @@ Public Class frmDatiGeneraliTab
     Private Sub cmbSaltoTermico_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles cmbSaltoTermico.SelectedIndexChanged
 
         Dim cmb As ComboBox
-        Dim formSaltoTermico As Integer
 
         cmb = CType(Sender, ComboBox)
 
         If cmb IsNot Nothing Then
-            formSaltoTermico = SaltoTermico(cmb.SelectedIndex)
-            _frmMdiParent.ProjectDataGenerali.SaltoTermico = formSaltoTermico
+            _frmMdiParent.ProjectDataGenerali.SaltoTermico = SaltoTermico(cmb.SelectedIndex)
             Modified = True
         End If
 

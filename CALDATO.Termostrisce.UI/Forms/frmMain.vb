@@ -54,8 +54,7 @@ Public Class frmMain
         'dichiariamo così PathInstallazione dovuto al kick-off che lo cancella
         PathInstallazione = FolderAndFilePathProvider.BuildLocalAppDataPath()
 
-        Dim strLanguage = IniGetLanguage()
-        ECLanguage = strLanguage
+        ECLanguage = IniGetLanguage()
 
     End Sub
 

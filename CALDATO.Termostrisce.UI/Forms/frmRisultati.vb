@@ -324,8 +324,7 @@ Public Class frmRisultati
                 m_DrawingsManager = New IGADrawings_net.IGADrawingsManager
                 Me.IGAView.IGASetIGAWorkingMode(ObriMex.enumIGAWorkingMode.IGA_WORKViewMode)
                 Me.IGAView.IGASetIGAFolderName("IGA")
-                Dim strIgaAppPath As String = _frmMdiParent.ManagerForm.PathInstallazione
-                Me.IGAView.IGAAppINIFilePath = AddSlash(strIgaAppPath) + "IGAApp.ini"
+                Me.IGAView.IGAAppINIFilePath = AddSlash(_frmMdiParent.ManagerForm.PathInstallazione) + "IGAApp.ini"
 
                 Me.IGAView.IGAUnitsFormat = _frmMdiParent.strFormat
                 Me.IGAView.IGAUnitsValue = _frmMdiParent.strUnits

@@ -417,10 +417,10 @@ Public Class frmTermostriscia
 
                         ' With eBAbbinati the preview draws twice the number of lines, e.g. NLinee
                         ' 4 gives 8.
-                        Dim lines As Integer = CType(_termostriscia.NLinee, Integer)
+                        Dim lines As Integer = _termostriscia.NLinee
 
                         If _termostriscia.TipoAndataRitorno = eTipoPosAttTermostriscia.eBAbbinati Then
-                            lines = CType(_termostriscia.NLinee * 2, Integer)
+                            lines = _termostriscia.NLinee * 2
                         End If
 
                         Dim sottoz As String = ""
@@ -470,20 +470,20 @@ Public Class frmTermostriscia
         'DI linee e della selezione del modelloTS a partire dalla portata
         'elettrica e totale sulla zona.
 
-        'inizializzazione della maschera...
-        Dim frm As New Elements.CalcoloTermostrisce(_frmMdiParent)
-        frm.SqLiteDbManagerTmp = Nothing
-        frm.SqLiteDbManagerArchivio = _frmMdiParent.SqLiteDbManagerArchivio()
-        frm.CurrZona = _zona
-        frm.CurrTermostriscia = CurrTermostriscia
-        frm.Sottozone = bsSottozone
+        'inizializzazione del calcolo...
+        Dim calcolo As New Elements.CalcoloTermostrisce(_frmMdiParent)
+        calcolo.SqLiteDbManagerTmp = Nothing
+        calcolo.SqLiteDbManagerArchivio = _frmMdiParent.SqLiteDbManagerArchivio()
+        calcolo.CurrZona = _zona
+        calcolo.CurrTermostriscia = CurrTermostriscia
+        calcolo.Sottozone = bsSottozone
 
         'resetto le variabili d'utilità...
-        frm.SumVol = 0
-        frm.SumPerc = 0
+        calcolo.SumVol = 0
+        calcolo.SumPerc = 0
 
         'torno il valore del giro di calcolo per la termostriscia selezionata...
-        Return frm.Calcolo()
+        Return calcolo.Calcolo()
 
     End Function
 
@@ -495,15 +495,15 @@ Public Class frmTermostriscia
     ''' </summary>
     Public Function controllaPortataPerTuboTS(ByRef CurrTermostriscia As CalcoloDuckStrip, ByRef isInitialized As Boolean, ByRef Eccessiva As Boolean) As Boolean
 
-        'inizializzazione della maschera...
-        Dim frm As New Elements.CalcoloTermostrisce(_frmMdiParent)
-        frm.SqLiteDbManagerTmp = Nothing
-        frm.SqLiteDbManagerArchivio = _frmMdiParent.SqLiteDbManagerArchivio
-        frm.CurrZona = _zona
-        frm.CurrTermostriscia = CurrTermostriscia
+        'inizializzazione del calcolo...
+        Dim calcolo As New Elements.CalcoloTermostrisce(_frmMdiParent)
+        calcolo.SqLiteDbManagerTmp = Nothing
+        calcolo.SqLiteDbManagerArchivio = _frmMdiParent.SqLiteDbManagerArchivio
+        calcolo.CurrZona = _zona
+        calcolo.CurrTermostriscia = CurrTermostriscia
 
         'torno il valore del giro di calcolo per la termostrisce selezionata...
-        Return frm.controllaPortataPerTubo(isInitialized, Eccessiva)
+        Return calcolo.controllaPortataPerTubo(isInitialized, Eccessiva)
     End Function
     ''' <summary>
     ''' Any edit invalidates the last calculation until it is run again.
@@ -1101,7 +1101,7 @@ Public Class frmTermostriscia
         If _termostriscia IsNot Nothing AndAlso cmbModello.SelectedItem IsNot Nothing Then
             Dim kvp As KeyValuePair(Of Integer, String) = CType(cmbModello.SelectedItem, KeyValuePair(Of Integer, String))
             _termostriscia.IDDatiArch = kvp.Key
-            _termostriscia.Model = kvp.Value.ToString
+            _termostriscia.Model = kvp.Value
         End If
 
     End Sub
@@ -1232,9 +1232,9 @@ Public Class frmTermostriscia
                     'determino gli orientamenti...
                     Dim orientamenti(1) As Object
 
-                    orientamenti(0) = Convert.ToInt32(3)
+                    orientamenti(0) = 3
 
-                    orientamenti(1) = Convert.ToInt32(1)
+                    orientamenti(1) = 1
 
                     'provvedo a suddividere la zona...
                     If _termostrisceManager.DefineSottozoneZona(_zona.IDUnivoco, _zona.NumPiano, orientamenti) = 0 Then

@@ -183,8 +183,7 @@ Public Class ArchivioProdottiManager
     '####################################################################################
 
     Function ExistsColumn(ByVal columnName As String, ByVal DBColumns() As String) As Boolean
-        Dim result As Boolean = FindColumn(columnName, DBColumns) >= 0
-        Return result
+        Return FindColumn(columnName, DBColumns) >= 0
     End Function
 
     Function FindColumn(ByVal columnName As String, ByVal DBColumns() As String) As Integer
@@ -228,8 +227,7 @@ Public Class ArchivioProdottiManager
                 result = LoadDatiTecniciDuckStrip(DatiTecniciDS, databaseProvider)
 
             ElseIf (DatiTecniciDS.Model.Length > 0) Then
-                Dim tableName As String = Me.table
-                Dim qryLoad As String = "SELECT Model, GruppoDatiTecnici FROM " & tableName & " WHERE Model LIKE '%" & Text2SQL(DatiTecniciDS.Model) & "%'"
+                Dim qryLoad As String = "SELECT Model, GruppoDatiTecnici FROM " & table & " WHERE Model LIKE '%" & Text2SQL(DatiTecniciDS.Model) & "%'"
                 Dim dt As DataTable = databaseProvider.GetDataTable(qryLoad)
                 If (dt.Rows.Count > 0) Then
                     DatiTecniciDS.Model = dt.Rows(0)("Model")
@@ -264,8 +262,7 @@ Public Class ArchivioProdottiManager
         ' an error occurs.
         Dim bind As BindingSource = Nothing
         Try
-            Dim tableName As String = Me.table
-            Dim querytext As String = "SELECT Model, GruppoDatiTecnici FROM " & tableName & " " &
+            Dim querytext As String = "SELECT Model, GruppoDatiTecnici FROM " & table & " " &
                                          "WHERE ((Category = 'PR') AND (GruppoDatiTecnici <> 0)) " &
                                          "GROUP BY Model, GruppoDatiTecnici ORDER BY Model"
             Dim dt As DataTable = databaseProvider.GetDataTable(querytext)

@@ -27,11 +27,10 @@ Public Class SottozoneManager
     ' callers must check both the result and the list.
     If retValue AndAlso bsSottozone IsNot Nothing AndAlso bsSottozone.Count > 0 Then
       lstSottozone = New List(Of Classes.Sottozona)
-      For Each dtRow In bsSottozone
+      For Each item In bsSottozone
         ' The private loader fills the BindingSource only with Sottozona objects, so this cast
         ' holds.
-        Dim sZona As Classes.Sottozona = CType(dtRow, Classes.Sottozona)
-        lstSottozone.Add(sZona)
+        lstSottozone.Add(CType(item, Classes.Sottozona))
       Next
     End If
     Return retValue

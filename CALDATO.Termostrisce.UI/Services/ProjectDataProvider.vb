@@ -77,11 +77,7 @@ Namespace Services
         ''' caller.
         ''' </summary>
         Public Function Update(ByRef databaseProvider As SqlDatabaseProvider) As Boolean
-            Dim fRet As Boolean = False
-
-            fRet = UpdateRow(_projectDataGenerali.Id, _projectDataGenerali.getData, databaseProvider)
-
-            Return fRet
+            Return UpdateRow(_projectDataGenerali.Id, _projectDataGenerali.getData, databaseProvider)
         End Function
 
         Private Function Exists(ByRef databaseProvider As SqlDatabaseProvider) As Boolean

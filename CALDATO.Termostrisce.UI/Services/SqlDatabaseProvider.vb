@@ -177,11 +177,9 @@ Public Class SqlDatabaseProvider
                 cnn.Open()
             End If
 
-            Dim iRowsUpdated As Integer
             Dim cmd As New SQLite.SQLiteCommand(cnn)
             cmd.CommandText = sqlText
-            iRowsUpdated = cmd.ExecuteNonQuery()
-            ret = iRowsUpdated
+            ret = cmd.ExecuteNonQuery()
         Catch ex As Exception
             LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
         Finally
@@ -321,9 +319,7 @@ Public Class SqlDatabaseProvider
         Dim sqlText As String = "DELETE FROM " & tableName & " " & whereCondition
 
         Try
-            Dim rowsUpdated As Integer
-            rowsUpdated = ExecuteNonQuery(sqlText, cnn)
-            ret = rowsUpdated >= 0
+            ret = ExecuteNonQuery(sqlText, cnn) >= 0
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod), ex)
@@ -339,7 +335,6 @@ Public Class SqlDatabaseProvider
         Dim ret As DataTable = Nothing
         Dim retRow As DataRow = Nothing
         Try
-            ret = New DataTable()
             ret = GetDataTable(sqlText, cnn)
             If ret.Rows.Count > 0 Then
                 retRow = ret.Rows(0)

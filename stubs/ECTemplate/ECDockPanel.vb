@@ -317,10 +317,9 @@ Namespace ECTemplate
             Dim docs = _contents.Where(Function(d) d.DockState = DockState.Document AndAlso Not d.IsHidden).ToList()
             _tabs.Items.Clear()
             For Each d In docs
-                Dim doc = d
                 Dim b As New ToolStripButton(d.TabText) With {.Checked = d Is _activeDocument, .ForeColor = _tabStripTextColor}
                 If b.Checked Then b.Font = New Font(_tabs.Font, FontStyle.Bold)
-                AddHandler b.Click, Sub() doc.Show()
+                AddHandler b.Click, Sub() d.Show()
                 _tabs.Items.Add(b)
             Next
             _tabs.Visible = _showDocumentTabs AndAlso _tabStripVisible AndAlso docs.Count > 0

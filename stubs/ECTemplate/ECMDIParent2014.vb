@@ -66,11 +66,10 @@ Namespace ECTemplate
             _switchWinBtn.DropDownItems.Clear()
             If _ManagerForm Is Nothing Then Return
             For Each w In _ManagerForm.Windows
-                Dim window = w
                 Dim entry As New RibbonButton(w.Text) With {.Checked = w Is Me}
                 AddHandler entry.Click, Sub()
-                                            If window.WindowState = FormWindowState.Minimized Then window.WindowState = FormWindowState.Normal
-                                            window.Activate()
+                                            If w.WindowState = FormWindowState.Minimized Then w.WindowState = FormWindowState.Normal
+                                            w.Activate()
                                         End Sub
                 _switchWinBtn.DropDownItems.Add(entry)
             Next

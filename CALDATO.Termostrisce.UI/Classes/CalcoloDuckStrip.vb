@@ -341,23 +341,23 @@ Public Class CalcoloDuckStrip
         Get
             ' Formatting uses the current culture's decimal separator. "0" drops the decimals, so
             ' 1234.4 shows as "1234".
-            Return mResaTot.ToString("0")
+            Return mResaTot.ToString(SbConstants.CALCOLO_DS_RESA_TOT_W_FORMAT)
         End Get
     End Property
     Public ReadOnly Property ResaLinStr() As String
         Get
-            Return mResaLin.ToString("0.0")
+            Return mResaLin.ToString(SbConstants.CALCOLO_DS_RESA_LIN_Wm_FORMAT)
         End Get
     End Property
 
     Public ReadOnly Property DpLineaStr() As String
         Get
-            Return mDpLinea.ToString("0")
+            Return mDpLinea.ToString(SbConstants.CALCOLO_DP_LIN_daPa_FORMAT)
         End Get
     End Property
     Public ReadOnly Property ContH2OTotStr() As String
         Get
-            Return mContH2OTot.ToString("0.0")
+            Return mContH2OTot.ToString(SbConstants.CALCOLO_CONTH2O_TOT_dm3_FORMAT)
         End Get
     End Property
     Public ReadOnly Property PortataLinStr() As String
@@ -368,13 +368,13 @@ Public Class CalcoloDuckStrip
     End Property
     Public ReadOnly Property PortataTotStr() As String
         Get
-            Return mPortataTot.ToString("0.00")
+            Return mPortataTot.ToString(SbConstants.CALCOLO_PORTATA_TOT_kgh_FORMAT)
         End Get
     End Property
 
     Public ReadOnly Property InterasseLineeStr() As String
         Get
-            Return mInterasseLinee.ToString("0.00")
+            Return mInterasseLinee.ToString(SbConstants.CALCOLO_INTERASSE_LIN_m_FORMAT)
         End Get
     End Property
 

@@ -77,7 +77,7 @@ Namespace Classes
                 .EndBold()
                 ' A TipoAndataRitorno of 3 appends the _StrisceDoppie label after the line count.
                 ' Any other value appends nothing.
-                WriteText(CStr(IIf(Not (item.TipoAndataRitorno = 3), "", " (" & ReportLabels._StrisceDoppie & ")")), 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
+                WriteText(CStr(IIf(Not (item.TipoAndataRitorno = Modules.SbConstants.eTipoPosAttTermostriscia.eBAbbinati), "", " (" & ReportLabels._StrisceDoppie & ")")), 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 .NewLine(True)
 
                 .AddSpaceAfter(60)
@@ -125,7 +125,7 @@ Namespace Classes
                 .InsertTab(ERtfTab.RtftLeft, 4686)
                 ' A TipoAndataRitorno of 4 swaps the flow label. The pressure-drop row below does
                 ' the same.
-                If item.TipoAndataRitorno = 4 Then
+                If item.TipoAndataRitorno = Modules.SbConstants.eTipoPosAttTermostriscia.eBSerire Then
                     WriteText(ReportLabels._418, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 Else
                     WriteText(ReportLabels._430, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
@@ -153,7 +153,7 @@ Namespace Classes
                 .InsertTab(ERtfTab.RtftLeft, 2754)
                 .InsertTab(ERtfTab.RtftLeft, 3686)
                 .InsertTab(ERtfTab.RtftLeft, 4686)
-                If item.TipoAndataRitorno = 4 Then
+                If item.TipoAndataRitorno = Modules.SbConstants.eTipoPosAttTermostriscia.eBSerire Then
                     WriteText(ReportLabels._743, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 Else
                     WriteText(ReportLabels._432, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)

@@ -110,12 +110,11 @@ Namespace Classes
                 WriteText("W", 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 .NewLine(True)
 
-                ' TipoDiCalcolo is compared as a plain integer. The trailing comments name the
-                ' method each value stands for. Any other value writes no method rows at all.
+                ' Any other value of TipoDiCalcolo writes no method rows at all.
                 Select Case item.TipoDiCalcolo
                     ' Method 1 repeats item.Fabbisogno in plain text and does not use the
                     ' fabbisogno argument.
-                    Case 1 'CALC_STANDARDFIX
+                    Case Modules.SbConstants.eTipoCalcoloZona.eQZona
                         .AddSpaceAfter(60)
                         .InsertTab(ERtfTab.Rtftleft, 2754)
                         .InsertTab(ERtfTab.Rtftleft, 3686)
@@ -124,7 +123,7 @@ Namespace Classes
                         WriteText(item.Fabbisogno, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                         .AddTab()
                         WriteText("W", 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
-                    Case 3 'CALC_ACERSPFIXED
+                    Case Modules.SbConstants.eTipoCalcoloZona.eVolumeZona
                         .AddSpaceAfter(60)
                         .InsertTab(ERtfTab.Rtftleft, 2754)
                         WriteText(My.Resources.ReportLabels._444, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
@@ -150,7 +149,7 @@ Namespace Classes
                         WriteText(item.Volume, 10, True, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                         .AddTab()
                         WriteText("m³", 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
-                    Case 2 'CALC_ANTIFREEZE
+                    Case Modules.SbConstants.eTipoCalcoloZona.ePercentualeZona
                         .AddSpaceAfter(60)
                         .InsertTab(ERtfTab.Rtftleft, 2754)
                         WriteText(My.Resources.ReportLabels._444, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
@@ -301,12 +300,12 @@ Namespace Classes
                 WriteText(My.Resources.ReportLabels._582, 10, False, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 .AddTab()
 
-                ' A TipoEsecuzione other than 1 or 2 leaves the label with no value. EndBold and
+                ' A TipoEsecuzione other than standard or special leaves the label with no value. EndBold and
                 ' the line break still run.
                 Select Case item.TipoEsecuzione
-                    Case 1 'STANDARD
+                    Case Modules.SbConstants.eTipoEsecuzione.eStandard
                         WriteText(My.Resources.ReportLabels._EsecuzioneStandard, 10, True, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
-                    Case 2 'ADVANCED
+                    Case Modules.SbConstants.eTipoEsecuzione.eSpeciale
                         WriteText(My.Resources.ReportLabels._EsecuzioneSpeciale, 10, True, ERtfColor.RtfBlack, ERtfAlignment.RtfALeft)
                 End Select
                 .EndBold()

@@ -105,7 +105,7 @@ Namespace Classes
                 ' Rounds to one decimal by formatting and parsing again. Both steps use the
                 ' current culture, so the decimal separator matches. Example: 12.345 gives 12.3.
                 ' The stored value is not rounded.
-                Return Convert.ToDouble(mLunghSZona.ToString("0.0"))
+                Return Convert.ToDouble(mLunghSZona.ToString(SbConstants.SZONA_LUNGH_SZONA_m_FORMAT))
             End Get
             Set(value As Double)
                 ' Stores the value exactly as given. Only the getter rounds.
@@ -182,9 +182,8 @@ Namespace Classes
         Public Function ControllaValori() As Boolean
             Dim MaxLunghtermo As Integer
 
-            'cast INTEGER - ne verifico la lunghezza
             'caso -- LunghSZona < 3 metri
-            mLunghSZona = Math.Max(mLunghSZona, 3.0)
+            mLunghSZona = Math.Max(mLunghSZona, SbConstants.CALCOLO_MIN_SZONA_LENGTH)
 
             ' Worked example: LunghSZona 7.8 gives Floor 7, so LunghTermo may be at most 6. After
             ' the clamp above, the smallest possible maximum is 2 (from 3.0).

@@ -278,7 +278,7 @@ Public Class ArchivioProdottiManager
                     DatiDS.Esecuzione = Esecuzione
 
                     Dim res As Boolean = True
-                    If (DatiDS.Esecuzione <> 0) Then
+                    If (DatiDS.Esecuzione <> SbConstants.eTipoEsecuzione.eUnknown) Then
                         res = LoadDatiTecniciDuckStrip(DatiDS, databaseProvider)
                     End If
                     If (res) Then
@@ -336,7 +336,7 @@ Public Class ArchivioProdottiManager
                     DatiAero.NumeroPoli = NumeroPoli
 
                     Dim res As Boolean = True
-                    If (DatiAero.TipoBatteria <> 0 AndAlso DatiAero.NumeroPoli <> 0) Then
+                    If (DatiAero.TipoBatteria <> SbConstants.eTipoTubiBatteriaUSP.eSconosciuto AndAlso DatiAero.NumeroPoli <> SbConstants.eNumeroPoliMotoreUSP.eSconosciuto) Then
                         res = LoadDatiTecniciAerotermo(DatiAero, databaseProvider)
                     End If
                     If (res) Then

@@ -37,7 +37,7 @@ Public Class ZoneManager
             zona.Piano = row.Item("NumeroPiano")
             ' These are the same values as in LoadZonaData, so keep the two in step.
             zona.NTTType = 3
-            zona.NTTRete = 0
+            zona.NTTRete = Modules.SbConstants.eNttRete.NTT_RETE_UNDEFINED
             zone.Add(zona)
           Next
         End If
@@ -74,7 +74,7 @@ Public Class ZoneManager
           zonaData.IDUnivoco = datatable.Rows(0).Item("IDUnivoco")
           zonaData.Piano = datatable.Rows(0).Item("NumeroPiano")
           zonaData.NTTType = 3
-          zonaData.NTTRete = 0
+          zonaData.NTTRete = Modules.SbConstants.eNttRete.NTT_RETE_UNDEFINED
           ' Zona takes the Descrizione text, while Progressivo takes the Zona column.
           zonaData.Zona = datatable.Rows(0).Item("Descrizione")
           zonaData.DescrPiano = datatable.Rows(0).Item("DescrPiano")

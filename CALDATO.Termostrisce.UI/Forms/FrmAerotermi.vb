@@ -29,8 +29,8 @@ Public Class FrmAerotermi
 
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
         IGASelectedAerotID = 0
-        IGASelectedAerotBatter = 2
-        IGASelectedAerotPoli = 6
+        IGASelectedAerotBatter = SbConstants.eTipoTubiBatteriaUSP.eAcciaio
+        IGASelectedAerotPoli = SbConstants.eNumeroPoliMotoreUSP.e6Poli
         CurrZona = Nothing
         CurrAerot = Nothing
         FrmMdiParent = Nothing

@@ -28,12 +28,12 @@ Partial Public Class FrmMdi2014
             IndirizzoStudioRTF = ""
             mF1FromRisultati = False
             m_bNewPrj = False
-            _cmdBarSize = 210
+            _cmdBarSize = CMD_BAR_WIDE_WIDTH
             _lastCmdSelected = 1
             _bReloadReteImpianti = False
             _bReloadimpianti = False
             _calcoloRete = False
-            _ELLELIAMdbName = "DbSbTermostrisce"
+            _ELLELIAMdbName = CommonDefines.MdbName
             InitializeComponent()
 
 
@@ -134,7 +134,7 @@ Partial Public Class FrmMdi2014
             timerCmdBarResize.Enabled = True
             AddHandler timerCmdBarResize.Tick, AddressOf timerCmdBarResize_tick
 
-            IGA_BkColor = 1
+            IGA_BkColor = IGA_BkColorBlack
 
         End Sub
 
@@ -543,10 +543,10 @@ Partial Public Class FrmMdi2014
         ''' hide the other tabs, show tab 1 and then pass through to the base.
         ''' </summary>
         Public Overrides Function ShowChildForm(ChildID As Integer, bForce As Boolean) As Boolean
-            If ChildID = 300 Then
+            If ChildID = IdFrmInputGrafico Then
                 ApriInputGrafico()
                 Return False
-            ElseIf ChildID = 400 Then
+            ElseIf ChildID = IdFrmConfigTabellare Then
                 ApriConfiguratoreTabellare()
                 Return False
             Else
@@ -559,10 +559,7 @@ Partial Public Class FrmMdi2014
                 ShowTabs(512, False)
                 ShowTabs(1, True)
 
-                ' Codes 5 and 8 are the CmdBarLinkCode values given to the results form and the
-                ' summary form in NewCHILDForm. Changing one side without the other breaks this
-                ' switch.
-                If ChildID = 5 Then
+                If ChildID = IdFrmCalcoliTubi Then
                     uecTabStrip.ActiveTab = RibbonTabFile
                     uecTabStrip.Refresh()
                     'Visualizzare pagine specifiche per l'impianto
@@ -578,7 +575,7 @@ Partial Public Class FrmMdi2014
                     _lastCmdSelected = ChildID
                     uecTabStrip.ActiveTab = RibbbonTabCalcoli
                     uecTabStrip.Refresh()
-                ElseIf ChildID = 8 Then
+                ElseIf ChildID = idFrmRiepilogo Then
                     uecTabStrip.ActiveTab = RibbonTabFile
                     uecTabStrip.Refresh()
                     'Visualizzare pagine specifiche per l'impianto
@@ -676,16 +673,16 @@ Partial Public Class FrmMdi2014
         Protected Overrides Function NewCHILDForm() As Boolean
             mfrmCmdBar = New FrmCmdBar2014
             mfrmDatiGenerali = New frmDatiGenerali
-            mfrmDatiGenerali.CmdBarLinkCode = 1
+            mfrmDatiGenerali.CmdBarLinkCode = IdFrmGenerale
             mfrmRisultati = New frmRisultati(Me)
-            mfrmRisultati.CmdBarLinkCode = 5
+            mfrmRisultati.CmdBarLinkCode = IdFrmCalcoliTubi
             mfrmRiepilogo = New frmConfiguratoreTabellare(Me)
             mfrmRiepilogo.IsInputMode = False
 
             mfrmRiepilogo.SqLiteDbManagerTmp = _sqlDatabaseProvider
             mfrmRiepilogo.SqLiteDbManagerArchivio = _sqlDatabaseProviderArchivio
 
-            mfrmRiepilogo.CmdBarLinkCode = 8
+            mfrmRiepilogo.CmdBarLinkCode = idFrmRiepilogo
 
             ECChilds.Add(mfrmCmdBar)
             ECChilds.Add(mfrmDatiGenerali)
@@ -697,8 +694,7 @@ Partial Public Class FrmMdi2014
         End Function
 
         ''' <summary>
-        ''' m_bShowFirstTime is True only during this show sequence. Command 1 is the general-data
-        ''' form's link code.
+        ''' m_bShowFirstTime is True only during this show sequence.
         ''' </summary>
         Protected Overrides Function ShowCHILDForms() As Boolean
 
@@ -709,7 +705,7 @@ Partial Public Class FrmMdi2014
             mfrmDatiGenerali.Show(pnlMDI, ECDocking.DockState.Document)
             mfrmRisultati.Show(pnlMDI, ECDocking.DockState.Document)
             mfrmRiepilogo.Show(pnlMDI, ECDocking.DockState.Document)
-            mfrmCmdBar.SelectCommand(1)
+            mfrmCmdBar.SelectCommand(IdFrmGenerale)
 
             m_bShowFirstTime = False
             handleOrbMenuAndQuickBtns(True)

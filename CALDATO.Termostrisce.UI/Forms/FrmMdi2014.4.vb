@@ -383,11 +383,11 @@ Partial Public Class FrmMdi2014
         ' 5.1 is the layout this build works with. A database below 5.1 gets the column upgrades
         ' and is then stamped 5.1. One above 5.1 is only restamped 5.1 if the user answers Yes;
         ' otherwise the open fails. Exactly 5.1 passes unchanged.
-        If prjVersion > 5.1 Then
+        If prjVersion > DBVERSION Then
             If MessageBox.Show(ECStringFormat(strWar_PrjVersionTooRecent), ECStringFormat(strQuestWar_Titolo_Attenzione), MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
                 bRes = UpdateVersioneDBLavoro()
             End If
-        ElseIf prjVersion < 5.1 Then
+        ElseIf prjVersion < DBVERSION Then
             bRes = UpdateDBLavoro(prjVersion)
             If bRes Then
                 bRes = UpdateVersioneDBLavoro()
@@ -675,7 +675,7 @@ Partial Public Class FrmMdi2014
 
             Dim bWide As Boolean = True
             ' The command bar is narrow only at exactly 45. Any other width shows it wide.
-            If DockSize = 45 Then bWide = False
+            If DockSize = CMD_BAR_TIGHT_WIDTH Then bWide = False
             Me.mfrmCmdBar.Wide = bWide
 
             Me.EnableDisable_Form(True)

@@ -58,7 +58,7 @@ Partial Public Class FrmMdi2014
                 EcSystem.IniSet(Me.ManagerForm.INIClass.ININame, "Settings", "PRJDock", nWidth.ToString)
             End If
 
-            mfrmInputGrafico.CmdBarLinkCode = 300
+            mfrmInputGrafico.CmdBarLinkCode = Modules.mdlGlobals.IdFrmInputGrafico
             Me.ECChilds.Add(mfrmInputGrafico)
 
             mfrmCmdBarIGA = New FrmCmdBarIga
@@ -160,7 +160,7 @@ Partial Public Class FrmMdi2014
 
         bWide = True
         ' Wide is False only when the stored project bar portion is exactly 45.
-        If nPRJDock = 45 Then bWide = False
+        If nPRJDock = Modules.mdlGlobals.CMD_BAR_TIGHT_WIDTH Then bWide = False
         mfrmCmdBar.Wide = bWide
 
         EnableDisable_Form(True)
@@ -189,8 +189,8 @@ Partial Public Class FrmMdi2014
                 EnableProjectFormFunctionalities(True)
             End If
 
-            ShowChildForm(5, True)
-            mfrmCmdBar.SetSelItem(5, True)
+            ShowChildForm(Modules.mdlGlobals.IdFrmCalcoliTubi, True)
+            mfrmCmdBar.SetSelItem(Modules.mdlGlobals.IdFrmCalcoliTubi, True)
 
             ''L'utente ha confermato il calcolo, posso disegnare il circuito sull'IGAView
             If Me.m_bClosingRisultati = False Then
@@ -208,9 +208,9 @@ Partial Public Class FrmMdi2014
             sbIGA.Update()
         Else
             ' The last form cannot be the results form here, so form 1 is used in its place.
-            If Me.lastChildFormID = 5 Then
-                ShowChildForm(1, True)
-                mfrmCmdBar.SetSelItem(1, True)
+            If Me.lastChildFormID = Modules.mdlGlobals.IdFrmCalcoliTubi Then
+                ShowChildForm(Modules.mdlGlobals.IdFrmGenerale, True)
+                mfrmCmdBar.SetSelItem(Modules.mdlGlobals.IdFrmGenerale, True)
             Else
                 ShowChildForm(Me.lastChildFormID, True)
                 mfrmCmdBar.SetSelItem(Me.lastChildFormID, True)
@@ -592,7 +592,7 @@ Partial Public Class FrmMdi2014
     Public Sub IGAWorkStatusChanged(ByVal NewWorkStatus As Integer)
 
         Select Case (NewWorkStatus)
-            Case 0
+            Case ObriMex.enumIGAWorkStatus.IGA_NO_WORK
                 btnGridOsnap.Enabled = False
                 btnGestLayers.Enabled = False
 
@@ -615,10 +615,10 @@ Partial Public Class FrmMdi2014
                 btnZoomWINDOW.Enabled = False
                 btnZoomUNDO.Enabled = False
 
-                mfrmCmdBarIGA.cmdBar.EnableFolder(3000, 0, 1)
-                mfrmCmdBarIGA.cmdBar.EnableFolder(3005, 0, 1)
+                mfrmCmdBarIGA.cmdBar.EnableFolder(Modules.mdlGlobals.IGA_CmdBar_EdificioGrp, 0, 1)
+                mfrmCmdBarIGA.cmdBar.EnableFolder(Modules.mdlGlobals.IGA_CmdBar_GraficaGrp, 0, 1)
 
-            Case 1
+            Case ObriMex.enumIGAWorkStatus.IGA_NORMAL_VIEW
                 btnGridOsnap.Enabled = True
                 btnGestLayers.Enabled = True
 
@@ -642,8 +642,8 @@ Partial Public Class FrmMdi2014
                 btnZoomWINDOW.Enabled = True
                 btnZoomUNDO.Enabled = mfrmInputGrafico.IGARete.IGAGetNumZoomUndo() > 0
 
-                mfrmCmdBarIGA.cmdBar.EnableFolder(3000, 1, 0)
-                mfrmCmdBarIGA.cmdBar.EnableFolder(3005, 1, 1)
+                mfrmCmdBarIGA.cmdBar.EnableFolder(Modules.mdlGlobals.IGA_CmdBar_EdificioGrp, 1, 0)
+                mfrmCmdBarIGA.cmdBar.EnableFolder(Modules.mdlGlobals.IGA_CmdBar_GraficaGrp, 1, 1)
 
         End Select
 

@@ -521,13 +521,13 @@ Partial Public Class FrmMdi2014
             Exit Sub
         End If
         If (vblnWide) Then
-            pnlMDI.DockLeftPortion = 210
-            pnlMDI.DockRightPortion = 210
-            mfrmCmdBar.AutoHidePortion = 210
+            pnlMDI.DockLeftPortion = Modules.mdlGlobals.CMD_BAR_WIDE_WIDTH
+            pnlMDI.DockRightPortion = Modules.mdlGlobals.CMD_BAR_WIDE_WIDTH
+            mfrmCmdBar.AutoHidePortion = Modules.mdlGlobals.CMD_BAR_WIDE_WIDTH
         Else
-            pnlMDI.DockLeftPortion = 45
-            pnlMDI.DockRightPortion = 45
-            mfrmCmdBar.AutoHidePortion = 45
+            pnlMDI.DockLeftPortion = Modules.mdlGlobals.CMD_BAR_TIGHT_WIDTH
+            pnlMDI.DockRightPortion = Modules.mdlGlobals.CMD_BAR_TIGHT_WIDTH
+            mfrmCmdBar.AutoHidePortion = Modules.mdlGlobals.CMD_BAR_TIGHT_WIDTH
         End If
 
 

@@ -71,7 +71,7 @@ Public Class dlgDettagliZona
       Get
         Dim s As String = ""
         If _selected Then
-          If _ID <> 9 Then
+          If _ID <> Modules.SbConstants.ACC_CATEGORY_INSULATION_40 Then
             s = _quantity.ToString
           Else
             s = "-"
@@ -80,7 +80,7 @@ Public Class dlgDettagliZona
         Return s
       End Get
       Set(ByVal Value As String)
-        If _ID <> 9 Then
+        If _ID <> Modules.SbConstants.ACC_CATEGORY_INSULATION_40 Then
           Try
             ' Implicit VB conversion using the current culture. Text that cannot be converted is
             ' ignored, so the previous quantity stays, e.g. "abc" leaves 2.5 unchanged.
@@ -591,7 +591,7 @@ Public Class dlgDettagliZona
         'Se è deselezionato ha quantità 0
         If Not o.Selected Then
           o.Quantity = 0
-        ElseIf o.ID = 9 Then
+        ElseIf o.ID = Modules.SbConstants.ACC_CATEGORY_INSULATION_40 Then
           Dim zonaID As Integer = 0
           If _ParentChild IsNot Nothing Then
             zonaID = _ParentChild.zoneList(_zonaRow).ID
@@ -616,7 +616,7 @@ Public Class dlgDettagliZona
       o = _bsAccessori.Item(e.RowIndex)
       ' Quantity can be edited only on selected rows other than category 9. CellPainting uses the
       ' same rule to pick the white background.
-      If (Not o.Selected) OrElse (o.ID = 9) Then
+      If (Not o.Selected) OrElse (o.ID = Modules.SbConstants.ACC_CATEGORY_INSULATION_40) Then
         e.Cancel = True
       End If
     End If
@@ -629,7 +629,7 @@ Public Class dlgDettagliZona
 
         o = _bsAccessori.Item(e.RowIndex)
         ' Same condition as CellBeginEdit, so white marks exactly the editable cells.
-        If (o.Selected) AndAlso (o.ID <> 9) Then
+        If (o.Selected) AndAlso (o.ID <> Modules.SbConstants.ACC_CATEGORY_INSULATION_40) Then
           e.CellStyle.BackColor = Color.White
         Else
           e.CellStyle.BackColor = Color.LemonChiffon

@@ -176,8 +176,8 @@ Public Class frmEditLineeTermostrisce
                 ' A cap of 0 means no upper limit. The 2 m minimum matches the check in CheckForm.
                 If maxLunghTrms > 0 AndAlso linea.Lunghezza > maxLunghTrms Then
                     linea.Lunghezza = maxLunghTrms
-                ElseIf linea.Lunghezza < 2 Then
-                    linea.Lunghezza = 2
+                ElseIf linea.Lunghezza < SbConstants.CALCOLO_MIN_STRISCIA_LENGTH Then
+                    linea.Lunghezza = SbConstants.CALCOLO_MIN_STRISCIA_LENGTH
                 End If
                 ' Totals are recalculated only when the line data update succeeds.
                 If mCurrCalcolo.UpdateLineaDuckStripData(linea) Then
@@ -289,9 +289,9 @@ Public Class frmEditLineeTermostrisce
     ''' </summary>
     Private Sub AggiornaDatiTot()
         If Not mCurrCalcolo Is Nothing Then
-            txtResaTot.TextFormat = "0"
-            txtContH2O.TextFormat = "0.0"
-            txtDPMax.TextFormat = "0"
+            txtResaTot.TextFormat = SbConstants.CALCOLO_DS_RESA_TOT_W_FORMAT
+            txtContH2O.TextFormat = SbConstants.CALCOLO_CONTH2O_TOT_dm3_FORMAT
+            txtDPMax.TextFormat = SbConstants.CALCOLO_DP_TOT_daPa_FORMAT
             txtDPMax.TextD = mCurrCalcolo.DpLinea
             txtContH2O.TextD = mCurrCalcolo.ContH2OTot
             txtResaTot.TextD = mCurrCalcolo.ResaTot
@@ -390,13 +390,13 @@ Public Class frmEditLineeTermostrisce
     Private Function CheckForm() As Boolean
         Dim returnValue As Boolean = True
         For Each linea As LineaDuckStrip In bsAllLineeDS
-            If linea.Lunghezza < 2 Then
+            If linea.Lunghezza < SbConstants.CALCOLO_MIN_STRISCIA_LENGTH Then
                 returnValue = False
                 Exit For
             End If
         Next
         If Not returnValue Then
-            System.Windows.Forms.MessageBox.Show(My.Resources.strWar_Text_LunghezzaLineaTrmsNulla & 2.ToString & " m",
+            System.Windows.Forms.MessageBox.Show(My.Resources.strWar_Text_LunghezzaLineaTrmsNulla & SbConstants.CALCOLO_MIN_STRISCIA_LENGTH.ToString & " m",
                 My.Resources.strQuestWar_Titolo_Attenzione,
                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         ElseIf Not mCurrZona Is Nothing Then

@@ -128,7 +128,7 @@ Public Class frmGestSottozone
         Dim SpazioLiberoPosizionamento As Double = GetSpazioZonaRestante()
         ' A subzone is added only when at least 3 units of length are uncovered. The new one takes
         ' all of it: zone 500 with 300 used gives a new subzone of 200.
-        If SpazioLiberoPosizionamento >= 3 Then
+        If SpazioLiberoPosizionamento >= Modules.SbConstants.CALCOLO_MIN_SZONA_LENGTH Then
             ' After RiordinaProgressivi the maximum equals the count, so the new number is count +
             ' 1; with an empty list it is 1.
             Dim newProgressivo As Integer = GetLastProgressivoSZona() + 1
@@ -323,7 +323,7 @@ Public Class frmGestSottozone
         Dim ContentTemplate1 As New UecTextDataGridViewCell()
         ContentTemplate1.CommandType = uecText.eCmdType.None
         ContentTemplate1.TextType = uecText.eTxtType.Numerico
-        ContentTemplate1.TextFormat = "0.0"
+        ContentTemplate1.TextFormat = Modules.SbConstants.SZONA_LUNGH_SZONA_m_FORMAT
         ContentTemplate1.UecReadOnly = False
         ContentTemplate1.TextAlign = HorizontalAlignment.Right
         ' Subzone length is edited as a double shown with one decimal; strip length accepts only

@@ -73,7 +73,7 @@ Public Class frmMain
             frm.ProjectDataGenerali.TipoProgetto = _tipoProgetto
             ' The defaults FrmMdi2014.NewProject gives a project made in an empty window.
             frm.ProjectDataGenerali.DPLineare = 30
-            If _tipoProgetto = eTipoProgetto.eInputGrafico Then frm.ProjectDataGenerali.IgaBackgroundColor = CInt(Valvano.EcSystem.IniGet(INIClass.ININame, "Settings", "IGABkColor", "1"))
+            If _tipoProgetto = eTipoProgetto.eInputGrafico Then frm.ProjectDataGenerali.IgaBackgroundColor = CInt(Valvano.EcSystem.IniGet(INIClass.ININame, "Settings", "IGABkColor", IGA_BkColorBlack.ToString()))
             frm.bNewPrj = True
             ' Reset after copying so only the first MDI window created after ValoriMDI gets these
             ' values; later windows open a new project with empty general data.

@@ -332,8 +332,8 @@ Public Class frmRisStrisceTAB
     Public Function CanSelectNTT(ByVal nTTType As Integer, ByVal nTTDbcID As String, ByVal floorID As Integer) As Integer
         CanSelectNTT = 0
         Select Case nTTType
-            ' Only type 4 elements are listed in this table; every other type returns 0.
-            Case 4
+            ' Only strip lines are listed in this table; every other type returns 0.
+            Case Modules.SbConstants.eNttType.NTTDS_LINEA
                 CanSelectNTT = IIf(FindNTTInGrid(nTTDbcID, floorID) >= 0, 1, 0)
         End Select
     End Function
@@ -384,7 +384,7 @@ Public Class frmRisStrisceTAB
         Try
             If Not IsNothing(_SelectedNTT) Then
                 Select Case _SelectedNTT.NTTType
-                    Case 4
+                    Case Modules.SbConstants.eNttType.NTTDS_LINEA
                         Dim rowIndex As Integer = FindNTTInGrid(_SelectedNTT.NTTDbcID, _SelectedNTT.NTTFloorID)
                         If rowIndex >= 0 Then
                             ' Sets PreserveSelection before selecting and does not reset it. The

@@ -345,7 +345,7 @@ Public Class frmRisTrattiTAB
   Public Function CanSelectNTT(ByVal nTTType As Integer, ByVal nTTDbcID As String, ByVal floorID As Integer) As Integer
     Dim funcResult As Integer = 0
     Select Case nTTType
-      Case 6 To 9
+      Case enumTermoNTTType.TERMO_Tratto_Mandata To enumTermoNTTType.TERMO_Tratto_Ramo_Ritorno
         funcResult = IIf(FindNTTInGrid(nTTDbcID, floorID) >= 0, 1, 0)
       Case Else ' non selezionabile nello spaccato corrente
     End Select
@@ -401,7 +401,7 @@ Public Class frmRisTrattiTAB
     Try
       If Not IsNothing(_SelectedNTT) Then
         Select Case _SelectedNTT.NTTType
-          Case 6 To 9
+          Case enumTermoNTTType.TERMO_Tratto_Mandata To enumTermoNTTType.TERMO_Tratto_Ramo_Ritorno
             result = FindNTTInGrid(_SelectedNTT.NTTDbcID, _SelectedNTT.NTTFloorID)
             If result >= 0 Then
               ' Adds the row to the current selection, unlike SelectNTTInGrid, which replaces it.

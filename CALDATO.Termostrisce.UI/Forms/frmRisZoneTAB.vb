@@ -299,7 +299,7 @@ Public Class frmRisZoneTAB
     Public Function CanSelectNTT(ByVal nTTType As Integer, ByVal nTTDbcID As String, ByVal floorID As Integer) As Integer
         Dim res As Integer = 0
         Select Case nTTType
-            Case 3
+            Case enumTermoNTTType.TERMO_Zone_Terminali
                 res = IIf(FindNTTInGrid(nTTDbcID, floorID) >= 0, 1, 0)
         End Select
         Return res
@@ -353,7 +353,7 @@ Public Class frmRisZoneTAB
         Try
             If Not (IsNothing(_SelectedNTT)) Then
                 Select Case _SelectedNTT.NTTType
-                    Case 3
+                    Case enumTermoNTTType.TERMO_Zone_Terminali
                         i = FindNTTInGrid(_SelectedNTT.NTTDbcID, _SelectedNTT.NTTFloorID)
                         If i >= 0 Then
                             ' Set before changing Selected, because that change raises

@@ -471,26 +471,26 @@ Public Class frmRisultati
         mfrmZoneTab.ParentMDI = _frmMdiParent
         mfrmZoneTab.ParentChild = Me
         mfrmZoneTab.DockPanel = EcDockRete
-        mfrmZoneTab.CmdBarLinkCode = 502
+        mfrmZoneTab.CmdBarLinkCode = idFrmRisultati_Zone
         mfrmZoneTab.Show(EcDockRete, ECDocking.DockState.Document)
 
         mfrmStrisceTab.ParentMDI = _frmMdiParent
         mfrmStrisceTab.ParentChild = Me
         mfrmStrisceTab.DockPanel = EcDockRete
-        mfrmStrisceTab.CmdBarLinkCode = 504
+        mfrmStrisceTab.CmdBarLinkCode = idFrmRisultati_Strisce
         mfrmStrisceTab.Show(EcDockRete, ECDocking.DockState.Document)
 
         mfrmUSPTab.ParentMDI = _frmMdiParent
         mfrmUSPTab.ParentChild = Me
         mfrmUSPTab.DockPanel = EcDockRete
-        mfrmUSPTab.CmdBarLinkCode = 503
+        mfrmUSPTab.CmdBarLinkCode = idFrmRisultati_USP
         mfrmUSPTab.Show(EcDockRete, ECDocking.DockState.Document)
 
 
         mfrmTrattiTab.ParentMDI = _frmMdiParent
         mfrmTrattiTab.ParentChild = Me
         mfrmTrattiTab.DockPanel = EcDockRete
-        mfrmTrattiTab.CmdBarLinkCode = 501
+        mfrmTrattiTab.CmdBarLinkCode = idFrmRisultati_Tratti
         mfrmTrattiTab.Show(EcDockRete, ECDocking.DockState.Document)
 
         ' After all four tabs are docked, zones becomes the active document.
@@ -1052,13 +1052,13 @@ Public Class frmRisultati
         If Not (EcDockRete.ActiveDocument Is Nothing) Then
             Dim vLinkCode As Integer = DirectCast(EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode
             Select Case vLinkCode
-                Case 501
+                Case idFrmRisultati_Tratti
                     Me.mfrmTrattiTab.RemoveSelection()
-                Case 504
+                Case idFrmRisultati_Strisce
                     Me.mfrmStrisceTab.RemoveSelection()
-                Case 502
+                Case idFrmRisultati_Zone
                     Me.mfrmZoneTab.RemoveSelection()
-                Case 503
+                Case idFrmRisultati_USP
                     Me.mfrmUSPTab.RemoveSelection()
             End Select
         End If
@@ -1074,25 +1074,25 @@ Public Class frmRisultati
             Case NetworkEditingMode.None
                 Select Case NTTType
                     Case enumTermoNTTType.TERMO_Tratto_Mandata, enumTermoNTTType.TERMO_Tratto_Ritorno, enumTermoNTTType.TERMO_Tratto_Ramo_Andata, enumTermoNTTType.TERMO_Tratto_Ramo_Ritorno
-                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> 501) Then
+                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_Tratti) Then
                             mfrmTrattiTab.Show(EcDockRete, ECDocking.DockState.Document)
                         End If
 
                         retVal = mfrmTrattiTab.SelectNTTInGrid(ID, floorID)
                     Case enumTermoNTTType.TERMO_Tratto_Elettrico
-                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> 504) Then
+                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_Strisce) Then
                             mfrmStrisceTab.Show(EcDockRete, ECDocking.DockState.Document)
                         End If
 
                         retVal = mfrmStrisceTab.SelectNTTInGrid(ID, floorID)
                     Case enumTermoNTTType.TERMO_Zone_Terminali
-                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> 502) Then
+                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_Zone) Then
                             mfrmZoneTab.Show(EcDockRete, ECDocking.DockState.Document)
                         End If
 
                         retVal = mfrmZoneTab.SelectNTTInGrid(ID, floorID)
                     Case enumTermoNTTType.TERMO_Usp_Terminali
-                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> 503) Then
+                        If EcDockRete.ActiveContent Is Nothing OrElse (Not (EcDockRete.ActiveContent Is Nothing) AndAlso DirectCast(EcDockRete.ActiveContent, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_USP) Then
                             mfrmUSPTab.Show(EcDockRete, ECDocking.DockState.Document)
                         End If
 
@@ -1112,16 +1112,16 @@ Public Class frmRisultati
         Dim retVal As Integer = 0
         If Not (Me.EcDockRete.ActiveDocument Is Nothing) Then
             Select Case DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode
-                Case 501
+                Case idFrmRisultati_Tratti
                     retVal = Me.mfrmTrattiTab.CanSelectNTT(nTTType, nTTDbcID, floorID)
 
-                Case 504
+                Case idFrmRisultati_Strisce
                     retVal = Me.mfrmStrisceTab.CanSelectNTT(nTTType, nTTDbcID, floorID)
 
-                Case 502
+                Case idFrmRisultati_Zone
                     retVal = Me.mfrmZoneTab.CanSelectNTT(nTTType, nTTDbcID, floorID)
 
-                Case 503
+                Case idFrmRisultati_USP
                     retVal = Me.mfrmUSPTab.CanSelectNTT(nTTType, nTTDbcID, floorID)
 
             End Select
@@ -1140,7 +1140,7 @@ Public Class frmRisultati
                 Dim rowidx As Integer
                 Select Case (nTTType)
                     Case enumTermoNTTType.TERMO_Tratto_Mandata, enumTermoNTTType.TERMO_Tratto_Ritorno, enumTermoNTTType.TERMO_Tratto_Ramo_Andata, enumTermoNTTType.TERMO_Tratto_Ramo_Ritorno
-                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> 501 Then
+                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_Tratti Then
                             mfrmTrattiTab.Show()
                         End If
                         ' A negative index means the row was not found, so the grid is not
@@ -1148,20 +1148,20 @@ Public Class frmRisultati
                         rowidx = mfrmTrattiTab.FindNTTInGrid(nTTDbcID, floorID)
                         If rowidx >= 0 Then mfrmTrattiTab.gridTratti.FirstDisplayedScrollingRowIndex = rowidx
                     Case enumTermoNTTType.TERMO_Tratto_Elettrico
-                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> 504 Then
+                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_Strisce Then
                             mfrmStrisceTab.Show()
                         End If
                         rowidx = mfrmStrisceTab.FindNTTInGrid(nTTDbcID, floorID)
                         If rowidx >= 0 Then mfrmStrisceTab.gridStrisce.FirstDisplayedScrollingRowIndex = rowidx
                     Case enumTermoNTTType.TERMO_Zone_Terminali
-                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> 502 Then
+                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_Zone Then
                             mfrmZoneTab.Show()
                         End If
                         rowidx = mfrmZoneTab.FindNTTInGrid(nTTDbcID, floorID)
                         If rowidx >= 0 Then mfrmZoneTab.gridZone.FirstDisplayedScrollingRowIndex = rowidx
 
                     Case enumTermoNTTType.TERMO_Usp_Terminali
-                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> 503 Then
+                        If DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode <> idFrmRisultati_USP Then
                             mfrmUSPTab.Show()
                         End If
                         rowidx = mfrmUSPTab.FindNTTInGrid(nTTDbcID, floorID)
@@ -1197,19 +1197,19 @@ Public Class frmRisultati
             ' drawing follows the grid. With no active tab or no current cell, the exception is
             ' swallowed and nothing changes.
             Select Case CInt(DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode)
-                Case 501
+                Case idFrmRisultati_Tratti
                     mfrmTrattiTab.gridTratti.Rows(mfrmTrattiTab.gridTratti.CurrentRow.Index).Cells(mfrmTrattiTab.gridTratti.CurrentCell.ColumnIndex).Selected = True
                     mfrmTrattiTab.SelectionChanged()
 
-                Case 504
+                Case idFrmRisultati_Strisce
                     mfrmStrisceTab.gridStrisce.Rows(mfrmStrisceTab.gridStrisce.CurrentRow.Index).Cells(mfrmStrisceTab.gridStrisce.CurrentCell.ColumnIndex).Selected = True
                     mfrmStrisceTab.SelectionChanged()
 
-                Case 502
+                Case idFrmRisultati_Zone
                     mfrmZoneTab.gridZone.Rows(mfrmZoneTab.gridZone.CurrentRow.Index).Cells(mfrmZoneTab.gridZone.CurrentCell.ColumnIndex).Selected = True
                     mfrmZoneTab.SelectionChanged()
 
-                Case 503
+                Case idFrmRisultati_USP
                     mfrmUSPTab.gridUSP.Rows(mfrmUSPTab.gridUSP.CurrentRow.Index).Cells(mfrmUSPTab.gridUSP.CurrentCell.ColumnIndex).Selected = True
                     mfrmUSPTab.SelectionChanged()
 
@@ -1531,7 +1531,7 @@ Public Class frmRisultati
         If Not (Me.EcDockRete.ActiveDocument Is Nothing) Then
             Select Case (DirectCast(Me.EcDockRete.ActiveDocument, ECTemplate.ECMDIChild).CmdBarLinkCode)
 
-                Case 502
+                Case idFrmRisultati_Zone
                     mfrmZoneTab.ShowAccessoriZona()
 
             End Select

@@ -600,12 +600,12 @@ Public Class frmTermostriscia
         CaricaSottozoneZona()
 
         ' Change format
-        txtResaM.TextFormat = "0.0"
-        txtResaTot.TextFormat = "0"
-        txtDp.TextFormat = "0"
-        txtInterasse.TextFormat = "0.00"
-        txtPortata.TextFormat = "0.00"
-        txtContH2O.TextFormat = "0.0"
+        txtResaM.TextFormat = SbConstants.CALCOLO_DS_RESA_LIN_Wm_FORMAT
+        txtResaTot.TextFormat = SbConstants.CALCOLO_DS_RESA_TOT_W_FORMAT
+        txtDp.TextFormat = SbConstants.CALCOLO_DP_LIN_daPa_FORMAT
+        txtInterasse.TextFormat = SbConstants.CALCOLO_INTERASSE_LIN_m_FORMAT
+        txtPortata.TextFormat = SbConstants.CALCOLO_PORTATA_TOT_kgh_FORMAT
+        txtContH2O.TextFormat = SbConstants.CALCOLO_CONTH2O_TOT_dm3_FORMAT
 
         ' Tag di ogni radio button che modella il posizionamento degli attacchi idronici
         rbD.Tag = eTipoPosAttTermostriscia.eDStessoLato
@@ -663,7 +663,7 @@ Public Class frmTermostriscia
             selectTipoPosizioneAttacchi(_termostriscia.TipoAndataRitorno)
 
             ' Lunghezza delle linee, la funzione calcoloLunghezzaMax()
-            If _termostriscia.LunghezzaLinee >= 2 Then
+            If _termostriscia.LunghezzaLinee >= SbConstants.CALCOLO_MIN_STRISCIA_LENGTH Then
                 txtLungLinee.Text = _termostriscia.LunghezzaLinee.ToString
             Else
                 calcoloLunghezzaMax()
@@ -1008,7 +1008,7 @@ Public Class frmTermostriscia
         txtMaxLungLinee.Text = lung.ToString
 
         'gestisco o meno il caricamento del campo...
-        If isNewOne OrElse _termostriscia.LunghezzaLinee < 2 OrElse _termostriscia.LunghezzaLinee > lung + 1 Then
+        If isNewOne OrElse _termostriscia.LunghezzaLinee < SbConstants.CALCOLO_MIN_STRISCIA_LENGTH OrElse _termostriscia.LunghezzaLinee > lung + 1 Then
             txtLungLinee.Text = lung.ToString
         End If
 
@@ -1016,7 +1016,7 @@ Public Class frmTermostriscia
         If CInt(txtLungLinee.Text) > lung Then
             txtLungLinee.Text = lung.ToString
         End If
-        If _termostriscia.LunghezzaLinee < 2 OrElse _termostriscia.LunghezzaLinee > lung + 1 Then
+        If _termostriscia.LunghezzaLinee < SbConstants.CALCOLO_MIN_STRISCIA_LENGTH OrElse _termostriscia.LunghezzaLinee > lung + 1 Then
             _termostriscia.LunghezzaLinee = lung
         End If
 

@@ -538,7 +538,7 @@ Namespace Forms.Elements
               ' to: the line length, times NLin for eBSerire.
               risult.DPLin = x * KDPunTerm ^ espDP * kcal / 10.0
               If r.Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-                risult.DPLin *= 1.5 'maggiorata del 50% spessore maggiore
+                risult.DPLin *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore
               End If
               risult.DP = risult.DPLin * dpTot
               risult.ContH2OTermLin = r.ContH2O * kcal
@@ -574,7 +574,7 @@ Namespace Forms.Elements
                     End If
                     risult.DPLin = x * KDPunTerm ^ espDP * kcal / 10.0
                     If r.Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-                      risult.DPLin *= 1.5 'maggiorata del 50% spessore maggiore
+                      risult.DPLin *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore
                     End If
                     risult.DP = risult.DPLin * dpTot
                     risult.ContH2OTermLin = r.ContH2O * kcal
@@ -729,7 +729,7 @@ Namespace Forms.Elements
               End If
               risult.DPLin = x * KDPunTerm ^ espDP * kcal / 10.0
               If .Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-                risult.DPLin *= 1.5 'maggiorata del 50% spessore maggiore 
+                risult.DPLin *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore 
               End If
               risult.DP = risult.DPLin * dpTot
               risult.ContH2OTermLin = .ContH2O * kcal
@@ -763,7 +763,7 @@ Namespace Forms.Elements
                 End If
                 risult.DPLin = x * KDPunTerm ^ espDP * kcal / 10.0
                 If .Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-                  risult.DPLin *= 1.5 'maggiorata del 50% spessore maggiore 
+                  risult.DPLin *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore 
                 End If
                 risult.DP = risult.DPLin * dpTot
                 risult.ContH2OTermLin = .ContH2O * kcal
@@ -904,7 +904,7 @@ Namespace Forms.Elements
         End If
         risult.DPLin = x * KDPunTerm ^ espDP * kcal / 10.0
         If d.Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-          risult.DPLin *= 1.5 'maggiorata del 50% spessore maggiore 
+          risult.DPLin *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore 
         End If
         risult.DP = risult.DPLin * dpTot
         risult.ContH2OTermLin = d.ContH2O * kcal
@@ -1041,7 +1041,7 @@ Namespace Forms.Elements
         End If
         risult.DPLin = x * KDPunTerm ^ espDP * kcal / 10.0
         If d.Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-          risult.DPLin *= 1.5 'maggiorata del 50% spessore maggiore 
+          risult.DPLin *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore 
         End If
         risult.DP = risult.DPLin * dpTot
         risult.ContH2OTermLin = d.ContH2O * kcal
@@ -1123,7 +1123,7 @@ Namespace Forms.Elements
       espDP = d.Espdp
       DpStriscia = x * KDPunTerm ^ espDP * Lungh * kcal / 10.0
       If d.Esecuzione <> SbConstants.eTipoEsecuzione.eStandard Then
-        DpStriscia *= 1.5 'maggiorata del 50% spessore maggiore
+        DpStriscia *= SbConstants.KMOLTIPLICATORE_ESECUZIONESPECIALE 'maggiorata del 50% spessore maggiore
       End If
       ContH2OStriscia = Lungh * d.ContH2O * kcal
       PortStriscia = KDPunTerm

@@ -42,7 +42,7 @@ Public Class LifeCycleTests
         Try
             Assert.NotSame(w, nuova)
             Assert.Equal("30", nuova.SqLiteDbManager.ExecuteScalar("SELECT DPLineare FROM DatiGenerali"))
-            Assert.Equal(1, nuova.ProjectDataGenerali.IgaBackgroundColor)
+            Assert.Equal(IGA_BkColorBlack, nuova.ProjectDataGenerali.IgaBackgroundColor)
         Finally
             Pause(700)
             nuova.Dispose()

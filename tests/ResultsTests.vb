@@ -36,9 +36,9 @@ Public Class ResultsTests
         Assert.True(_window.OpenProject(file))
     End Sub
 
-    ''' <summary>The results window as command bar 5 shows it, with the supply network's sections.</summary>
+    ''' <summary>The results window as the command bar shows it, with the supply network's sections.</summary>
     Private Function Risultati() As frmRisultati
-        _window.ShowChildForm(5, False)
+        _window.ShowChildForm(IdFrmCalcoliTubi, False)
         Application.DoEvents()
         Return _window.frmRisultati
     End Function
@@ -111,7 +111,7 @@ Public Class ResultsTests
     <Fact>
     Public Sub GraphicInputZoomsItsDrawingAndClosesBackToTheProject()
         ApriProgetto(0, 0, 0, 0)
-        _window.ShowChildForm(300, False)
+        _window.ShowChildForm(IdFrmInputGrafico, False)
         Application.DoEvents()
         Assert.False(Pulsante("btnZoomUNDO").Enabled)
 

@@ -58,10 +58,10 @@ Public Class ShellJobsTests
     Public Sub NarrowCommandBarIsKeptForTheNextWindow()
         Dim w = ShowWindow()
         Assert.True(w.OpenProject(_file))
-        Assert.Equal(210, w.CmdBar.Width)
+        Assert.Equal(CMD_BAR_WIDE_WIDTH, w.CmdBar.Width)
         Find(Of ToolStrip)(w.CmdBar, "pnlCommands").Items("cmdSize").PerformClick()
         Assert.False(w.CmdBar.Wide)
-        Assert.Equal(45, w.CmdBar.Width)
+        Assert.Equal(CMD_BAR_TIGHT_WIDTH, w.CmdBar.Width)
         Assert.True(w.CloseCommand())
         Pause(700)
         w.Close()
@@ -69,7 +69,7 @@ Public Class ShellJobsTests
         Dim again = ShowWindow()
         Assert.True(again.OpenProject(_file))
         Assert.False(again.CmdBar.Wide)
-        Assert.Equal(45, again.CmdBar.Width)
+        Assert.Equal(CMD_BAR_TIGHT_WIDTH, again.CmdBar.Width)
         Assert.True(again.CloseCommand())
     End Sub
 
@@ -95,7 +95,7 @@ Public Class ShellJobsTests
     Public Sub PlanViewOfTheResultsEndsTheOrbit()
         Dim w = ShowWindow()
         Assert.True(w.OpenProject(_file))
-        w.ShowChildForm(5, False)
+        w.ShowChildForm(IdFrmCalcoliTubi, False)
         Application.DoEvents()
 
         Pulsante(w, "btnOrbita3D_Ris").PerformClick()

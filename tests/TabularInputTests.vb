@@ -20,9 +20,9 @@ Public Class TabularInputTests
         Return w
     End Function
 
-    ''' <summary>The configurator (command bar 400) on its copy of the project database.</summary>
+    ''' <summary>The configurator on its copy of the project database.</summary>
     Private Shared Function OpenConfigurator(w As MainWindow) As frmConfiguratoreTabellare
-        w.ShowChildForm(400, True)
+        w.ShowChildForm(IdFrmConfigTabellare, True)
         Application.DoEvents()
         Return w.ECChilds.OfType(Of frmConfiguratoreTabellare).Last()
     End Function

@@ -153,7 +153,7 @@ Namespace Classes
             End Set
         End Property
         '
-        ' == P O R T A T A  S T R I S C I A  -  SI1.9
+        ' == P O R T A T A  S T R I S C I A
         '
         Public Property PortStriscia() As Double
             Get
@@ -341,7 +341,6 @@ Namespace Classes
                 mNumero = CStr(lineaDSRow("Numero"))
                 mDpStriscia = CDbl(lineaDSRow("DpStriscia"))
                 mResaStriscia = CDbl(lineaDSRow("ResaStriscia"))
-                ' N.B.  SI1.9
                 mPortStriscia = CDbl(lineaDSRow("PortataStriscia"))
                 mContH2OStriscia = CDbl(lineaDSRow("ContH2OStriscia"))
                 ' 

@@ -90,8 +90,8 @@ Namespace Classes
         End Sub
 
         ''' <summary>
-        ''' Header cell numbers are 1-based, and unmatched numbers write nothing. Each width is 2.25
-        ''' * 4 = 9.
+        ''' Header cell numbers are 1-based, and unmatched numbers write nothing. Each is written in
+        ''' font size 2.25 * 4 = 9.
         ''' </summary>
         Private Sub CellHeaderComputoValvoleAttacchi(nCell As Integer)
             With _rtfBuilder
@@ -140,7 +140,7 @@ Namespace Classes
         End Sub
 
         ''' <summary>
-        ''' Ten header cells, each with a width of 2 * 4 = 8.
+        ''' Ten header cells, each written in font size 2 * 4 = 8.
         ''' </summary>
         Private Sub CellHeaderTubazioni(nCell As Integer)
 

@@ -302,18 +302,14 @@ Public Class frmGestSottozone
         ' Editable length columns get a white background against the LemonChiffon default kept by
         ' the read-only number column.
         grdDatiSottozone.Columns("colLungSzona").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        '[PATCH 3.2.0.2 - 2017-03-07]
         grdDatiSottozone.Columns("colLungSzona").DefaultCellStyle.BackColor = Color.White
-        '[END PATCH 3.2.0.2]
 
         grdDatiSottozone.Columns("colLungStriscia").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
         grdDatiSottozone.Columns("colLungStriscia").HeaderText = ECStringFormat(My.Resources.strTxtPanelsLength)
         grdDatiSottozone.Columns("colLungStriscia").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         grdDatiSottozone.Columns("colLungStriscia").SortMode = DataGridViewColumnSortMode.NotSortable
         grdDatiSottozone.Columns("colLungStriscia").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-        '[PATCH 3.2.0.2 - 2017-03-07]
         grdDatiSottozone.Columns("colLungStriscia").DefaultCellStyle.BackColor = Color.White
-        '[END PATCH 3.2.0.2]
 
     End Sub
 

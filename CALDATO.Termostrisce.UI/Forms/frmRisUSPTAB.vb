@@ -24,7 +24,7 @@ Public Class SelectedNTT
 End Class
 
 ''' <summary>
-''' Results tab listing the radiant-strip units. The grid runs in virtual mode: unitaSb holds one
+''' Results tab listing the unit heaters. The grid runs in virtual mode: unitaSb holds one
 ''' entry per row, in row order, and cell text is fetched on demand. Row index N always means
 ''' unitaSb(N), so rows must not be sorted or inserted unless unitaSb is reordered the same way.
 ''' </summary>

@@ -408,11 +408,10 @@ Public Class frmTermostriscia
                     'controllo tutti i valori...
                     ControllaValori()
 
-                    'patch 3 feb 09
                     'ora di nuovo i dati sono salvati...
                     modified = False
 
-                    'patch aggiunti 03 05 2010 per il metodo della preview
+                    'aggiunti per il metodo della preview
                     If _termostrisceManager IsNot Nothing Then
 
                         ' With eBAbbinati the preview draws twice the number of lines, e.g. NLinee
@@ -773,7 +772,6 @@ Public Class frmTermostriscia
         'info su le termo doppie...
         lblDoppie.Visible = rbBAbb.Checked
 
-        'patch 3 feb 2009
         modified = True
 
     End Sub
@@ -833,7 +831,6 @@ Public Class frmTermostriscia
         'se è selezionato il modello...
         selectModello()
 
-        'patch 3 feb 2009
         modified = True
 
     End Sub
@@ -1085,7 +1082,6 @@ Public Class frmTermostriscia
             cmbModello.DisplayMember = "Value"
             cmbModello.ValueMember = "Key"
 
-            'patch 22 aprile 09
             cmbModello.SelectedIndex = selected
             txtModello.TextS = cmbModello.Text
 
@@ -1149,7 +1145,7 @@ Public Class frmTermostriscia
     Private Sub rbD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbD.CheckedChanged, rbDSerie.CheckedChanged, rbB.CheckedChanged, rbBAbb.CheckedChanged, rbBSerie.CheckedChanged
         If isInitialized Then
 
-            'patch 2 feb 09 non sono inizializzato per obbligare i dati a non uscire...
+            'non sono inizializzato per obbligare i dati a non uscire...
             isInitialized = False
 
             selectTipoPosizioneAttacchi(CType(DirectCast(sender, System.Windows.Forms.RadioButton).Tag, Integer))
@@ -1158,7 +1154,7 @@ Public Class frmTermostriscia
             btnOK.Enabled = False
             modified = True
 
-            'patch 2 feb 09 torno ad essere inizializzato...
+            'torno ad essere inizializzato...
             isInitialized = True
 
             'gestione delle sottozone...
@@ -1174,7 +1170,7 @@ Public Class frmTermostriscia
     Private Sub rbSceltaAuto_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbCalcDaMod.CheckedChanged, rbCalcDaNum.CheckedChanged, rbCalcDaNumMod.CheckedChanged, rbSceltaAuto.CheckedChanged
         If isInitialized Then
 
-            'patch 2 feb 09 non sono inizializzato per obbligare i dati a non uscire...
+            'non sono inizializzato per obbligare i dati a non uscire...
             isInitialized = False
 
             selectTipoCalcolo(CType(DirectCast(sender, System.Windows.Forms.RadioButton).Tag, Integer))
@@ -1183,7 +1179,7 @@ Public Class frmTermostriscia
             btnOK.Enabled = False
             modified = True
 
-            'patch 2 feb 09 torno ad essere inizializzato...
+            'torno ad essere inizializzato...
             isInitialized = True
 
         End If

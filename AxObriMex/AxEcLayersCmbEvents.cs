@@ -4,7 +4,7 @@ namespace AxObriMex
 {
 	#region Event argument classes
 	/// <summary>
-	/// Provides data for DEcLayersCmbEvents.LayerPropertiesChanged notifications.
+	/// Provides data for _DEcLayersCmbEvents.LayerPropertiesChanged notifications.
 	/// </summary>
 	public class _DEcLayersCmbEvents_LayerPropertiesChangedEvent
 	{
@@ -35,7 +35,7 @@ namespace AxObriMex
 	}
 
 	/// <summary>
-	/// Provides data for DEcLayersCmbEvents.SelectedLayerChanging notifications.
+	/// Provides data for _DEcLayersCmbEvents.SelectedLayerChanging notifications.
 	/// </summary>
 	public class _DEcLayersCmbEvents_SelectedLayerChangingEvent
 	{
@@ -53,7 +53,7 @@ namespace AxObriMex
 	}
 
 	/// <summary>
-	/// Provides data for DEcLayersCmbEvents.LayerPropertiesChanging notifications.
+	/// Provides data for _DEcLayersCmbEvents.LayerPropertiesChanging notifications.
 	/// </summary>
 	public class _DEcLayersCmbEvents_LayerPropertiesChangingEvent
 	{

@@ -260,7 +260,7 @@ Partial Public Class FrmMdi2014
                         End If
                         Call CloseHOMEmnu()
                     Case 3 'salva
-                        ' CancelPressed comes back in cancelPressed but is not used here.
+                        ' The cancel flag comes back but is not used here.
                         Dim cancelPressed As Boolean
                         If FormLayout = ECTemplate.ECMDIParent.eFormLayout.elButtonedDocking Then
                             txtHiddenSelect.Select()

@@ -32,6 +32,11 @@ Public Class DataTests
             Dim righe = dbLav.GetDataTable("SELECT Resa FROM DatiUSP").Rows
             Assert.Equal(1, righe.Count)
             Assert.Equal(20000.0, CDbl(righe(0)(0)))
+            ' Read back as the configurator lists a zone's heaters, with the coil's water content.
+            Dim letti As BindingSource = Nothing
+            Assert.True(impianto.LoadAerotermiInZona(1, dbLav, letti))
+            Assert.Equal(aero.ContenutoAcqua, DirectCast(letti(0), Aerotermo).ContenutoAcqua)
+            Assert.NotEqual(0.0, aero.ContenutoAcqua)
         End Using
     End Sub
 End Class

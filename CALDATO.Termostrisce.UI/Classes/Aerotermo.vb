@@ -164,6 +164,7 @@ Public Class Aerotermo
             Me.mDP = CDbl(artData.Item("DP"))
             Me.mPortata = CDbl(artData.Item("Portata"))
             Me.mResa = CDbl(artData.Item("Resa"))
+            Me.mContenutoAcqua = CDbl(artData.Item("ContenutoAcqua"))
             Me.mGruppoDatiTecnici = CInt(artData.Item("GruppoDatiTecnici"))
             Me.mModel = CStr(artData.Item("Modello"))
             ' The stored integer is cast to the enum without a range check.

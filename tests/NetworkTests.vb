@@ -80,6 +80,26 @@ Public Class NetworkTests
     End Sub
 
     <Fact>
+    Public Sub DimensionaRetiSizesBothSeriesConnections()
+        ' A strip whose two lines (IDLinea 3 and 4) run in series: T5 joins their supply ends, T6 their return ends.
+        DisegnaRete(0, 0, 0)
+        lavoro.Execute(
+            "INSERT INTO LunghezzaStriscie (IDCalc, IDSZona, ProgrDSerie, DBCID, NumeroLinea, Piano, Orientamento, TipoAndataRitorno, Lunghezza, Verso, Progressivo, Numero, DPStriscia, ResaStriscia, PortataStriscia, ContH2OStriscia) VALUES " &
+            "(2, 0, 1, 'S3', 1, 0, 0, 1, 40, 0, 1, '2-1', 600, 10500, 900, 30), (2, 0, 2, 'S4', 2, 0, 0, 1, 40, 0, 2, '2-2', 600, 10500, 900, 30);" &
+            "INSERT INTO Nodi (DBCID, Piano, NumNodo, TipoNodo, IDTerminale, TipoRete) VALUES ('N11', 0, 11, @p0, 3, 8), ('N12', 0, 12, @p0, 4, 8), ('N13', 0, 13, @p0, 3, 8), ('N14', 0, 14, @p0, 4, 8);" &
+            "INSERT INTO Tratti (DBCID, Piano, TipoRete, TipoTratto, TipoTrattoDSerie, Gruppo, IDArchTubo, NI, PianoI, NF, PianoF, Lunghezza) VALUES ('T5', 0, 8, 0, 1, 1, 0, 11, 0, 12, 0, 5), ('T6', 0, 8, 0, 2, 1, 0, 13, 0, 14, 0, 5);",
+            CInt(enumWhichTERMONTT.NTT_Termostriscia))
+        Dim impianto As New Impianto(20)
+        Assert.True(impianto.CaricaReti(dbLav, dbArch))
+        Dim tubazioni As New ArchivioTubazioniManager
+        Assert.True(tubazioni.LoadModelliTubazioni(CALDATO.Termostrisce.UI.Modules.modUtils.IniGetLanguage(), dbArch))
+        Assert.True(impianto.DimensionaReti(tubazioni))
+
+        Dim collegamenti = dbLav.GetDataTable("SELECT IDArchTubo FROM Tratti WHERE TipoRete = 8 ORDER BY DBCID").Rows
+        Assert.Equal({3L, 3L}, collegamenti.Cast(Of DataRow).Select(Function(r) CLng(r(0))))
+    End Sub
+
+    <Fact>
     Public Sub CaricaRetiFailsOnASectionToANodeNotDrawn()
         DisegnaRete(0, 0, 0)
         lavoro.Execute("INSERT INTO Tratti (DBCID, Piano, TipoRete, TipoTratto, TipoTrattoDSerie, Gruppo, NI, PianoI, NF, PianoF, Lunghezza) VALUES ('T4', 0, 2, 0, 0, 1, 3, 0, 5, 0, 4)")

@@ -183,8 +183,10 @@ Namespace Classes
                 If (ReteColl_BAb IsNot Nothing) Then ReteColl_BAb.AggiornaDpNodi()
                 Dim ReteColl_BSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_BSerie)
                 If (ReteColl_BSer IsNot Nothing) Then ReteColl_BSer.AggiornaDpNodi()
-                Dim ReteColl_DSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_DSerie)
+                Dim ReteColl_DSer = CercaReteDSerie(SbConstants.eSubTipoDSerie.eAndata)
                 If (ReteColl_DSer IsNot Nothing) Then ReteColl_DSer.AggiornaDpNodi
+                Dim ReteColl_DSerRit = CercaReteDSerie(SbConstants.eSubTipoDSerie.eRitorno)
+                If (ReteColl_DSerRit IsNot Nothing) Then ReteColl_DSerRit.AggiornaDpNodi()
                 Dim ReteColl_And = CercaReteRete(SbConstants.eTipoRete.eAndata)
                 If (ReteColl_And IsNot Nothing) Then ReteColl_And.AggiornaDpNodi
                 Dim ReteColl_Rit = CercaReteRete(SbConstants.eTipoRete.eRitorno)
@@ -211,6 +213,15 @@ Namespace Classes
                     End If
                 Next
             End If
+        End Function
+        '
+        Private Function CercaReteDSerie(tipoDSerie As SbConstants.eSubTipoDSerie) As Rete
+            CercaReteDSerie = Nothing
+            For Each r As Rete In mReti
+                If r.TipoRete = SbConstants.eTipoRete.eCollegamento_DSerie AndAlso r.TipoDSerie = tipoDSerie Then
+                    Return r
+                End If
+            Next
         End Function
         '
         Public Function GetDPCollegamenti(ByVal TipoCollegamento As SbConstants.eTipoPosAttTermostriscia,
@@ -244,8 +255,8 @@ Namespace Classes
         ' -----------------------------------------------
         Public Function AzzeraCalcoli(bAlsoDiametri As Boolean) As Boolean
             ' A network that is not loaded counts as success, so with nothing loaded the result is
-            ' True. The three connection networks are always all reset, even after one fails.
-            ' Andata is reset only if all three succeeded, and Ritorno only if Andata did.
+            ' True. The connection networks are always all reset, even after one fails.
+            ' Andata is reset only if all of them succeeded, and Ritorno only if Andata did.
             AzzeraCalcoli = True
             Dim bOkColL2 As Boolean = True          ' flag 'ok' collegamento B-Serie
             Dim bOkColL3 As Boolean = True          ' flag 'ok' collegamento D.Serie
@@ -256,8 +267,10 @@ Namespace Classes
             If (ReteColl_BAb IsNot Nothing) Then bOkColl2subAbbin = ReteColl_BAb.AzzeraCalcoli(bAlsoDiametri)
             Dim ReteColl_BSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_BSerie)
             If (ReteColl_BSer IsNot Nothing) Then bOkColL2 = ReteColl_BSer.AzzeraCalcoli(bAlsoDiametri)
-            Dim ReteColl_DSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_DSerie)
+            Dim ReteColl_DSer = CercaReteDSerie(SbConstants.eSubTipoDSerie.eAndata)
             If (ReteColl_DSer IsNot Nothing) Then bOkColL3 = ReteColl_DSer.AzzeraCalcoli(bAlsoDiametri)
+            Dim ReteColl_DSerRit = CercaReteDSerie(SbConstants.eSubTipoDSerie.eRitorno)
+            If (ReteColl_DSerRit IsNot Nothing) Then bOkColL3 = ReteColl_DSerRit.AzzeraCalcoli(bAlsoDiametri) AndAlso bOkColL3
             '
             AzzeraCalcoli = If(Not bOkColl2subAbbin OrElse Not bOkColL2, False, bOkColL3)
             If (AzzeraCalcoli = True) Then
@@ -297,8 +310,10 @@ Namespace Classes
                 If (ReteColl_BAb IsNot Nothing) Then bOkColl2subAbbin = ReteColl_BAb.DimensionaTubi(mDpLineare, tubazioniManager)
                 Dim ReteColl_BSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_BSerie)
                 If (ReteColl_BSer IsNot Nothing) Then bOkColL2 = ReteColl_BSer.DimensionaTubi(mDpLineare, tubazioniManager)
-                Dim ReteColl_DSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_DSerie)
+                Dim ReteColl_DSer = CercaReteDSerie(SbConstants.eSubTipoDSerie.eAndata)
                 If (ReteColl_DSer IsNot Nothing) Then bOkColL3 = ReteColl_DSer.DimensionaTubi(mDpLineare, tubazioniManager)
+                Dim ReteColl_DSerRit = CercaReteDSerie(SbConstants.eSubTipoDSerie.eRitorno)
+                If (ReteColl_DSerRit IsNot Nothing) Then bOkColL3 = ReteColl_DSerRit.DimensionaTubi(mDpLineare, tubazioniManager) AndAlso bOkColL3
                 '
                 DimensionaReti = If(Not bOkColl2subAbbin OrElse Not bOkColL2, False, bOkColL3)
                 If (DimensionaReti = True) Then
@@ -345,8 +360,10 @@ Namespace Classes
                 If (ReteColl_BAb IsNot Nothing) Then bOkColl2subAbbin = ReteColl_BAb.CalcolaTubi()
                 Dim ReteColl_BSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_BSerie)
                 If (ReteColl_BSer IsNot Nothing) Then bOkColL2 = ReteColl_BSer.CalcolaTubi
-                Dim ReteColl_DSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_DSerie)
+                Dim ReteColl_DSer = CercaReteDSerie(SbConstants.eSubTipoDSerie.eAndata)
                 If (ReteColl_DSer IsNot Nothing) Then bOkColL3 = ReteColl_DSer.CalcolaTubi()
+                Dim ReteColl_DSerRit = CercaReteDSerie(SbConstants.eSubTipoDSerie.eRitorno)
+                If (ReteColl_DSerRit IsNot Nothing) Then bOkColL3 = ReteColl_DSerRit.CalcolaTubi() AndAlso bOkColL3
                 '
                 CalcolaReti = If(Not (bOkColl2subAbbin) OrElse Not (bOkColL2), False, bOkColL3)
                 If (CalcolaReti = True) Then
@@ -405,11 +422,20 @@ Namespace Classes
                 End If
             End If
             If (SalvaCalcoliTubazioni = True) Then
-                Dim ReteColl_DSer = CercaReteRete(SbConstants.eTipoRete.eCollegamento_DSerie)
+                Dim ReteColl_DSer = CercaReteDSerie(SbConstants.eSubTipoDSerie.eAndata)
                 If (ReteColl_DSer IsNot Nothing) Then
                     SalvaCalcoliTubazioni = ReteColl_DSer.SalvaCalcoliTubazioni()
                     If (SalvaCalcoliTubazioni = True) Then
                         ContH2OTot = ContH2OTot + ReteColl_DSer.ContH2ORete
+                    End If
+                End If
+            End If
+            If (SalvaCalcoliTubazioni = True) Then
+                Dim ReteColl_DSerRit = CercaReteDSerie(SbConstants.eSubTipoDSerie.eRitorno)
+                If (ReteColl_DSerRit IsNot Nothing) Then
+                    SalvaCalcoliTubazioni = ReteColl_DSerRit.SalvaCalcoliTubazioni()
+                    If (SalvaCalcoliTubazioni = True) Then
+                        ContH2OTot = ContH2OTot + ReteColl_DSerRit.ContH2ORete
                     End If
                 End If
             End If

@@ -84,10 +84,10 @@ Namespace Classes
 
 
                 ' Rows are grouped by calculation, zone and output value, so rows repeating the
-                ' same zone and output count once. For example, (zone 1, 50), (zone 1, 50) and
-                ' (zone 2, 30) sum to 80, not 130.
+                ' same zone and output count once. For example, for zone 1, (zone 1, 50),
+                ' (zone 1, 50) and (zone 2, 30) sum to 50, not 100.
                 Return (From t1 In _termostrisceProvider.db.LunghezzaTermostrisce
-                        Where t1.IDCalc = id
+                        Where t1.IDCalc = id AndAlso t1.IDSZona = zona
                         Group By t1.IDCalc, t1.IDSZona, t1.ResaStriscia Into g = Group
                         Select ResaStriscia).Sum()
             Catch ex As Exception
@@ -109,7 +109,7 @@ Namespace Classes
                 ' these are averaged without weighting by length. For example, 100 over 2 m gives
                 ' 50 and 60 over 3 m gives 20, so the result is 35.
                 Return (From t1 In _termostrisceProvider.db.LunghezzaTermostrisce
-                        Where t1.IDCalc = id
+                        Where t1.IDCalc = id AndAlso t1.IDSZona = zona
                         Group By t1.IDCalc, t1.IDSZona, t1.ResaStriscia, t1.LunghezzaReale Into g = Group
                         Select ResaStriscia / LunghezzaReale).Average() 'per ora faccio la media
             Catch ex As Exception

@@ -135,7 +135,7 @@ Partial Class FrmCmdBarIga
         '
         resources.ApplyResources(Me.cmsRitorno, "cmsRitorno")
         Me.cmsRitorno.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnRitornoAuto, Me.mnRitornoManu})
-        Me.cmsRitorno.Name = "cmsMandata"
+        Me.cmsRitorno.Name = "cmsRitorno"
         '
         'mnRitornoAuto
         '

@@ -139,7 +139,7 @@ Partial Public Class FrmMdi2014
         End Sub
 
         Private Sub frmMDI_BtnHomeClicked(sender As Object, e As EcRibbonStyle.StripBntPressedEventArgs) Handles Me.BtnHomeClicked
-            MsgBox("Close Input Grafico")
+
         End Sub
         Private Sub FrmMDI_2014_BtnHomeClicked(sender As Object, e As EcRibbonStyle.StripBntPressedEventArgs) Handles Me.BtnHomeClicked
             mfrmInputGrafico.FormCloseAllowed = True
@@ -504,6 +504,8 @@ Partial Public Class FrmMdi2014
 
                 Catch ex As Exception
                     blnCREATED = False
+                    LogProvider.LogException(String.Format("{0}.{1}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod().ToString()), ex)
+                    MessageBox.Show(ex.Message, My.Resources.LocalizedResources.strWarning, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                 Finally
                     File.Delete(mstrTempFile)
@@ -736,7 +738,7 @@ Partial Public Class FrmMdi2014
 
                 mblnSuccess = ProjectDataGenerali.ProjectDataProvider.Save(SqLiteDbManager)
 
-                mblnSuccess = MyBase.SaveProject(AskFileName, IsClosing, CancelPressed)
+                mblnSuccess = MyBase.SaveProject(AskFileName, IsClosing, CancelPressed) AndAlso mblnSuccess
 
                 If mblnSuccess = False AndAlso CancelPressed = False Then
                     MessageBox.Show(My.Resources.LocalizedResources.strErrorSavingProject, My.Resources.LocalizedResources.strWarning, MessageBoxButtons.OK, MessageBoxIcon.Warning)

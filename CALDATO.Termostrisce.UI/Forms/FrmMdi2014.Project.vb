@@ -44,7 +44,8 @@ Partial Public Class FrmMdi2014
 
 
         Catch ExcSaveAs As Exception
-
+            LogProvider.LogException($"{Me.GetType().Name}.{MethodBase.GetCurrentMethod()}", ExcSaveAs)
+            blnRet = False
         End Try
 
         Return blnRet
@@ -90,6 +91,9 @@ Partial Public Class FrmMdi2014
             ShowTabs(enuTABsTransmission.tabConfiguratoreTabellare, False)
 
             ShowTabs(enuTABsTransmission.tabReportInput, False)
+        ElseIf Not IsNothing(mfrmRisultati) Then
+            mfrmRisultati.LoadIGAView(False)
+            mfrmRisultati.ReloadActiveView()
         End If
 
     End Function

@@ -28,14 +28,15 @@ Partial Public Class FrmMdi2014
             EnableDisable_Form(False)
 
             '' Update Children Form before open IGA
-            Try
-                ' Children save their data before the editor opens. An exception from any child is
-                ' swallowed, and the children after it in the loop are not saved.
-                For Each oTmp In Me.ECChilds
+            ' Children save their data before the editor opens. An exception from any child is
+            ' written to the console, and the children after it in the loop are still saved.
+            For Each oTmp In Me.ECChilds
+                Try
                     CType(oTmp, ECTemplate.ECMDIChild).SaveFormData()
-                Next
-            Catch ex As Exception
-            End Try
+                Catch ex As Exception
+                    Console.Write("ERROR ---- frmMDI_2014.ApriInputGrafico: " & ex.Message & vbCrLf & vbCrLf)
+                End Try
+            Next
 
             '' if Rete has been modified, reload IGAView after Calcoli completion
             bReloadIGAView = False
@@ -106,7 +107,9 @@ Partial Public Class FrmMdi2014
             EnableDisable_Form(True)
 
             '' This is a preventive control, as CloseIGAView check if the view is already closed
-            mfrmRisultati.CloseIGAView()
+            If Not IsNothing(mfrmRisultati) Then
+                mfrmRisultati.CloseIGAView()
+            End If
         Else
             ' Failure path: the editor is discarded and the command bar selection goes back to the
             ' previous command, then the user is warned.
@@ -281,7 +284,7 @@ Partial Public Class FrmMdi2014
 
             ' Written after ParseIGAViewFloors so these view keys sit in the freshly copied
             ' IGA.ini.
-            If Directory.Exists(Me.WorkDocFolder & "\IGAView\IGA") Then
+            If Directory.Exists(Me.WorkDocFolder & "\IGAView\IGA") AndAlso strZind.Length > 0 Then
                 WritePrivateProfileString("IMPOSTAZIONI", "AlphaAngle", dblAlphaAngle.ToString, Me.WorkDocFolder & "\IGAView\IGA\IGA.ini")
                 WritePrivateProfileString("IMPOSTAZIONI", "BetaAngle", dblBetaAngle.ToString, Me.WorkDocFolder & "\IGAView\IGA\IGA.ini")
                 WritePrivateProfileString("IMPOSTAZIONI", "GammaAngle", dblGammaAngle.ToString, Me.WorkDocFolder & "\IGAView\IGA\IGA.ini")

@@ -344,6 +344,7 @@ Partial Public Class FrmMdi2014
 
             End If
         End With
+        Dlg.Dispose()
 
     End Sub
 
@@ -627,7 +628,8 @@ Partial Public Class FrmMdi2014
 
         End Select
 
-        Return bProcessKey
+        If bProcessKey Then Return True
+        Return MyBase.ProcessCmdKey(msg, keyData)
 
     End Function
 

@@ -31,8 +31,8 @@ Partial Public Class FrmMdi2014
 
                     Dim strAppDesc As String
                     strAppDesc = _ManagerForm.ECAppDesc
-                    strAppDesc = strAppDesc.Replace("\r", " ")
-                    strAppDesc = strAppDesc.Replace("\n", "")
+                    strAppDesc = strAppDesc.Replace(ControlChars.Cr, " ")
+                    strAppDesc = strAppDesc.Replace(ControlChars.Lf, "")
 
                     Valvano.EcSystem.MailTo(_PrjManager.OriginalDocFile, strAppDesc, "", "info@vendor.example", "DUCKSTRIP")
                 Catch ex As Exception
@@ -193,6 +193,7 @@ Partial Public Class FrmMdi2014
         lobj.SQLiteDBManagerArchivio = _sqlDatabaseProviderArchivio
 
         lobj.ShowDialog()
+        lobj.Dispose()
 
     End Sub
 

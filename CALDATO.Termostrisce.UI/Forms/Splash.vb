@@ -134,6 +134,13 @@ Public Class Splash
         End If
     End Sub
 
+    Private Sub Splash_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If (Not _imgSplash Is Nothing) Then
+            _imgSplash.Dispose()
+            _imgSplash = Nothing
+        End If
+    End Sub
+
     Private Sub lblProductName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblProductName.Click
         ' Labels cover the form and catch clicks, so they close it too.
         Splash_Click(Nothing, Nothing)

@@ -548,7 +548,7 @@ Public Class dlgDettagliZona
 
       Try
         For Each obj As clsCategoriaAcc In _bsAccessori
-          If obj.Selected Then
+          If save AndAlso obj.Selected Then
             'Creo l'accessorio selezionato con la relativa quantità
             Dim sqlQuery As String = "INSERT INTO DatiAccessori(IDZona, IDCategory, Quantity) VALUES (" & _
               zonaID.ToString & "," & _

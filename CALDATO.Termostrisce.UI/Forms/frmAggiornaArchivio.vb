@@ -47,7 +47,7 @@ Public Class frmAggiornaArchivio
             Dim filename As String = sOpenFileDialog.FileNames(0)
             Try
                 Dim n As Integer = 0
-                Dim reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename)
+                Using reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename)
                 If Not IsNothing(reader) Then
                     'Leggo la prima riga del file che contiene l'elenco delle colonne
                     Dim s As String = reader.ReadLine()
@@ -96,6 +96,7 @@ Public Class frmAggiornaArchivio
                     End If
                     reader.Close()
                 End If
+                End Using
                 ' This message is also shown when nothing was imported, and it then reports 0.
                 MessageBox.Show("Importazione del file selezionato terminata." & vbCrLf & "Sono stati importati " & n.ToString & " modelli", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Catch ex As Exception
@@ -121,7 +122,7 @@ Public Class frmAggiornaArchivio
             Dim filename As String = sOpenFileDialog.FileNames(0)
             Try
                 Dim n As Integer = 0
-                Dim reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename)
+                Using reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename)
                 If Not IsNothing(reader) Then
                     'Leggo la prima riga del file che contiene l'elenco delle colonne
                     Dim s As String = reader.ReadLine()
@@ -153,6 +154,7 @@ Public Class frmAggiornaArchivio
                     End If
                     reader.Close()
                 End If
+                End Using
                 MessageBox.Show("Importazione del file selezionato terminata." & vbCrLf & "Sono stati importati " & n.ToString & " accessori", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Catch ex As Exception
                 MessageBox.Show("Si è verificato un errore durante l'importazione del file selezionato", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -175,7 +177,7 @@ Public Class frmAggiornaArchivio
             Dim filename As String = sOpenFileDialog.FileNames(0)
             Try
                 Dim n As Integer = 0
-                Dim reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename)
+                Using reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(filename)
                 If Not IsNothing(reader) Then
                     'Leggo la prima riga del file che contiene l'elenco delle colonne
                     Dim s As String = reader.ReadLine()
@@ -207,6 +209,7 @@ Public Class frmAggiornaArchivio
                     End If
                     reader.Close()
                 End If
+                End Using
                 MessageBox.Show("Importazione del file selezionato terminata." & vbCrLf & "Sono stati importati " & n.ToString & " elementi", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Catch ex As Exception
                 MessageBox.Show("Si è verificato un errore durante l'importazione del file selezionato", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -120,16 +120,18 @@ Public Class frmMain
         ' The splash is modal, so the rest of startup waits until it closes or its 5-second
         ' timeout ends.
         MyBase.OnLoad(e)
-        Dim sp As New Splash
-        sp.timeoutSec = 5
-        sp.ShowDialog()
+        Using sp As New Splash
+            sp.timeoutSec = 5
+            sp.ShowDialog()
+        End Using
     End Sub
 
     Public Sub ShowSplashEx(Optional timeout As Integer = 0)
-        Dim sp As New Splash
-        sp.isAbout = True
-        sp.timeoutSec = timeout
-        sp.ShowDialog()
+        Using sp As New Splash
+            sp.isAbout = True
+            sp.timeoutSec = timeout
+            sp.ShowDialog()
+        End Using
     End Sub
 
 #End Region

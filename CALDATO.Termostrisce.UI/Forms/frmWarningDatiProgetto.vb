@@ -31,7 +31,7 @@ Public Class frmWarningDatiProgetto
     End Property
 
     Private Sub btnChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChiudi.Click
-        If m_WarningsRed.Count > 0 Then m_bProsegui = False Else m_bProsegui = False
+        If m_WarningsRed IsNot Nothing AndAlso m_WarningsRed.Count > 0 Then m_bProsegui = False Else m_bProsegui = False
         Me.DialogResult = DialogResult.Cancel
     End Sub
 
@@ -112,7 +112,7 @@ Public Class frmWarningDatiProgetto
         End If
 
         'Se e' possibile proseguire, modifico form
-        If m_WarningsRed.Count = 0 Then
+        If m_WarningsRed Is Nothing OrElse m_WarningsRed.Count = 0 Then
             ' Continue appears only with no blocking warnings; the close button is then relabelled
             ' as the way to cancel.
             btnOK.Visible = True
@@ -123,7 +123,7 @@ Public Class frmWarningDatiProgetto
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        If m_WarningsRed.Count > 0 Then m_bProsegui = False Else m_bProsegui = True
+        If m_WarningsRed IsNot Nothing AndAlso m_WarningsRed.Count > 0 Then m_bProsegui = False Else m_bProsegui = True
         Me.DialogResult = DialogResult.OK
     End Sub
 

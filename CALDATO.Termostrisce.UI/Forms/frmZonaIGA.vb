@@ -377,8 +377,8 @@ Public Class frmZonaIGA
                     ' Example: 12000 W at 25 % gives 3000 W.
                     Me.txtFabbisDaPercent.TextD = Me._FabbisognoEdif * Me.txtFabbisogno.TextD / 100
                 End If
-                ' Green only when the percentages sum to exactly 100.
-                If Me.txtTotZone.TextD = 100 Then
+                ' Green only when the percentages sum to 100.
+                If Math.Abs(Me.txtTotZone.TextD - 100) < 0.000000001 Then
                     Me.imgWarFabbisogno.Image = My.Resources.PallVerde
                 Else
                     Me.imgWarFabbisogno.Image = My.Resources.PallRosso
@@ -392,10 +392,10 @@ Public Class frmZonaIGA
             While bDelFlag
                 bDelFlag = False
                 For i = 0 To Me.cmbAltezza.Items.Count - 1
-                    ' The floor height is rounded to the nearest integer, ties to even, so 2.5
-                    ' compares as 2. The scan restarts after each removal because RemoveAt shifts
+                    ' An item is kept only if it does not exceed the floor height, so 2.5 keeps 2
+                    ' but not 3. The scan restarts after each removal because RemoveAt shifts
                     ' the later items while the For bound stays fixed.
-                    If Convert.ToInt32(Me.cmbAltezza.Items(i)) > Convert.ToInt32(Me._HTotPiano) Then
+                    If Convert.ToInt32(Me.cmbAltezza.Items(i)) > Me._HTotPiano Then
                         Me.cmbAltezza.Items.RemoveAt(i)
                         bDelFlag = True
                         Exit For

@@ -111,6 +111,7 @@ Namespace Managers
                         success = False
                         gruppiTubazioni = Nothing
                         LogException($"{Me.GetType.Name}.{System.Reflection.MethodInfo.GetCurrentMethod()}", ex)
+                        Exit For
                     End Try
                 Next
             End If

@@ -119,7 +119,7 @@ Namespace Managers
         Public Function SaveCalcoloDS(ByVal calcoloDS As Classes.CalcoloDuckStrip, _
                                     ByVal databaseProvider As SqlDatabaseProvider) As Boolean
 
-            Dim res As Boolean = False
+            Dim res As Boolean = True
 
             ' Se è già salvato (IDzona<>0), lo rimuove dal database
             If calcoloDS.IDZona > 0 Then
@@ -130,7 +130,7 @@ Namespace Managers
 
             ' Se la cancellazione è avvenuta con successo, aggiunge il calcolo
             If res Then
-                ' Runs only after the delete above succeeds. If the delete fails, no save is
+                ' Runs when no delete is needed or the delete above succeeds. If the delete fails, no save is
                 ' attempted and False is returned.
                 res = calcoloDS.CalcoloManager.SaveCalcoloDS(databaseProvider, Me)
             End If
@@ -252,6 +252,7 @@ Namespace Managers
                 ' On an exception the binding source is dropped, so callers never receive
                 ' calculations read before the error.
                 bsCalcoli = Nothing
+                res = False
                 LogProvider.LogException(String.Format("{0}.{1} Table={2}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod(), tableName), exc)
 
             End Try

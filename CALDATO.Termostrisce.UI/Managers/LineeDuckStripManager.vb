@@ -325,6 +325,7 @@ Namespace Managers
                 End If
             Catch exc As Exception
                 bsLineeDuckStrip = Nothing
+                res = False
                 LogProvider.LogException(String.Format("{0}.{1} Table={2}", Me.GetType().Name, System.Reflection.MethodBase.GetCurrentMethod(), tableName), exc)
             End Try
 

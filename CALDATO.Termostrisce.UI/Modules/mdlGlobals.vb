@@ -941,7 +941,7 @@ Public Module mdlGlobals
                 ' bCreateDestDir.
                 bResult = CopyDirectory(NextDir, sDestDir, True)
                 If bResult = False Then
-                    Exit For
+                    Return bResult
                 End If
 
             Next

@@ -72,6 +72,7 @@ Namespace Services
                 End If
 
             Catch ex As Exception
+                InsertRow = False
                 LogProvider.LogException(String.Format("{0}.{1} Table={2}", Me.[GetType]().Name, System.Reflection.MethodInfo.GetCurrentMethod(), TableName), ex)
             End Try
 

@@ -587,9 +587,10 @@ Partial Public Class FrmMdi2014
     End Sub
 
     ''' <summary>
-    ''' Returning True marks the key as handled, so the focused control never receives it; returning
-    ''' False lets normal dispatch continue. Tab and the arrow keys are taken only when the drawing
-    ''' form or no inner field has focus, and F1 only when the results view answers it.
+    ''' Returning True marks the key as handled, so the focused control never receives it; a key not
+    ''' taken here goes on to the base form, which handles the shortcuts. Tab and the arrow keys are
+    ''' taken only when the drawing form or no inner field has focus, and F1 only when the results
+    ''' view answers it.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Dim bProcessKey As Boolean = False

@@ -138,9 +138,6 @@ Partial Public Class FrmMdi2014
 
         End Sub
 
-        Private Sub frmMDI_BtnHomeClicked(sender As Object, e As EcRibbonStyle.StripBntPressedEventArgs) Handles Me.BtnHomeClicked
-
-        End Sub
         Private Sub FrmMDI_2014_BtnHomeClicked(sender As Object, e As EcRibbonStyle.StripBntPressedEventArgs) Handles Me.BtnHomeClicked
             mfrmInputGrafico.FormCloseAllowed = True
             mfrmInputGrafico.Close()

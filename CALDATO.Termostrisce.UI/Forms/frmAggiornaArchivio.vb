@@ -94,7 +94,6 @@ Public Class frmAggiornaArchivio
                             End If
                         End If
                     End If
-                    reader.Close()
                 End If
                 End Using
                 ' This message is also shown when nothing was imported, and it then reports 0.
@@ -152,7 +151,6 @@ Public Class frmAggiornaArchivio
                             End If
                         End If
                     End If
-                    reader.Close()
                 End If
                 End Using
                 MessageBox.Show("Importazione del file selezionato terminata." & vbCrLf & "Sono stati importati " & n.ToString & " accessori", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -207,7 +205,6 @@ Public Class frmAggiornaArchivio
                             End If
                         End If
                     End If
-                    reader.Close()
                 End If
                 End Using
                 MessageBox.Show("Importazione del file selezionato terminata." & vbCrLf & "Sono stati importati " & n.ToString & " elementi", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -98,6 +98,15 @@ Public Class TabularInputTests
         conf.editZona()
         Assert.Equal("Magazzino", following)
 
+        ' Closed with Yes while the project's folder is out of reach: the configurator stays.
+        Dim cartella = Path.GetDirectoryName(w.SqLiteDbManager.TargetFile)
+        IO.Directory.Move(cartella, cartella & ".via")
+        AnswerWith("Yes")
+        conf.Close()
+        Application.DoEvents()
+        IO.Directory.Move(cartella & ".via", cartella)
+        Assert.Contains(conf, w.ECChilds)
+
         ' Closed with Yes.
         Dim question = AnswerWith("Yes")
         conf.Close()
@@ -171,6 +180,41 @@ Public Class TabularInputTests
         Assert.Equal("AE 25", aero.Model)
         Assert.Equal(CALDATO.Termostrisce.UI.Modules.SbConstants.eNumeroPoliMotoreUSP.e8Poli, aero.NumeroPoli)
         Assert.True(aero.Resa > 0 AndAlso aero.Portata > 0 AndAlso aero.DP > 0)
+    End Sub
+
+    <Fact>
+    Public Sub UnitHeatersSteppedThroughAskOnlyAfterAChangeAndKeepItOnlyWhenSaved()
+        Dim w = NewTabularProject()
+        Dim conf = OpenConfigurator(w)
+        Assert.True(New PlantInput().SaveZona(New Zona With {.pz = 1, .Descrizione = "Officina", .Temperatura = 15, .Fabbisogno = 20000}, conf.SqLiteDbManagerTmp))
+        conf.LoadGridsData(-1)
+        For n = 1 To 2
+            Answer(Of FrmAerotermi)(Sub(f) Find(Of Button)(f, "btnOK").PerformClick())
+            conf.newAerot()
+        Next
+        conf.LoadGridsData(-1)
+        Dim resa = "SELECT Resa FROM DatiUSP WHERE IDAero = " & conf.getCurrAerotSelected().IDAero
+        Dim salvata = conf.SqLiteDbManagerTmp.ExecuteScalar(resa)
+        w.ProjectDataGenerali.TemperaturaMandata = 70
+
+        ' The first one has its poles changed and is left with Next, not saved (its output stays
+        ' as it was stored); the second one is left unchanged with Prev, with no question.
+        Dim premi = Sub(m As Form, testo As String) m.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = testo).PerformClick()
+        Dim domande As List(Of String) = Nothing
+        Answer(Of FrmAerotermi)(Sub(f)
+                                    Answer(Of Form)(Sub(m)
+                                                        premi(m, "No")
+                                                        Answer(Of Form)(Sub(c) premi(c, "OK"), f)
+                                                    End Sub, f)
+                                    Find(Of RadioButton)(f, "rb8Poli").Checked = True
+                                    Find(Of Button)(f, "btnSuc").PerformClick()
+                                    domande = Answer(Of Form)(Sub(m) premi(m, "Yes"), f)
+                                    Find(Of Button)(f, "btnPrec").PerformClick()
+                                    Find(Of Button)(f, "btnAnnulla").PerformClick()
+                                End Sub)
+        conf.editAerot()
+        Assert.Empty(domande)
+        Assert.Equal(salvata, conf.SqLiteDbManagerTmp.ExecuteScalar(resa))
     End Sub
 
     <Fact>

@@ -75,6 +75,8 @@ Public Class FrmAerotermi
 
         HandleMoveButtons()
 
+        ' What Load itself set is no change by the user.
+        _modified = False
         _isInitialized = True
     End Sub
 
@@ -173,8 +175,8 @@ Public Class FrmAerotermi
                     rbAcciaio.Checked = True
                     rbRame.Checked = False
             End Select
-            _modified = True
         End If
+        _modified = True
         CurrAerot.TipoBatteria = val
         ' This keeps the archive filter in step with the heater, so SetupGrid must be called after
         ' this method.
@@ -191,8 +193,8 @@ Public Class FrmAerotermi
                     rb6Poli.Checked = False
                     rb8Poli.Checked = True
             End Select
-            _modified = True
         End If
+        _modified = True
         CurrAerot.NumeroPoli = val
         IGASelectedAerotPoli = CurrAerot.NumeroPoli
     End Sub
@@ -342,10 +344,11 @@ Public Class FrmAerotermi
                     FrmConfiTab.LoadGridsData(-1)
                     MoveToAerot(direction)
                 Case Windows.Forms.DialogResult.No
-                    ' Choosing not to save needs a second confirmation before the step.
+                    ' Choosing not to save needs a second confirmation before the step, which
+                    ' then saves nothing.
                     result = MessageBox.Show(My.Resources.strQuest_Text_ProcedereNoSalvareDatiConfiguratoriModificati, My.Resources.strQuestWar_Titolo_Attenzione, MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
                     If result = Windows.Forms.DialogResult.OK Then
-                        MoveToAerot(direction)
+                        MoveToAerot(direction, False)
                     End If
                 Case Windows.Forms.DialogResult.Cancel
                     Return
@@ -353,8 +356,8 @@ Public Class FrmAerotermi
         End If
     End Sub
 
-    Private Sub MoveToAerot(ByVal direction As Int32)
-        If HandleData() Then
+    Private Sub MoveToAerot(ByVal direction As Int32, Optional ByVal salva As Boolean = True)
+        If Not salva OrElse HandleData() Then
             CurrAerot = FrmConfiTab.moveToAerot(CurrAerot.IDAero, direction, CurrIndexAerot)
             ' Load is run again, as at the first load, to set the radios, the grid and the buttons
             ' to the heater just returned.

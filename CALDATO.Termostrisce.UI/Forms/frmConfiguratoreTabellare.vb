@@ -89,11 +89,10 @@ Public Class frmConfiguratoreTabellare
                             CancelResetTimer.Start()
                             Exit Sub
                         Case DialogResult.Yes
-                            ' The project folder copy happens only if the input is saved; on failure
-                            ' the close is cancelled and CanCloseChecked stays False, so the next
-                            ' close asks again.
-                            If _frmMdiParent.ProjectDataGenerali.PlantInput.InputManager.Save(_SqLiteDbManagerTmp) Then
-                                UpdatePrjDb()
+                            ' The project folder copy happens only if the input is saved; if either
+                            ' fails the close is cancelled and CanCloseChecked stays False, so the
+                            ' next close asks again.
+                            If _frmMdiParent.ProjectDataGenerali.PlantInput.InputManager.Save(_SqLiteDbManagerTmp) AndAlso UpdatePrjDb() Then
                                 ' The project's database now holds the changes: the project asks to be saved.
                                 Modified = True
                                 ' Marks the question as answered, so another FormClosing in the
@@ -554,17 +553,19 @@ Public Class frmConfiguratoreTabellare
     End Function
 #End Region
 
-    Private Sub UpdatePrjDb()
+    Private Function UpdatePrjDb() As Boolean
         'Si copia il database temporaneo nella cartella di progetto.
         Try
-            ' Overwrites the project folder's database with the working copy. A failure is only
-            ' logged and the form still closes.
+            ' Overwrites the project folder's database with the working copy. A failure is logged
+            ' and returns False, so the form stays open.
             File.Copy(FolderAndFilePathProvider.BuildMasterTemporaryDatabaseName(mTmpTABDir), FolderAndFilePathProvider.BuildMasterTemporaryDatabaseName(mWorkDocFolder), True)
+            Return True
         Catch ex As Exception
             Dim messageTitle As String = String.Format("{0}.{1}", [GetType]().Name, System.Reflection.MethodBase.GetCurrentMethod())
             LogProvider.LogException(messageTitle, ex)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Private Sub setupGrid(ByRef grid As Valvano.ECGrid.UecDataGridView)
         ' Only the designer's columns are shown; generated columns would add every public property

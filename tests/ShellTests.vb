@@ -101,5 +101,18 @@ Public Class ShellTests
         Assert.Equal({True, False}, offered)
         Assert.Contains("777", File.ReadAllText(target))
         Assert.Empty(Application.OpenForms.OfType(Of WaitForReport)())
+
+        ' Net prices, the discounts and the file handed to the dialog are shown and kept on confirming.
+        Using scelta As New frmReportSelect With {.UsePrezziListino = False, .Sconto1 = 10, .Sconto2 = 5, .ExportFileName = target}
+            Dim errori = Answer(Of Form)(Sub(box)
+                                             box.Close()
+                                             scelta.DialogResult = DialogResult.Cancel
+                                         End Sub, scelta)
+            Answer(Of frmReportSelect)(Sub(f) Find(Of Button)(f, "btnStampa").PerformClick())
+            Assert.Equal(DialogResult.OK, scelta.ShowDialog())
+            Assert.Empty(errori)
+            Assert.Equal(0.9 * 0.95, scelta.MoltiplicatorePrezziNetti, 6)
+            Assert.Equal(target, scelta.ExportFileName)
+        End Using
     End Sub
 End Class

@@ -191,7 +191,13 @@ Public Class frmReportSelect
         Me.chkDettaglioRete.Enabled = _bReteDisegnata
         Me.chkComputi.Checked = _bComputo
         Me.rbPrezziListino.Checked = _bPrezziListino
+        ' The discounts are written after the price choice, whose change clears them.
+        Me.edtSconto1.TextL = _lSconto1
+        Me.edtSconto2.TextL = _lSconto2
+        Me.edtSconto3.TextL = _lSconto3
+        Me.edtMaggiorazione.TextL = _lMaggiorazione
         Me.rbFileRTF.Checked = _bFileRTF
+        If _bFileRTF Then Me.lblRTFFilePath.Text = _sFilePath Else Me.lblPDFFilePath.Text = _sFilePath
         ' The report is written as RTF only, so the PDF choice is not offered.
         Me.rbFilePDF.Enabled = False
     End Sub

@@ -26,6 +26,14 @@ Public Class CatalogueImportTests
         Assert.Equal("70", db.ExecuteScalar("SELECT price_it FROM Prodotti WHERE Model = 'DS 900'"))
         Assert.Equal("55", db.ExecuteScalar("SELECT price_it FROM Prodotti WHERE Model = 'DS 600'"))
         Assert.Equal("1", db.ExecuteScalar("SELECT COUNT(*) FROM Prodotti WHERE Model = 'DS 600'"))
+
+        ' A row that cannot be stored (its key is taken) rolls the whole file back: none imported.
+        n = New ArchivioProdottiManager().updateModelli(db, Csv(
+            "IDProd;model;version;tube_number",
+            "500;DS 1200;1;8",
+            "1;DS 1500;1;8"))
+        Assert.Equal(0, n)
+        Assert.Equal("0", db.ExecuteScalar("SELECT COUNT(*) FROM Prodotti WHERE Model = 'DS 1200'"))
     End Sub
 
     <Fact>
@@ -41,6 +49,14 @@ Public Class CatalogueImportTests
 
         Assert.Equal(1, n)
         Assert.Equal("1", db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd WHERE item_id = 2 AND accessory_id = 1"))
+        Assert.Equal(before + 1, CInt(db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd")))
+
+        ' A link that cannot be stored (its key is taken) rolls the whole file back: none imported.
+        n = New ArchivioLinkAccProdManager().updateLinkAccProd(db, Csv(
+            "IDLink;item_id;accessory_id",
+            "500;2;2",
+            "1;2;3"))
+        Assert.Equal(0, n)
         Assert.Equal(before + 1, CInt(db.ExecuteScalar("SELECT COUNT(*) FROM LinkAccProd")))
     End Sub
 

@@ -12,8 +12,8 @@ Namespace Managers
 
         ''' <summary>
         ''' newAccessori(0) must be a String() of column names, and each later element is a row of
-        ''' values in the same order. Returns how many rows were handled before the first failure.
-        ''' Rows without a code are counted too. The count does not say how the transaction ended.
+        ''' values in the same order. Returns how many rows were handled, rows without a code
+        ''' included, or 0 when a failed row rolls the import back.
         ''' </summary>
         Public Function updateAccessori(ByRef databaseProvider As Services.SqlDatabaseProvider, newAccessori As Object()) As Integer
             Dim nAccessoriAggiornati As Integer = 0
@@ -76,6 +76,7 @@ Namespace Managers
                                 Next
                             End If
                             databaseProvider.EndTransaction(cnn, result)
+                            If Not result Then nAccessoriAggiornati = 0
                         Catch ex As Exception
                             MessageBox.Show(ex.Message, "Errore")
                         End Try

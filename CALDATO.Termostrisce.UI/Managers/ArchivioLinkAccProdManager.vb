@@ -121,6 +121,8 @@ Namespace Managers
                         ' Also reached when BeginTransaction returned False, with that False
                         ' passed on.
                         databaseProvider.EndTransaction(cnn, commit)
+                        ' A rolled-back import stored no link.
+                        If Not commit Then deltaNewLink = 0
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Errore")
                     End Try

@@ -26,8 +26,8 @@ Public Class ArchivioProdottiManager
     Function updateModelli(ByRef databaseProvider As SqlDatabaseProvider, ByVal newModelli() As Object) As Integer
         ' Imports spreadsheet rows into Prodotti inside one transaction. Element 0 of newModelli
         ' is the header array of column names. Each later element is a data row whose values line
-        ' up with that header by index. Returns the number of rows handled before the first
-        ' failure, including rows skipped for missing keys.
+        ' up with that header by index. Returns the number of rows handled, including rows
+        ' skipped for missing keys, or 0 when a failing row rolls the import back.
         Dim result As Integer = 0
         ' An upper bound of 1 is the minimum: a header plus one data row.
         If UBound(newModelli) >= 1 Then
@@ -89,6 +89,7 @@ Public Class ArchivioProdottiManager
                     ' EndTransaction receives the outcome of the last processed row, so it gets
                     ' False after an early exit.
                     databaseProvider.EndTransaction(cnn, res)
+                    If Not res Then result = 0
 
                 Catch ex As Exception
                     ' After an exception, the count reached so far is still returned.

@@ -37,6 +37,12 @@ Public Class DataTests
             Assert.True(impianto.LoadAerotermiInZona(1, dbLav, letti))
             Assert.Equal(aero.ContenutoAcqua, DirectCast(letti(0), Aerotermo).ContenutoAcqua)
             Assert.NotEqual(0.0, aero.ContenutoAcqua)
+
+            ' A value given as Nothing is stored as NULL, by an update as by an insert.
+            Dim vuoto As New Dictionary(Of String, Object) From {{"Numero", Nothing}}
+            Assert.True(dbLav.Update("DatiUSP", vuoto, "IDAero = " & aero.IDAero))
+            Assert.True(dbLav.Insert("DatiUSP", vuoto))
+            Assert.Equal("2", dbLav.ExecuteScalar("SELECT COUNT(*) FROM DatiUSP WHERE Numero IS NULL"))
         End Using
     End Sub
 End Class

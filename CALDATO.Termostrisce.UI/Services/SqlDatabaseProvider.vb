@@ -234,7 +234,9 @@ Public Class SqlDatabaseProvider
                 Dim sColumnName = "[" & kvp.Key & "]"
                 Dim sColumnValue As String = ""
 
-                If TypeOf (kvp.Value) Is String Then
+                If kvp.Value Is Nothing Then
+                    sColumnValue = "NULL"
+                ElseIf TypeOf (kvp.Value) Is String Then
                     sColumnValue = "'" & modUtils.TrimText2SQL(kvp.Value.ToString) & "'"
                 ElseIf TypeOf (kvp.Value) Is Double Then
                     sColumnValue = modUtils.Float2SQL(kvp.Value.ToString)
@@ -280,7 +282,9 @@ Public Class SqlDatabaseProvider
                     lValues &= ", "
                 End If
 
-                If TypeOf (kvp.Value) Is String Then
+                If kvp.Value Is Nothing Then
+                    lValues &= "NULL"
+                ElseIf TypeOf (kvp.Value) Is String Then
                     lValues &= "'" & modUtils.TrimText2SQL(kvp.Value.ToString) & "'"
                 ElseIf TypeOf (kvp.Value) Is Double Then
                     lValues &= modUtils.Float2SQL(kvp.Value.ToString)

@@ -85,8 +85,9 @@ Public Class ResultsTests
         Dim ris = Risultati()
         ris.TrattiTab.Show()
         Dim grid = Sezioni(ris)
-        ' T2 from DN25 to DN20, as picked from its DN list.
+        ' T2 from DN25 to DN20, as picked from its DN list, with T1 selected too.
         grid.CurrentCell = grid.Rows(1).Cells("colDNTubo")
+        grid.Rows(0).Selected = True
         grid.BeginEdit(False)
         DirectCast(grid.EditingControl, ComboBox).SelectedValue = 2
 

@@ -566,9 +566,9 @@ Public Class frmRisTrattiTAB
   End Sub
 
   Private Sub cmbDN_SelectedIndexChanged(sender As Object, e As EventArgs)
-    ' The section is taken from the row of the first selected cell, which with full-row selection
-    ' is the row being edited.
-    Dim _data As gridElementData = _tratti.Item(gridTratti.SelectedCells(0).RowIndex)
+    ' The section is taken from the row of the current cell, the row being edited, which need not
+    ' be the first of several selected rows.
+    Dim _data As gridElementData = _tratti.Item(gridTratti.CurrentCell.RowIndex)
     If Not IsNothing(_data) Then
       Dim cmb As ComboBox = sender
       If cmb.SelectedIndex >= 0 Then

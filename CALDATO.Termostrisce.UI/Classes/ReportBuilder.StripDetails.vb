@@ -16,7 +16,7 @@ Namespace Classes
         ''' <param name="itemZona"></param>
         Private Sub BuildDettagliGruppoTermostrisce(itemZona As DatiZone)
             ' Any error is logged and swallowed, so the report goes on without this zone. An error
-            ' inside the ForEach skips the remaining strips of the zone.
+            ' inside the ForEach skips the remaining strips of the zone and its accessories.
             Try
                 Dim q =
                         From a As DatiTermostrisce In _termostrisceProvider.db.DatiTermostrisce
@@ -29,18 +29,18 @@ Namespace Classes
                             .ForEach(Sub(item)
                                          StampaTabellaLunghezzeLinee(item, item.ID)
                                          _rtfBuilder.NewLine(True)
-
-                                         ' Accessories print only when ElencaComputoAccessori
-                                         ' returns True and the list it leaves behind has at least
-                                         ' one entry.
-                                         If (ElencaComputoAccessori(Nothing, item.IdZona)) Then
-                                             If (_elencoAccessori IsNot Nothing AndAlso _elencoAccessori.Count > 0) Then
-                                                 _rtfBuilder.AddSpaceAfter(60)
-                                                 StampaComputoAccessori(ReportLabels._805)
-                                                 _rtfBuilder.NewLine(True)
-                                             End If
-                                         End If
                                      End Sub)
+
+                        ' The zone's accessories print once, after its strips, only when
+                        ' ElencaComputoAccessori returns True and the list it leaves behind has at
+                        ' least one entry.
+                        If (ElencaComputoAccessori(Nothing, itemZona.ID)) Then
+                            If (_elencoAccessori IsNot Nothing AndAlso _elencoAccessori.Count > 0) Then
+                                _rtfBuilder.AddSpaceAfter(60)
+                                StampaComputoAccessori(ReportLabels._805)
+                                _rtfBuilder.NewLine(True)
+                            End If
+                        End If
                     End With
                 End If
             Catch ex As Exception

@@ -170,12 +170,19 @@ Public Class TabularInputTests
         Dim conf = OpenConfigurator(NewTabularProject())
         Assert.True(New PlantInput().SaveZona(New Zona With {.pz = 1, .Descrizione = "Officina", .Temperatura = 15, .Fabbisogno = 20000}, conf.SqLiteDbManagerTmp))
         conf.LoadGridsData(-1)
+        ' A save that fails keeps the dialog open; OK once it can be saved closes it.
+        Dim esito As DialogResult
         Answer(Of FrmAerotermi)(Sub(f)
                                     Find(Of RadioButton)(f, "rb8Poli").Checked = True
+                                    conf.SqLiteDbManagerTmp.ExecuteNonQuery("ALTER TABLE DatiUSP RENAME TO DatiUSPx")
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                    esito = f.DialogResult
+                                    conf.SqLiteDbManagerTmp.ExecuteNonQuery("ALTER TABLE DatiUSPx RENAME TO DatiUSP")
                                     Find(Of Button)(f, "btnOK").PerformClick()
                                 End Sub)
         conf.newAerot()
 
+        Assert.Equal(DialogResult.None, esito)
         Dim aero = conf.getCurrAerotSelected()
         Assert.Equal("AE 25", aero.Model)
         Assert.Equal(CALDATO.Termostrisce.UI.Modules.SbConstants.eNumeroPoliMotoreUSP.e8Poli, aero.NumeroPoli)

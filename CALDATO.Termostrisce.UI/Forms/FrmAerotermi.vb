@@ -84,8 +84,7 @@ Public Class FrmAerotermi
         ' The selected archive row must be copied into CurrAerot before HandleData calculates and
         ' saves it.
         GetAerotSelected()
-        HandleData()
-        Me.DialogResult = DialogResult.OK
+        If HandleData() Then Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnAnnulla_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
